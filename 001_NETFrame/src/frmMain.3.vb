@@ -1,0 +1,228 @@
+Imports SellaVia
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region " Member "
+
+#End Region
+#Region " Documents "
+
+    Private WithEvents wListing As frmListing
+    Private WithEvents wInput_Manuell As frmInput_Manuell
+
+#End Region
+
+    Private Sub mnuPartsList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPartsList.Click
+
+        ' The parts list has no printerless path, unlike the data list below, which builds the
+        ' listing without printer settings.
+        If Not IsPrinterInstalled() Then Return
+
+        SaveInputValuesToDataElement(_Data.LocalDataElement)
+
+        Dim bAsLocalNew As Integer = _Data.ValidateLocalData
+
+        ' A result of 1 from ValidateLocalData means the input fields are restored before listing
+        ' and again afterwards, where the restored values are also saved as the begin-edit state.
+        If bAsLocalNew = 1 Then
+            RestoreInputValues()
+        End If
+
+        ' --- Drucken ---
+        _Printer.PrintDocument.DefaultPageSettings.Landscape = True
+
+        wListing = New frmListing(_Data, frmListing.enListType.Parts, _Printer, _Printer.PrintDocument.PrinterSettings)
+        wListing.PageFrame = _PageFrame
+        ' The listing form is never shown here, so its load handler is called directly before its
+        ' result pages are read below.
+        wListing.frmListing_Load(Me, System.EventArgs.Empty)
+
+        myPrinting.PrintGroup = cPrinting.enPrintGroup.Stueckliste
+
+        myPrinting.PageResult_Bemessung = wListing.PageResult_Bemessung
+        myPrinting.Calculation = wListing.PageResult_Bemessung.Calculation
+
+        myPrinting.PageResult_Listing = wListing.PageResult_Listing
+
+        ' ArrayList.Clone is a shallow copy, so later changes to the result form's list do not
+        ' change which strings are printed.
+        myPrinting.arlResultStrings = CType(wResult.arlResultStrings.Clone(), System.Collections.ArrayList)
+
+        'Set Printer Settings
+        PageSetupDialog1.PageSettings.Landscape = True
+        SetPrintPage(PageSetupDialog1)
+
+        ' Set language temporarily to the national language; otherwise standard values in print settings dialog is English
+        Dim cultureInfoBefore As New System.Globalization.CultureInfo(System.Threading.Thread.CurrentThread.CurrentUICulture.Name)
+        ' The previous UI culture is captured by name first so it can be put back once the preview
+        ' dialog closes.
+        Dim cultureCode As String = meldeFen.cLanguage.Obj.GetCultureCode(meldeFen.cLanguage.Obj.NationalLanguage)
+        System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(cultureCode)
+
+        ' External PrintPreviewDialog
+        Dim wPrintPreview As New SellaVia.HDPrintPreviewDialog.HDPrintPreviewDialog
+        With wPrintPreview
+            .Document = PrintDocument1
+            .PageSetupDialog = PageSetupDialog1
+            .PrintDialog = PrintDialog1
+            .ShowDialog()
+        End With
+
+        ' reset
+        System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(cultureInfoBefore.Name)
+
+        ' Landscape was forced on for the parts list; turning it off here keeps it from carrying
+        ' over to the next print through the shared printer.
+        _Printer.PrintDocument.DefaultPageSettings.Landscape = False
+        wListing.SetPrinterObj(_Printer, _Printer.PrintDocument)
+
+        ' Same restore as above, now also saved as the begin-edit state, so leaving the dialog
+        ' does not count as an edit.
+        If bAsLocalNew = 1 Then
+            RestoreInputValues()
+            SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
+        End If
+
+        ' Listing may have changed the shared data, so the selection is refreshed and any visible
+        ' input form recalculates.
+        _Data_IndexChanged()
+        If wInput.Visible = True Then wInput.btnCalculation.PerformClick()
+        If wInput_Manuell.Visible = True Then wInput_Manuell.Btn_Cal.PerformClick()
+
+    End Sub
+    Private Sub mnuDataList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDataList.Click
+
+        SaveInputValuesToDataElement(_Data.LocalDataElement)
+
+        Dim bAsLocalNew As Integer = _Data.ValidateLocalData
+
+        If bAsLocalNew = 1 Then
+            RestoreInputValues()
+        End If
+
+        Dim myPrintDoc As Drawing.Printing.PrintDocument
+        myPrintDoc = frmListing.printDoc_Listing
+
+        If IsPrinterInstalled() Then
+            wListing = New frmListing(_Data, frmListing.enListType.Data, _Printer, myPrintDoc.PrinterSettings)
+        Else
+            wListing = New frmListing(_Data, frmListing.enListType.Data)
+        End If
+
+        wListing.PageFrame = _PageFrame
+        wListing.ShowDialog()
+
+        If bAsLocalNew = 1 Then
+            RestoreInputValues()
+            SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
+        End If
+
+        _Data_IndexChanged()
+        If wInput.Visible = True Then wInput.btnCalculation.PerformClick()
+        If wInput_Manuell.Visible = True Then wInput_Manuell.Btn_Cal.PerformClick()
+
+    End Sub
+    Private Sub Splitter_H_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Splitter_H.Paint
+        Dim g As Drawing.Graphics = e.Graphics
+        g.FillRectangle(New Drawing.SolidBrush(Me.BackColor), e.ClipRectangle)
+    End Sub
+    Private Sub frmMain_MoveResize(ByVal sender As Object, ByVal e As System.EventArgs)
+        If wProjectExplorer IsNot Nothing Then
+            wProjectExplorer.MainFormDesktopLocation = Me.DesktopLocation
+        End If
+    End Sub
+    Private Function GetDetanCatalogFileName() As String
+        ' Only the first two letters are kept, so "de-DE" gives "detan-de.pdf"; a code shorter
+        ' than two characters throws.
+        Dim code As String = _Language.GetCultureCode(_Language.NationalLanguage).Substring(0, 2)
+        Return "detan-" + code + ".pdf"
+    End Function
+    Private Sub mnuKatalog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDetanCatalog.Click
+        Dim code As String = _Language.GetCultureCode(_Language.NationalLanguage).Substring(0, 2)
+        Dim wSuffix As String
+        ' Only German gets its own page; every other language opens the English brochures page.
+        Select Case code
+            Case "de"
+                wSuffix = "de/641/downloads/druckschriften/?category=20"
+            Case Else
+                '* Applies for all countries
+                wSuffix = "en/641/downloads/brochures/?category=20"
+        End Select
+        Dim url As String = "www.vendor.example/" + wSuffix
+        System.Diagnostics.Process.Start(url)
+
+
+    End Sub
+    Private Sub mnuRegistration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegistration.Click
+
+        Dim softreg As SellaVia.SoftReg.IHDSoftReg = SellaVia.SoftReg.SRFactory.SoftReg(cSoftReg_DETAN.RegCode, cSoftReg_DETAN.RegGeneralKey)
+
+
+        Dim regWindow As New SellaVia.SoftReg.Auto.RegistrationWindow(softreg, False, False, True, False, "")
+
+        regWindow.ShowDialog()
+
+    End Sub
+    Private Sub PrintDocument1_PrintPage_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        myPrinting.Print(e)
+    End Sub
+    Private Sub mnuWebUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebUpdate.Click
+        Dim com_Path As String = ""
+        Dim appName As String = "DALNONO DETAN 4"
+
+        ' The machine-wide uninstall entry is tried first, then the per-user one.
+        com_Path = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", "").ToString
+        If com_Path = "" Then
+
+            com_Path = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", "").ToString
+        End If
+
+        If com_Path = "" Then
+            MessageBox.Show("Update error", appName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Else
+            ' The uninstall string must start with a quoted path; u(1) is the text inside the
+            ' first pair of quotes, so "\"C:\a\setup.exe\" /x" gives C:\a\setup.exe.
+            Dim u As String() = com_Path.Split(""""c)
+            com_Path = u(1)
+            Dim startinfo As System.Diagnostics.ProcessStartInfo = New System.Diagnostics.ProcessStartInfo()
+            startinfo.FileName = com_Path
+            startinfo.ErrorDialog = True
+            startinfo.Arguments = "/update"
+            Try
+                System.Diagnostics.Process.Start(startinfo)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
+
+        End If
+    End Sub
+    Private Sub mnuCheckUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckUpdate.Click
+        Dim u = New SellaVia.Update.WpfDialog.UpdateWindow
+        ' The running executable's version is passed, so the check compares against the version of
+        ' this program.
+        u.ShowDialog(System.Reflection.Assembly.GetEntryAssembly.GetName.Version)
+    End Sub
+    Private Sub mnuLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLog.Click
+
+        Dim culture As String = System.Threading.Thread.CurrentThread.CurrentCulture.ToString
+
+        Dim sLog As String
+
+        ' The match uses CurrentCulture and is exact, so "de-AT" or "de-CH" gets the English log.
+        Select Case culture
+            Case "de-DE"
+                sLog = "Log\Log-DETAN_DE.rtf"
+            Case Else
+                sLog = "Log\Log-DETAN_EN.rtf"
+        End Select
+
+        Using frm As New frmLog
+
+            ' The log path is resolved against the program folder, not the working directory.
+            frm.Display(IO.Path.Combine(Application.StartupPath, sLog))
+
+        End Using
+    End Sub
+
+End Class
