@@ -4,7 +4,7 @@ Option Explicit On
 ''' A ListBox that draws each item with its own font, colour and height. ItemProperties must
 ''' hold one entry per item, in the same order as Items.
 ''' </summary>
-Public Class ColorListBox
+Partial Public Class ColorListBox
 
     Public Sub New()
 

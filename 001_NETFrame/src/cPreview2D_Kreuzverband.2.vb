@@ -9,24 +9,6 @@ Imports System.Math
 Partial Public Class cPreview2D_Kreuzverband
 
 
-    Dim pDimLines As Pen
-    Dim s As Single
-
-    Dim sizGabel As SizeF
-    Dim GabelAchseOffset As Integer
-    Dim sizKontMutter As SizeF
-    Dim sizKreuzMuffe As SizeF
-
-    Dim KVWinkel As Single
-
-    Public ShowKreuzmuffe As Boolean
-    Public MuffenAnzahl As Integer
-    Public Muffentyp As enMuffentyp
-
-    Dim DimLineOffset As Integer, DimHelpLinesOffset As Integer
-    Dim fontMText As Font
-    Dim myArrowCap As Drawing2D.AdjustableArrowCap
-    Dim DimLinesGap As Integer
     ''' <summary>
     ''' Zeichnet die Vorschau des Kreuzverbandes
     ''' </summary>

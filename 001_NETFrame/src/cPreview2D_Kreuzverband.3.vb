@@ -3,24 +3,6 @@ Imports SellaVia
 
 Partial Public Class cPreview2D_Kreuzverband
 
-    Dim sizStab As SizeF
-    Dim systemLaenge As Single
-    ''' <summary>
-    ''' One saved state is shared by all Draw methods. A method must reach its Restore before
-    ''' another calls Save, or the first state is lost.
-    ''' </summary>
-    Dim gs As GraphicsState
-    Dim ptStart As PointF
-    Dim ptEnd As PointF
-    ''' <summary>
-    ''' Every Draw method reuses this path and only resets it, so it must be assigned before any of
-    ''' them runs.
-    ''' </summary>
-    Dim path As GraphicsPath
-    Dim FillColor_Darker As Color
-    Dim ShadowedDarkColor As Color
-    Dim BolzenColor As Color
-    Public bShadowed As Boolean
 
 #Region "DETAN (BCP.1)"
 

@@ -8,8 +8,6 @@ Imports rennerix
 Partial Public Class cPreview2D_Kreuzverband
 #Region "declarations"
 
-    Private sizMuffeOhneSegel As SizeF
-    Private strMText As String
 #End Region
 #Region "Protected Methods"
     ''' <summary>

@@ -6,12 +6,6 @@ Imports SellaVia.Language
 
 Partial Public Class cPreview2D_Kreuzverband
 
-	Property ShowGabel As Boolean
-	
-	Public WinkelAnzahl As Integer
-
-	Public KreisscheibeDrehen As Boolean
-	Public arrTeilWinkelHasFocus() As Boolean
 
 	Protected Sub DrawTalvarenSegel(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF)
 

@@ -61,6 +61,10 @@ Partial Public Class cPreview2D_Kreuzverband
     Dim arrSchnittSymbolAnchor() As PointF = {New PointF(0.0F, DetanAchse_Y),
                                   New PointF(0.0F, DetanAchse_Y), New PointF(0.0F, DetanAchse_Y),
                                   New PointF(0.0F, DetanAchse_Y)}
+    ' gs: one saved state is shared by all Draw methods. A method must reach its Restore before
+    ' another calls Save, or the first state is lost.
+    ' path: every Draw method reuses this path and only resets it, so it must be assigned before any of
+    ' them runs.
     Dim arrDashPattern(3) As Single,
         gs As Drawing2D.GraphicsState,
         ptStart As New PointF(0, 0), ptEnd As New PointF(0, 0), path As New GraphicsPath

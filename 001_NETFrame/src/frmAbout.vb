@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-Public Class frmAbout
+Partial Public Class frmAbout
 
     Private strDalnonoFullName As String = String.Empty
 

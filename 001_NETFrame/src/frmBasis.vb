@@ -1,6 +1,6 @@
 Imports System.Drawing.Drawing2D
 
-Public Class frmBasis
+Partial Public Class frmBasis
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     'Vermutung, dass manche Frames im Designer falsch aussehen. '
     'Grund: frmBasis enthält keine Eigenschaften

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports System.Drawing
 Imports System.Math
-Public Class frmContact
+Partial Public Class frmContact
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()

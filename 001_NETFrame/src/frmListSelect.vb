@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Enter returns OK, Esc returns Cancel; radMuffenStab starts checked.
 ''' </summary>
-Public Class frmListSelect
+Partial Public Class frmListSelect
 
     Private Sub frmListSelect_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 

@@ -11,7 +11,7 @@ Imports SellaVia
 ''' This form shows project positions as editable data grids or as previewed, printable parts lists,
 ''' depending on the list type given to the constructor.
 ''' </summary>
-Public Class frmListing
+Partial Public Class frmListing
     Inherits System.Windows.Forms.Form
 
 #Region "Controls"

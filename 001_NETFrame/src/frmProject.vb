@@ -1,6 +1,6 @@
 Imports SellaVia.Data
 
-Public Class frmProject
+Partial Public Class frmProject
 
     ' *** Generelle Variablen ***
     ' Variablen ^^^

@@ -1,4 +1,4 @@
-Public Class frmProjectExplorer
+Partial Public Class frmProjectExplorer
 
     Private _Data As cDataList
     Dim _NodePos As TreeNode

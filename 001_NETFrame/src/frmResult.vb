@@ -7,7 +7,7 @@ Option Strict Off
 ''' This form lists the results of either a sizing calculation or a configuration calculation. Each
 ''' listbox row is coloured through a parallel array of text types.
 ''' </summary>
-Public Class frmResult
+Partial Public Class frmResult
     Private WithEvents _Calculation As cCalculation_Bemessung
     Private WithEvents _Calculation_DetanConfig As cCalculation_DetanKonfig
     Public arlResultStrings As New ArrayList

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Outer diameter and wall thickness dialog; both fields allow 0 to 5000.
 ''' </summary>
-Public Class frmRohrCombo
+Partial Public Class frmRohrCombo
     Private Sub frmListSelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     End Sub
 

@@ -1,4 +1,4 @@
-Public Class frmRohrSonder
+Partial Public Class frmRohrSonder
     ''' <summary>
     ''' Shared, so an OK choice is reselected in later instances; Cancel keeps the previous one.
     ''' </summary>

@@ -9,7 +9,7 @@ Imports SellaVia
 Imports meldeFen
 Imports System.Net.NetworkInformation
 
-Public Class frmSplash
+Partial Public Class frmSplash
     Public Sub New()
         ' Dieser Aufruf ist fuer den Designer erforderlich.
         InitializeComponent()

@@ -1,6 +1,6 @@
 Imports NETFrame.My
 
-Public Class frmSplashRegistration
+Partial Public Class frmSplashRegistration
     Private _SoftReg As SellaVia.SoftReg.IHDSoftReg = SellaVia.SoftReg.SRFactory.SoftReg(cSoftReg_DETAN.RegCode, cSoftReg_DETAN.RegGeneralKey)
     Public Event UnLock(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event Start As EventHandler

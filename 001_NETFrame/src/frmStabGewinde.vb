@@ -1,4 +1,4 @@
-Public Class frmStabGewinde
+Partial Public Class frmStabGewinde
 
     ''' <summary>
     ''' These values are shared by all instances, so a setting stays in place for the next dialog.

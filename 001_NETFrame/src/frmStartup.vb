@@ -1,4 +1,4 @@
-Public Class frmStartup
+Partial Public Class frmStartup
 	Public Sub New()
 		InitializeComponent()
 	End Sub

@@ -8,7 +8,7 @@ Option Explicit On
 ''' This borderless form draws the chosen preview into an off-screen buffer sized to the client
 ''' area. Accessories are the exception and are shown as a picture in a scrollable picture box.
 ''' </summary>
-Public Class frmVorschau
+Partial Public Class frmVorschau
 
     Private WithEvents _Language As meldeFen.cLanguage = meldeFen.cLanguage.Obj
 
