@@ -30,7 +30,7 @@ Partial Public Class frmSplash
     Dim picBetaVersionOriginalLocationY As Integer
 
     Private Shared _IsOnline As Boolean
-    Dim IP_AdressDalnonoWebsite As String = "203.0.113.10"
+    Dim IP_AdressDalnonoWebsite As String = My.Settings.IP_AdressDalnonoWebsite
     Private myCulture As CultureInfo
     Dim OS_CulturCode As String
     Public Function BuildImageListFromResources_NationalFlags() As ImageList

@@ -66,6 +66,15 @@ Namespace My
                 Return CType(Me("detan410ConnectionString"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property IP_AdressDalnonoWebsite() As String
+            Get
+                Return CType(Me("IP_AdressDalnonoWebsite"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
