@@ -45,7 +45,7 @@ Public Class cXMLWorks
   ''' Reads the node's first attribute if it has any, else the node's own value. A Nothing node
   ''' yields the default.
   ''' </summary>
-  Public Shared Function GetValue(ByVal node As XmlNode, ByVal defaultValue) As Object
+  Public Shared Function GetValue(ByVal node As XmlNode, ByVal defaultValue As Object) As Object
     Dim value As Object = Nothing
     If Not node Is Nothing Then
       If node.Attributes.Count > 0 Then
@@ -70,7 +70,7 @@ Public Class cXMLWorks
     Return value
   End Function
 
-  Public Shared Function GetValue(ByVal node As XmlNode, ByVal attributeName As String, ByVal defaultValue) As Object
+  Public Shared Function GetValue(ByVal node As XmlNode, ByVal attributeName As String, ByVal defaultValue As Object) As Object
     Dim value As Object = Nothing
     If Not node Is Nothing Then
       Try

@@ -3,7 +3,7 @@ Imports System.ComponentModel
 ''' ParentControlDesigner lets controls be dropped into the panel at design time.
 ''' </summary>
 <Designer("System.Windows.Forms.Design.ParentControlDesigner, System.Design", GetType(System.ComponentModel.Design.IDesigner))> _
-Public Class ExpandablePanel
+Partial Public Class ExpandablePanel
     Inherits System.Windows.Forms.UserControl
 
     ''' <summary>

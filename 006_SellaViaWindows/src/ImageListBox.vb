@@ -5,7 +5,7 @@ Imports System.Drawing
 ''' List box that draws each ImageListBoxItem with its image at the left and its text after it.
 ''' Other item types are drawn as plain text.
 ''' </summary>
-Public Class ImageListBox
+Partial Public Class ImageListBox
     Inherits ListBox
 
 #Region " Fields "

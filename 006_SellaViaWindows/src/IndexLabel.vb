@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 ''' Shows text, notation, index and measure left to right. The index is lowered by a quarter of the
 ''' text height.
 ''' </summary>
-Public Class IndexLabel
+Partial Public Class IndexLabel
 
 #Region "Fields"
 

@@ -10,7 +10,7 @@ Imports System.Runtime.InteropServices.ComTypes
 ''' <summary>
 ''' Draws a two-row, two-colour separator line across the control's full width.
 ''' </summary>
-Public Class Line3D
+Partial Public Class Line3D
     Inherits System.Windows.Forms.UserControl
 
 #Region "PRIVATE FIELDS"

@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 ''' Draws its image through a matrix in Normal SizeMode: the wheel zooms around the pointer,
 ''' left-drag pans, F2 resets, and Ctrl+C copies the visible view.
 ''' </summary>
-Public Class ZoomPictureBox
+Partial Public Class ZoomPictureBox
     Inherits System.Windows.Forms.PictureBox
 
     Private mat As New Matrix
