@@ -127,7 +127,7 @@ Partial Public Class frmMain
         Dim g As Drawing.Graphics = e.Graphics
         g.FillRectangle(New Drawing.SolidBrush(Me.BackColor), e.ClipRectangle)
     End Sub
-    Private Sub frmMain_MoveResize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_MoveResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Move, MyBase.Resize, wProjectExplorer.Load
         If wProjectExplorer IsNot Nothing Then
             wProjectExplorer.MainFormDesktopLocation = Me.DesktopLocation
         End If

@@ -270,7 +270,9 @@ Partial Class frmMain
         '
         'PanelManagement
         '
+        Me.PanelManagement.Controls.Add(Me.lblProjExplCaption_Close)
         Me.PanelManagement.Controls.Add(Me.panProjectExplorer)
+        Me.PanelManagement.Controls.Add(Me.lblProjectExplorerCaption)
         resources.ApplyResources(Me.PanelManagement, "PanelManagement")
         Me.PanelManagement.Name = "PanelManagement"
         '

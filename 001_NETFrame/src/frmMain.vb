@@ -189,4 +189,325 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Constructor / Load / Closing"
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Creates the data, the calculations and the printing objects, docks the child windows and
+    ''' hands the data to them. The project explorer comes last: its tree adds the first position
+    ''' and selects it, which the input forms already listen to.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        _Language = meldeFen.cLanguage.Obj
+        _Data = New cDataList
+        _Calculation = New cCalculation_Bemessung
+        _Calculation_DetanConfig = New cCalculation_DetanKonfig
+        _Printer = New SellaVia.Print_PHYSICAL
+        _PageFrame = New SellaVia.PageFrame
+        myPrinting = New cPrinting(_Data, _Calculation, _Calculation_DetanConfig)
+        RecentFileList = New SellaVia.RecentFile_List(mnuFile)
+        MainToolBar.ImageList = BuildImageListFromResources_MainToolBar()
+        mnuProject_Explorer.Checked = True
+
+        wProjectExplorer = New frmProjectExplorer
+        wInput = New frmInput
+        wInput_Manuell = New frmInput_Manuell
+        wProject = New frmProject
+        wVorschau = New frmVorschau
+        wResult = New frmResult
+        DockWinInControl(wProjectExplorer, panProjectExplorer)
+        DockWinInControl(wInput, PanelInput)
+        DockWinInControl(wInput_Manuell, PanelInput)
+        DockWinInControl(wProject, PanelInput)
+        DockWinInControl(wVorschau, PanelVorschau)
+        DockWinInControl(wResult, PanelOutput)
+        AddHandler _Data.BeforeIndexChanged, AddressOf wInput._Data_BeforeIndexChanged
+
+        wResult.Display(_Calculation, _Calculation_DetanConfig)
+        wVorschau.Show()
+        wProject.Display(_Data)
+        wInput_Manuell.Display(_Data, _Calculation_DetanConfig)
+        wInput_Manuell.Show()
+        wInput.Display(_Data, _Calculation)
+        wProjectExplorer.Display(_Data)
+    End Sub
+
+    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        e.Cancel = Not SaveChangesAsked()
+    End Sub
+
+    Private Sub DockWinInControl(ByVal wForm As Form, ByVal Cont As Control)
+        wForm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        wForm.TopLevel = False
+        wForm.Dock = DockStyle.Fill
+        Cont.Controls.Add(wForm)
+    End Sub
+
+    ''' <summary>
+    ''' Images in the order of the toolbar buttons: new, open, save, print, preview, project
+    ''' explorer, position, project, data list, parts list.
+    ''' </summary>
+    Private Function BuildImageListFromResources_MainToolBar() As ImageList
+        Dim tempImageList As ImageList = New ImageList
+
+        With tempImageList.Images
+            .Add(My.Resources.neu)
+            .Add(My.Resources.oeffnen)
+            .Add(My.Resources.speichern)
+            .Add(My.Resources.drucken)
+            .Add(My.Resources.seitenansicht)
+            .Add(My.Resources.positionen)
+            .Add(My.Resources.editieren)
+            .Add(My.Resources.projektdaten)
+            .Add(My.Resources.tabelle)
+            .Add(My.Resources.summe)
+        End With
+
+        Return tempImageList
+
+    End Function
+
+#End Region
+
+#Region "Events of the child windows"
+
+    Private Sub wProjectExplorer_ShowInput() Handles wProjectExplorer.ShowInput
+        If wProject.Visible Then wProject.Save_Values()
+        wProject.Hide()
+        ' The tab follows the type of the selected position; its handler shows the matching form.
+        If _Data.CurrElement IsNot Nothing Then tabMain.SelectedIndex = _Data.CurrElement.PositionType
+        wInput.Visible = (tabMain.SelectedIndex = enPositionType.Bemessung)
+        wInput_Manuell.Visible = Not wInput.Visible
+    End Sub
+
+    Private Sub wProjectExplorer_ShowProject() Handles wProjectExplorer.ShowProject
+        wInput.Hide()
+        wInput_Manuell.Hide()
+        wProject.Restore_Values()
+        wProject.Show()
+    End Sub
+
+    Private Sub wProjectExplorer_UpdateResults() Handles wProjectExplorer.UpdateResults, wInput_Manuell.UpdateResults
+        If wInput.Visible Then wInput.btnCalculation.PerformClick()
+        If wInput_Manuell.Visible Then wInput_Manuell.Btn_Cal.PerformClick()
+    End Sub
+
+    Private Sub wInput_InvalidateResults() Handles wInput.InvalidateResults, wInput_Manuell.InvalidateResults, wProjectExplorer.InvalidateResults
+        wResult.arlResultStrings.Clear()
+        wResult.listboxResults.Items.Clear()
+        wResult.listboxResults.Items.Add(My.Resources.frmResult_InvalidResults)
+    End Sub
+
+    Private Sub wInput_InvalidatePreview(ByVal PreviewType As enPreviewType) Handles wInput.InvalidatePreview
+        wVorschau.StabTyp = wInput.cboStabTyp.SelectedIndex
+        wVorschau.PreviewType = PreviewType
+    End Sub
+
+    Private Sub wInput_Manuell_InvalidatePreview(ByVal PreviewType As enPreviewType) Handles wInput_Manuell.InvalidatePreview
+        If wInput_Manuell.Visible Then wVorschau.PreviewType = PreviewType
+    End Sub
+
+    Private Sub wInput_UpdateResultsTitle() Handles wInput.UpdateResultsTitle, wInput_Manuell.UpdateResultsTitle
+        If wInput.radZugstab.Checked Then
+            wResult.lblResultsViewMode.Text = My.Resources.frmMain_BemessungZugstab
+        Else
+            wResult.lblResultsViewMode.Text = My.Resources.frmMain_BemessungDruckstab
+        End If
+    End Sub
+
+    Private Sub wInput_statusbarmessage(ByVal text As String) Handles wInput.statusbarmessage, wResult.UpdateStatusBarMessage
+        ToolStripStatusLabel_Status.Text = text
+    End Sub
+
+    Private Sub wInput_PositionStringChanged() Handles wInput.PositionStringChanged, wInput_Manuell.PositionStringChanged
+        wProjectExplorer.Update_Position()
+    End Sub
+
+    ''' <summary>
+    ''' The current input becomes a new position of the project; the one being edited stays as it is.
+    ''' </summary>
+    Private Sub wInput_AdoptPosition() Handles wInput.AdoptPosition, wInput_Manuell.AdoptPosition, wProjectExplorer.AdoptPosition
+        Dim newPosition As New cDataElement
+        SaveInputValuesToDataElement(newPosition)
+        newPosition.PositionType = tabMain.SelectedIndex
+        wProjectExplorer.New_Element(newPosition)
+    End Sub
+
+    Private Sub wProjectExplorer_CopyPositionToClipboard() Handles wProjectExplorer.CopyPositionToClipboard
+        SaveInputValuesToDataElement(_Data.LocalDataElement)
+    End Sub
+
+    Private Sub wProjectExplorer_UpdateValuesInNewElement() Handles wProjectExplorer.UpdateValuesInNewElement
+        SaveInputValuesToDataElement(_Data.CurrElement)
+        SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
+    End Sub
+
+    Private Sub wProjectExplorer_RefreshPositionsName() Handles wProjectExplorer.RefreshPositionsName
+        wInput.txtPositionName.Text = _Data.CurrElement.Position
+        wInput_Manuell.txtPositionName.Text = _Data.CurrElement.Position
+        _Data.LocalDataElement.Position = _Data.CurrElement.Position
+        _Data.LocalDataElementAtBeginEdit.Position = _Data.CurrElement.Position
+    End Sub
+
+    Private Sub wProjectExplorer_ResetPosition() Handles wProjectExplorer.ResetPosition
+        RestoreInputValues()
+        wProjectExplorer_UpdateResults()
+    End Sub
+
+    ''' <summary>
+    ''' Yes keeps the changed input in the position (the input forms write it), No brings back the
+    ''' stored values and takes them as the current input again.
+    ''' </summary>
+    Private Sub _Data_SaveValuesResult(ByVal userAnswer As Boolean) Handles _Data.SaveValuesResult
+        If userAnswer Then
+            wProjectExplorer.Update_Position()
+        Else
+            RestoreInputValues()
+            SaveInputValuesToDataElement(_Data.LocalDataElement)
+        End If
+    End Sub
+
+    Private Sub wListing_SelectPosition(ByVal positionIndex As Integer) Handles wListing.SelectPosition
+        wProjectExplorer.SelectPosition(positionIndex)
+    End Sub
+
+    Private Sub wListing_UpdatePositionsTree() Handles wListing.UpdatePositionsTree
+        wProjectExplorer.UpdatePositionsTree()
+    End Sub
+
+#End Region
+
+#Region "Menu and toolbar"
+
+    Private Sub MainToolBar_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles MainToolBar.ButtonClick
+        Select Case e.Button.Tag.ToString
+            Case "New" : mnuNew.PerformClick()
+            Case "Open" : mnuOpen.PerformClick()
+            Case "Save" : mnuSave.PerformClick()
+            Case "Print" : mnuPrint.PerformClick()
+            Case "Preview" : mnuPageView.PerformClick()
+            Case "ShowProjExplorer" : mnuProject_Explorer.PerformClick()
+            Case "PositionEdit" : mnuPositionEdit.PerformClick()
+            Case "ProjectEdit" : mnuProjectEdit.PerformClick()
+            Case "DataList" : mnuDataList.PerformClick()
+            Case "PartsList" : mnuPartsList.PerformClick()
+        End Select
+    End Sub
+
+    Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
+        If Not SaveChangesAsked() Then Return
+        _Data.clear()
+        _Data.FileName = ""
+        wProjectExplorer.Update_Tree()
+    End Sub
+
+    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
+        If Not SaveChangesAsked() Then Return
+        Using dlg As New OpenFileDialog
+            dlg.Filter = _Filter
+            dlg.DefaultExt = _DefaultExt
+            If dlg.ShowDialog(Me) = DialogResult.OK Then OpenFile(dlg.FileName)
+        End Using
+    End Sub
+
+    Private Sub RecentFileList_Click(ByVal fileName As String) Handles RecentFileList.Click
+        If Not SaveChangesAsked() Then Return
+        If IO.File.Exists(fileName) Then
+            OpenFile(fileName)
+        Else
+            MessageBox.Show(My.Resources.frmMain_FileNotFound, "DETAN", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            RecentFileList.Remove(fileName)
+        End If
+    End Sub
+
+    Private Sub OpenFile(ByVal fileName As String)
+        _Data.FileName = fileName
+        _Data.LoadXML()
+        wProjectExplorer.Update_Tree(0)
+        RecentFileList.Add(fileName)
+    End Sub
+
+    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
+        SaveFile(False)
+    End Sub
+
+    Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
+        SaveFile(True)
+    End Sub
+
+    ''' <summary>
+    ''' Asks for a file name for Save As and for a project never saved; False when the user cancels.
+    ''' </summary>
+    Private Function SaveFile(ByVal askFileName As Boolean) As Boolean
+        If askFileName Or String.IsNullOrEmpty(_Data.FileName) Then
+            Using dlg As New SaveFileDialog
+                dlg.Filter = _Filter
+                dlg.DefaultExt = _DefaultExt
+                dlg.FileName = _Data.FileName
+                If dlg.ShowDialog(Me) <> DialogResult.OK Then Return False
+                _Data.FileName = dlg.FileName
+            End Using
+        End If
+        _Data.Update()
+        _Data.Save()
+        RecentFileList.Add(_Data.FileName)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Takes over the current input, then asks to save a changed project; False when the user
+    ''' cancels.
+    ''' </summary>
+    Private Function SaveChangesAsked() As Boolean
+        _Data.Update()
+        If Not (_Data.Changed Or _Data.BasicDataChanged) Then Return True
+        Select Case MessageBox.Show(My.Resources.frmMain_InputValueChanged, "DETAN", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            Case DialogResult.Yes
+                Return SaveFile(False)
+            Case DialogResult.No
+                Return True
+        End Select
+        Return False
+    End Function
+
+    Private Sub mnuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClose.Click
+        Close()
+    End Sub
+
+    Private Sub mnuProject_Explorer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProject_Explorer.Click, lblProjExplCaption_Close.Click
+        PanelManagement.Visible = Not PanelManagement.Visible
+        Splitter_V.Visible = PanelManagement.Visible
+        mnuProject_Explorer.Checked = PanelManagement.Visible
+        TBB_ShowProjExplorer.Pushed = PanelManagement.Visible
+    End Sub
+
+    Private Sub mnuProjectEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProjectEdit.Click
+        wProjectExplorer.SetSelectedNode_Project()
+    End Sub
+
+    Private Sub mnuPositionEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPositionEdit.Click
+        wProjectExplorer.SelectPosition(_Data.CurrElementIndex)
+    End Sub
+
+    ''' <summary>
+    ''' Both pages show the same layout: the classic page designs (frmInput), the visual page
+    ''' configures (frmInput_Manuell). Switching the page makes the current position of that type.
+    ''' </summary>
+    Private Sub tabMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.SelectedIndexChanged
+        tabMain.SelectedTab.Controls.Add(panBackground)
+        _Data.LocalDataElement.PositionType = tabMain.SelectedIndex
+        _Data.LocalDataElementAtBeginEdit.PositionType = tabMain.SelectedIndex
+        If _Data.CurrElement IsNot Nothing AndAlso _Data.CurrElement.PositionType <> tabMain.SelectedIndex Then
+            _Data.CurrElement.PositionType = tabMain.SelectedIndex
+            _Data.Changed = True
+        End If
+        wProjectExplorer_ShowInput()
+        wProjectExplorer_UpdateResults()
+    End Sub
+
+#End Region
+
 End Class
