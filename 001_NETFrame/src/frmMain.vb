@@ -232,6 +232,8 @@ Partial Public Class frmMain
         wInput_Manuell.Display(_Data, _Calculation_DetanConfig)
         wInput_Manuell.Show()
         wInput.Display(_Data, _Calculation)
+        ' The design input's start values are the begin-edit state of the first position.
+        wInput.SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
         wProjectExplorer.Display(_Data)
     End Sub
 
