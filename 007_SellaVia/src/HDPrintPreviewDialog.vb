@@ -1,0 +1,60 @@
+Namespace HDPrintPreviewDialog
+
+    ''' <summary>
+    ''' The print preview with two more buttons: page setup through PageSetupDialog, after which the
+    ''' preview is drawn again, and printing through PrintDialog, where the printer and pages are
+    ''' chosen first.
+    ''' </summary>
+    Public Class HDPrintPreviewDialog
+        Inherits System.Windows.Forms.PrintPreviewDialog
+
+        Private _PageSetupDialog As PageSetupDialog
+        Private _PrintDialog As PrintDialog
+        Private WithEvents _ToolStrip As New ToolStrip
+        Private WithEvents btnPageSetup As New ToolStripButton
+        Private WithEvents btnPrint As New ToolStripButton
+
+        Public Sub New()
+            Dim german As Boolean = Globalization.CultureInfo.CurrentUICulture.TwoLetterISOLanguageName = "de"
+            btnPageSetup.Text = If(german, "Seite einrichten...", "Page setup...")
+            btnPrint.Text = If(german, "Drucken...", "Print...")
+            btnPageSetup.Visible = False
+            btnPrint.Visible = False
+            _ToolStrip.Items.AddRange(New ToolStripItem() {btnPageSetup, btnPrint})
+            _ToolStrip.Dock = DockStyle.Top
+            Controls.Add(_ToolStrip)
+        End Sub
+
+        Public Property PageSetupDialog As PageSetupDialog
+            Get
+                Return _PageSetupDialog
+            End Get
+            Set(ByVal value As PageSetupDialog)
+                _PageSetupDialog = value
+                btnPageSetup.Visible = value IsNot Nothing
+            End Set
+        End Property
+
+        Public Property PrintDialog As PrintDialog
+            Get
+                Return _PrintDialog
+            End Get
+            Set(ByVal value As PrintDialog)
+                _PrintDialog = value
+                btnPrint.Visible = value IsNot Nothing
+            End Set
+        End Property
+
+        Private Sub btnPageSetup_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPageSetup.Click
+            _PageSetupDialog.Document = Document
+            If _PageSetupDialog.ShowDialog(Me) = DialogResult.OK Then PrintPreviewControl.InvalidatePreview()
+        End Sub
+
+        Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
+            _PrintDialog.Document = Document
+            If _PrintDialog.ShowDialog(Me) = DialogResult.OK Then Document.Print()
+        End Sub
+
+    End Class
+
+End Namespace
