@@ -242,7 +242,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub DockWinInControl(ByVal wForm As Form, ByVal Cont As Control)
-        wForm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        wForm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         wForm.TopLevel = False
         wForm.Dock = DockStyle.Fill
         Cont.Controls.Add(wForm)
@@ -297,13 +297,25 @@ Partial Public Class frmMain
         If wInput_Manuell.Visible Then wInput_Manuell.Btn_Cal.PerformClick()
     End Sub
 
-    Private Sub wInput_InvalidateResults() Handles wInput.InvalidateResults, wInput_Manuell.InvalidateResults, wProjectExplorer.InvalidateResults
+    ''' <summary>
+    ''' Both input forms follow every position; only the shown one speaks for the results.
+    ''' </summary>
+    Private Sub wInput_InvalidateResults() Handles wInput.InvalidateResults
+        If wInput.Visible Then wProjectExplorer_InvalidateResults()
+    End Sub
+
+    Private Sub wInput_Manuell_InvalidateResults() Handles wInput_Manuell.InvalidateResults
+        If wInput_Manuell.Visible Then wProjectExplorer_InvalidateResults()
+    End Sub
+
+    Private Sub wProjectExplorer_InvalidateResults() Handles wProjectExplorer.InvalidateResults
         wResult.arlResultStrings.Clear()
         wResult.listboxResults.Items.Clear()
         wResult.listboxResults.Items.Add(My.Resources.frmResult_InvalidResults)
     End Sub
 
     Private Sub wInput_InvalidatePreview(ByVal PreviewType As enPreviewType) Handles wInput.InvalidatePreview
+        If Not wInput.Visible Then Return
         wVorschau.StabTyp = wInput.cboStabTyp.SelectedIndex
         wVorschau.PreviewType = PreviewType
     End Sub
