@@ -76,7 +76,7 @@ Public Class cXMLWorks
       Try
         ' When the attribute is missing the lookup throws, and the catch falls back to the
         ' default.
-        value = node.Attributes.Item(attributeName).Value
+        value = node.Attributes(attributeName).Value
       Catch e As Exception
         value = defaultValue
       End Try
