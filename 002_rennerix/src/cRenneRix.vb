@@ -20,6 +20,21 @@ Public Class cRenneRix
         Duplex_elektropoliert
         Duplex_satinpoliert
         Duplex_handpoliert
+        ' The names the program's GetStabMat gives the same materials.
+        WB = S460_walzblank
+        VZ = S460_feuerverzinkt
+        V4A_RA = A4_druckpoliert
+        V4A_ELOX = A4_handpoliert
+        DUPLEX91 = Duplex_elektropoliert
+        DUPLEX75 = Duplex_satinpoliert
+        DUPLEX78 = Duplex_handpoliert
+        stStahl12LF2 = S460_walzblank
+        stStahlFeuerverzinkt = S460_feuerverzinkt
+        stStahl1_4401_gebeizt = A4_druckpoliert
+        stStahl1_4404_handpoliert = A4_handpoliert
+        stStahl1_4462_gebeizt = Duplex_elektropoliert
+        stStahl1_4462_satin_poliert = Duplex_satinpoliert
+        stStahl1_4462_handpoliert = Duplex_handpoliert
     End Enum
 
     ''' <summary>
@@ -33,6 +48,17 @@ Public Class cRenneRix
         SysStab_Muff_Muff
         SysStab_Muff_KrzMuff
         EinzStab_oGabMuff
+        ' The names the program's calculations give the same rod pieces.
+        [Default] = SysStab_Gab_Gab
+        Muffenende = SysStab_Gab_Muff
+        Teillaenge = SysStab_Gab_Muff
+        stEinzelStab = SysStab_Gab_Muff
+        Muffenende_mit_Bolzen = SysStab_Gab_KrzMuff
+        stKreuzmuffenStab = SysStab_Gab_KrzMuff
+        Kreuzverband_Mitte_mit_Abzug = SysStab_Muff_Muff
+        NettoStablaenge = SysStab_Muff_Muff
+        Muffe = SysStab_Muff_KrzMuff
+        stMuffenKreuzmuffenStab = SysStab_Muff_KrzMuff
     End Enum
 
 
@@ -161,6 +187,7 @@ Public Class cRenneRix
     Private _ta_81 As New rennerix.detan410DataSetTableAdapters.GewindeLang_SysLTableAdapter
 
     Private _ta_136 As New rennerix.detan410DataSetTableAdapters.Gewinde_SysL_DuplexTableAdapter
+    Private _ta_137 As New rennerix.detan410DataSetTableAdapters.KrzMuffStab_SysL_DuplexTableAdapter
 
 
     Private _ta_84 As New rennerix.detan410DataSetTableAdapters.S_SpatenSet_LinksgewindeTableAdapter
@@ -301,6 +328,7 @@ Public Class cRenneRix
         _ta_80.Fill(_DataSource.Gewinde_SysL)
         _ta_81.Fill(_DataSource.GewindeLang_SysL)
         _ta_136.Fill(_DataSource.Gewinde_SysL_Duplex)
+        _ta_137.Fill(_DataSource.KrzMuffStab_SysL_Duplex)
 
         _ta_84.Fill(_DataSource._S_SpatenSet_Linksgewinde)
         _ta_85.Fill(_DataSource._S_SpatenSet_Rechtsgewinde)
