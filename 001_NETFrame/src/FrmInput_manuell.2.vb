@@ -34,7 +34,7 @@ Partial Public Class frmInput_Manuell
     Friend htRunTimeBcpValues As New Hashtable
     Friend dsDetanSystem As New DataSet
     Friend myUtilities As New cUtilities
-    Private PositionType As enPositionType = enPositionType.Stab
+    Private PositionType As enPositionType = enPositionType.Konfiguration
     ''' <summary>
     ''' Offered bar diameters per material or material/part combination, as strings in ascending
     ''' order. Lists with the same content are still kept separate, so one can change without
@@ -79,7 +79,7 @@ Partial Public Class frmInput_Manuell
     Private arrTeilWinkelHasFocus(7) As Boolean
     ' 
     Private IsMaterialUpdateRequired As Boolean = False
-    Private previousConfigOption As CheckBox = radStab
+    Private previousConfigOption As RadioButton = radStab
 
     Private liCurrMatAusf As New List(Of enMaterialAusfuehrung)
     Private _DetanValidierung As New cRenneRix

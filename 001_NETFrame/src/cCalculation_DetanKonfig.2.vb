@@ -15,7 +15,7 @@ Partial Public Class cCalculation_DetanKonfig
     Private Function GetDetailString_MS(ByVal dataElement As cDataElement, Optional ByVal stabNummer As Integer = 0) As String
 
         ' Other configuration types get an empty string, not Nothing.
-        If dataElement.DetanConfig.ConfigType <> enConfigType.MS Then
+        If dataElement.DetanConfig.ConfigType <> enDetanConfigType.MuffenStab Then
             Return ""
         End If
 

@@ -9,7 +9,7 @@ Partial Public Class cCalculation_DetanKonfig
 #Region "MovexConfig"
     ''' <summary>
     ''' Builds the ordering feature list for one rod of a single-rod system. Returns Nothing unless
-    ''' the configuration is a middle part. stabNummer 0 selects the first rod's lengths; any other
+    ''' the configuration is a single-rod system. stabNummer 0 selects the first rod's lengths; any other
     ''' value selects the second rod's.
     ''' </summary>
     Private Function GetMovexConfig_MS_Stab(
@@ -17,7 +17,7 @@ Partial Public Class cCalculation_DetanKonfig
                         ByVal artikelBezeichnung As String,
                         Optional ByVal stabNummer As Integer = 0
                         ) As List(Of DictionaryEntry)
-        If dataElement.DetanConfig.ConfigType <> enDetanConfigType.Mittelteil Then Return Nothing
+        If dataElement.DetanConfig.ConfigType <> enDetanConfigType.MuffenStab Then Return Nothing
         Dim ret As New List(Of DictionaryEntry)
         Dim s As cEinzelstabsystem = dataElement.DetanConfig.Einzelstabsystem
 
@@ -256,14 +256,14 @@ Partial Public Class cCalculation_DetanKonfig
         Return ret
     End Function
     ''' <summary>
-    ''' Builds the disc entry for a middle part. Returns Nothing for other configuration types, and
+    ''' Builds the disc entry for a single-rod system. Returns Nothing for other configuration types, and
     ''' also when the rod has no circular disc.
     ''' </summary>
     Private Function GetMovexConfig_MS_Kreisscheibe(
                         ByVal dataElement As cDataElement,
                         ByVal artikelBezeichnung As String
                         ) As List(Of DictionaryEntry)
-        If dataElement.DetanConfig.ConfigType <> enDetanConfigType.Mittelteil Then Return Nothing
+        If dataElement.DetanConfig.ConfigType <> enDetanConfigType.MuffenStab Then Return Nothing
         Dim ret As New List(Of DictionaryEntry)
         Dim s As cEinzelstabsystem = dataElement.DetanConfig.Einzelstabsystem
 

@@ -5,28 +5,10 @@ Imports SellaVia
 Imports rennerix
 Imports rennerix.cRenneRix
 
-Partial Public Class cCalculation_TalvarenKonfig
+Partial Public Class cCalculation_DetanKonfig
     Inherits CalculationBasis
 
-    Public PositionData As cDataElement
     Public dsTalvarenSystem As DataSet
-
-    Public liFehlerMeldungen As List(Of cCalculationError)
-
-    Public arrKV_Winkel() As Single
-
-    Public KV_Diagonale As Single
-    Public KS_Lochkreis_fi_bei40 As Single
-    Public KS_Aussen_fi_bei40 As Single
-
-    Public arrMS_StabSysLaengen() As Single
-    Public arrMS_BolzMuffLaengen() As Single
-    Public arrMS_NettoStablaengen() As Single
-
-    Public liKV_StabTeilLaengen As List(Of Single)
-    Public liKV_NettoStabLaengen As List(Of Single)
-
-    Private _TalvarenValidierung As cRenneRix
 
 
 
@@ -38,8 +20,8 @@ Partial Public Class cCalculation_TalvarenKonfig
     ''' </summary>
     Private Sub CheckForErrors_MS(ByVal dataElement As cDataElement)
 
-        Dim datTalvarenConfig As cTalvarenConfig
-        datTalvarenConfig = dataElement.TalvarenConfig
+        Dim datTalvarenConfig As cDetanConfig
+        datTalvarenConfig = dataElement.DetanConfig
 
         'Zunächst die Stäbe "leeren"/löschen:
         liFehlerMeldungen.Clear()
@@ -108,12 +90,12 @@ Partial Public Class cCalculation_TalvarenKonfig
                 '''Einzelstabsystem ist mit Kreisscheiben-Konfig.!
                 'Stab (a) ist am kürzesten: 
                 Dim longSysLgInAminusKSVerschubBeiGabel As Single
-                longSysLgInAminusKSVerschubBeiGabel = arrMS_StabSysLaengen(0) - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                longSysLgInAminusKSVerschubBeiGabel = arrMS_StabSysLaengen(0) - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
 
                 If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                     ' Without a fork only half the deduction applies. With a system length of 1500
                     ' mm and a deduction of 40 mm, the net length is 1500 − 40 + 20 = 1480 mm.
-                    longSysLgInAminusKSVerschubBeiGabel += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                    longSysLgInAminusKSVerschubBeiGabel += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                 End If
 
                 longSysLaenge = longSysLgInAminusKSVerschubBeiGabel
@@ -133,10 +115,10 @@ Partial Public Class cCalculation_TalvarenKonfig
 
                 Dim longSysLgInBminusKSVerschubBeiGabel As Single
 
-                longSysLgInBminusKSVerschubBeiGabel = arrMS_StabSysLaengen(1) - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                longSysLgInBminusKSVerschubBeiGabel = arrMS_StabSysLaengen(1) - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
 
                 If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                    longSysLgInBminusKSVerschubBeiGabel += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                    longSysLgInBminusKSVerschubBeiGabel += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                 End If
 
                 longSysLaenge = longSysLgInBminusKSVerschubBeiGabel
@@ -177,10 +159,10 @@ Partial Public Class cCalculation_TalvarenKonfig
                         ' This is the deduction for two shortened rods. Without a fork, half of
                         ' the all-rods deduction is added back, so net = length − D(two rods) +
                         ' D(all rods) / 2.
-                        longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                        longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                             enStabStat = enStabStatus.alleStaebeGekuerzt
-                            longBolzLgInWerteArr(ii) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                            longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                         End If
                     End If
                 Next
@@ -208,7 +190,7 @@ Partial Public Class cCalculation_TalvarenKonfig
                 If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Beide Then
                     ' A plain rod without couplers is deducted only when both ends have forks.
                     ' Otherwise its system length is taken as its net length.
-                    longSysLgBeiGabel = arrMS_StabSysLaengen(0) - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                    longSysLgBeiGabel = arrMS_StabSysLaengen(0) - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                 Else
                     longSysLgBeiGabel = arrMS_StabSysLaengen(0)
                 End If
@@ -255,21 +237,21 @@ Partial Public Class cCalculation_TalvarenKonfig
                         ' Inner sections get the one-rod deduction only.
                         If ii = 0 Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ii) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ii = datTalvarenConfig.Einzelstabsystem.arrTeillaengen.GetLength(0) - 1 Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ii) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If
                 Next
@@ -307,23 +289,23 @@ Partial Public Class cCalculation_TalvarenKonfig
 
                         If ii = 0 Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ii) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ii = datTalvarenConfig.Einzelstabsystem.arrTeillaengen.GetLength(0) - 1 Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ii) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
                             ' Inner sections at the cross coupler use the four-rods deduction and
                             ' never get the fork add-back.
                             enStabStat = enStabStatus.vierStaebeGekuerzt
-                            longBolzLgInWerteArr(ii) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If
                 Next
@@ -357,24 +339,24 @@ Partial Public Class cCalculation_TalvarenKonfig
                     If longBolzLgIn > 0 Then
                         If ll = 0 Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ll) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ll) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ll) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ll = datTalvarenConfig.Einzelstabsystem.MuffenAnzahl Then
                             enStabStat = enStabStatus.einStabGekuerzt
-                            longBolzLgInWerteArr(ll) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
                                 enStabStat = enStabStatus.alleStaebeGekuerzt
-                                longBolzLgInWerteArr(ll) += _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
+                                longBolzLgInWerteArr(ll) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
                             ' Inner sections between couplers use the three-rods deduction. Only
                             ' the sections at index 0 and at index MuffenAnzahl are treated as
                             ' ends.
                             enStabStat = enStabStatus.dreiStaebeGekuerzt
-                            longBolzLgInWerteArr(ll) = longBolzLgIn - _TalvarenValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
+                            longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If
                 Next
@@ -431,7 +413,7 @@ Partial Public Class cCalculation_TalvarenKonfig
         ResetStabSysLaengen()
 
         'Diagonale ermitteln:
-        With PositionData.TalvarenConfig.Kreuzverband
+        With PositionData.DetanConfig.Kreuzverband
             ' The diagonal of the bay: with Hoehe 3000 and Breite 4000 it is 5000.
             KV_Diagonale = Math.Sqrt((Math.Pow(.Hoehe, 2) + Math.Pow(.Breite, 2)))
         End With
@@ -440,7 +422,7 @@ Partial Public Class cCalculation_TalvarenKonfig
         liKV_StabTeilLaengen.Clear()
         liKV_NettoStabLaengen.Clear()
 
-        With PositionData.TalvarenConfig.Kreuzverband
+        With PositionData.DetanConfig.Kreuzverband
             Select Case .KreuzVerbindung
                 Case enKreuzVerbindung.Keine
                     arrMS_StabSysLaengen(0) = KV_Diagonale
@@ -614,7 +596,7 @@ Partial Public Class cCalculation_TalvarenKonfig
         'Systemlängen ermitteln
         ResetStabSysLaengen()
 
-        With PositionData.TalvarenConfig.Einzelstabsystem
+        With PositionData.DetanConfig.Einzelstabsystem
             If .MitKreisscheibe Then
                 If .MuffenAnzahl = 0 Then
                     ' Two rods meet at the plate, each as long as its partial length rounded up.

@@ -81,7 +81,7 @@ Partial Public Class cPreview2D_Kreuzverband
                 sizOffset.X = c.Width / 2
                 sizOffset.Y = c.Height / 2
 
-                DrawDetanKreisscheibe_Full(g, c, sizOffset)
+                DrawTalvarenKreisscheibe_Full(g, c, sizOffset)
             End If
 
 

@@ -59,6 +59,35 @@ Partial Public Class cPreview2D_Kreuzverband
         g.Restore(gs)
     End Sub
     ''' <summary>
+    ''' Numbers the rods along both diagonals: with a plate or a cross coupler each diagonal holds
+    ''' two rods (1 and 2 on the diagonal from the top-left corner, 3 and 4 on the other), without
+    ''' them one rod each (1 and 2). Each number sits in the middle of one half of its diagonal,
+    ''' so the numbers of two single rods stay apart at the crossing. It starts from the
+    ''' origin the angle labels of DrawPreview leave: the bottom-left corner of the bounding box
+    ''' on screen, its centre in print.
+    ''' </summary>
+    Protected Sub DrawDetanStabNummerierung(ByVal g As Graphics, ByVal c As Object)
+        Dim gsNummerierung As GraphicsState = g.Save
+        If prevMode = enPrevGraphicsMode.screen Then g.TranslateTransform(sizBoundBox.Width / 2, -sizBoundBox.Height / 2)
+
+        Dim diagonale As Single = Math.Sqrt(sizKreuzverbandPreview.Width ^ 2 + sizKreuzverbandPreview.Height ^ 2) * s
+        Dim staebeJeDiagonale As Integer = 1
+        If ShowKreisscheibe Or ShowKreuzmuffe Then staebeJeDiagonale = 2
+
+        Dim stabNummer As Integer = 1
+        For Each winkel As Single In New Single() {KVWinkel, -KVWinkel}
+            ' Turned about the centre, x runs along the diagonal from -diagonale/2 to +diagonale/2.
+            Dim gsDiagonale As GraphicsState = g.Save
+            g.RotateTransform(winkel)
+            For i As Integer = 0 To staebeJeDiagonale - 1
+                DrawDetanStabNummer(g, c, New PointF(-diagonale / 2 + diagonale * (2 * i + 1) / 4, 0), stabNummer)
+                stabNummer += 1
+            Next
+            g.Restore(gsDiagonale)
+        Next
+        g.Restore(gsNummerierung)
+    End Sub
+    ''' <summary>
     ''' Draws one rod along the x axis from ptAnchor with its cut symbols; the layout depends on
     ''' ShowKreisscheibe, ShowKreuzmuffe and MuffenAnzahl.
     ''' </summary>

@@ -842,7 +842,7 @@ Partial Public Class cPreview2D_Kreuzverband
 
         DrawDetanStandardmuffe(g, c, ptAnchor)
         ptAnchor.Y -= sizMuffeOhneSegel.Height / 2 * s
-        DrawDetanSegel(g, c, ptAnchor)
+        DrawTalvarenSegel(g, c, ptAnchor)
     End Sub
 #End Region
 

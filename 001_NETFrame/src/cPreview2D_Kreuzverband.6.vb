@@ -114,15 +114,15 @@ Partial Public Class cPreview2D_Kreuzverband
 		KontMutterAnchor.X = ptAnchor.X + DistAchsen/2*s
 		KontMutterAnchor.Y = ptAnchor.Y
 
-		DrawTalvarenGabel(g, c, KontMutterAnchor, False)
+		DrawDetanGabel(g, c, KontMutterAnchor, False)
 		' The second anchor is shifted from the right axle by (sizGabel.Width -
 		' GabelAchseOffset)*s.
 		GabelAnchor.X = KontMutterAnchor.X - GabelAchseOffset*s + sizGabel.Width*s
 		GabelAnchor.Y = ptAnchor.Y
-		DrawTalvarenKontMutter(g, c, GabelAnchor, False)
+		DrawDetanKontMutter(g, c, GabelAnchor, False)
 		
-		DrawTalvarenGabel(g, c, KontMutterAnchor, True)
-		DrawTalvarenKontMutter(g, c, GabelAnchor, True)
+		DrawDetanGabel(g, c, KontMutterAnchor, True)
+		DrawDetanKontMutter(g, c, GabelAnchor, True)
 
 		p.Width = 0
 

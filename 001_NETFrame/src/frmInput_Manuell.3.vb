@@ -11,6 +11,12 @@ Partial Public Class frmInput_Manuell
     Inherits frmBasis
 
 #Region "Events"
+    Delegate Sub InvalidatePreviewEventHandler(ByVal PreviewType As enPreviewType)
+    Delegate Sub InvalidateResultsEventHandler()
+    Delegate Sub UpdateResultsEventHandler()
+    Delegate Sub AdoptPositionEventHandler()
+    Delegate Sub PositionStringChangedEventHandler()
+    Delegate Sub UpdateResultsTitleEventHandler()
     Public Event InvalidatePreview As InvalidatePreviewEventHandler
     Public Event InvalidateResults As InvalidateResultsEventHandler
     Public Event UpdateResults As UpdateResultsEventHandler

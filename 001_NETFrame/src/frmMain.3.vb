@@ -225,4 +225,91 @@ Partial Public Class frmMain
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The margins of the last page setup, in hundredths of an inch; the listings print with
+    ''' them. Until the first page setup they are one inch on each side.
+    ''' </summary>
+    Public Shared PrintPageMargins As New Drawing.Printing.Margins
+
+    ''' <summary>
+    ''' The full version of the program, e.g. "4.2.0.0", as the about box shows it.
+    ''' </summary>
+    Public Shared Function GetApplicationVersion() As String
+        Return My.Application.Info.Version.ToString
+    End Function
+
+    ''' <summary>
+    ''' Tells the user that the update needs the .NET Framework 3.0 and 3.5.
+    ''' </summary>
+    Public Shared Sub Msg_Framework_3_required()
+        Dim CRLF As String = Environment.NewLine
+        Dim Txt0 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_0
+        Dim Txt1 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_1
+        Dim Txt2 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_2
+        Dim Txt3 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_3
+        Dim Txt4 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_4
+        Dim Txt5 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_5
+        Dim Txt6 As String = My.Resources.Msg_Software_Registration.Msg_Framework_3_required_6
+        MessageBox.Show(String.Format("{1}{0}{2}{0}{3}{0}{4}{0}{5}{0}{6}{0}{7}", CRLF, Txt0, Txt1, Txt2, Txt3, Txt4, Txt5, Txt6),
+                        My.Resources.Msg_Software_Registration.Msg_Framework_3_required_Caption,
+                        MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    ''' <summary>
+    ''' True when at least one printer is installed; printing and the parts list need one.
+    ''' </summary>
+    Private Function IsPrinterInstalled() As Boolean
+        Return Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0
+    End Function
+
+    ''' <summary>
+    ''' Takes the page of the page setup dialog for the prints: its settings become those of the
+    ''' print document and its margins PrintPageMargins.
+    ''' </summary>
+    Private Sub SetPrintPage(ByVal dlg As PageSetupDialog)
+        PrintDocument1.DefaultPageSettings = dlg.PageSettings
+        PrintPageMargins = CType(dlg.PageSettings.Margins.Clone(), Drawing.Printing.Margins)
+    End Sub
+
+    ''' <summary>
+    ''' True when the current position is a configuration, which frmInput_Manuell edits; any
+    ''' other position is edited in frmInput.
+    ''' </summary>
+    Private Function IsKonfigurationCurrent() As Boolean
+        Return _Data.CurrElement IsNot Nothing AndAlso _Data.CurrElement.PositionType = enPositionType.Konfiguration
+    End Function
+
+    ''' <summary>
+    ''' Writes the values of the input form of the current position into localDataElement.
+    ''' </summary>
+    Private Sub SaveInputValuesToDataElement(ByRef localDataElement As cDataElement)
+        If IsKonfigurationCurrent() Then
+            wInput_Manuell.SaveInputValuesToDataElement(localDataElement)
+        Else
+            wInput.SaveInputValuesToDataElement(localDataElement)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Puts the values of the current position back into its input form, dropping unsaved input.
+    ''' </summary>
+    Private Sub RestoreInputValues()
+        If IsKonfigurationCurrent() Then
+            wInput_Manuell.RestoreInputValuesFromCurrElement()
+        Else
+            wInput.RestoreInputValuesFromCurrElement()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Another position became current: the tab of its type shows its input form (each input
+    ''' form restores the position's values on the same event) and the position is selected in
+    ''' the project explorer.
+    ''' </summary>
+    Private Sub _Data_IndexChanged()
+        If _Data.CurrElement Is Nothing Then Return
+        tabMain.SelectedIndex = _Data.CurrElement.PositionType
+        wProjectExplorer.SelectPosition(_Data.CurrElementIndex)
+    End Sub
+
 End Class

@@ -529,7 +529,7 @@ Partial Public Class frmProjectExplorer
             ' Nodes are added without selecting each one, so no AfterSelect fires until
             ' SelectPosition.
             For i As Integer = 0 To _Data.Count - 1
-                oNodePos.Nodes.Add(_Data.Item(i).Position)
+                oNodePos.Nodes.Add(_Data.Element(i).Position)
                 oNodePos.Nodes(i).Tag = "POSITION"
                 oNodePos.Nodes(i).ImageIndex = 3
                 oNodePos.Nodes(i).SelectedImageIndex = 4

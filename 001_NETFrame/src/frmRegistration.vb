@@ -103,7 +103,7 @@ Partial Public Class frmRegistration
 
         ' Unless the dialog closes with OK, the answer key read at load is put back and Check runs
         ' again, so a rejected entry does not remain the active key.
-        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then
+        If Me.DialogResult <> System.Windows.Forms.DialogResult.OK Then
             If _SoftReg.Answerkey <> AnswerKeyBuffer Then
                 _SoftReg.Answerkey = AnswerKeyBuffer
                 _SoftReg.Check()

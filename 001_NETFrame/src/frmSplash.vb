@@ -152,7 +152,7 @@ Partial Public Class frmSplash
     End Sub
     Private Sub DockWinInControl(ByVal wForm As Form, _
         ByVal Cont As Control)
-        wForm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        wForm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         wForm.TopLevel = False
         wForm.Dock = DockStyle.Fill
         Cont.Controls.Add(wForm)
@@ -166,7 +166,7 @@ Partial Public Class frmSplash
             ' can leave the splash.
             btnStart.Visible = False
 
-            Dim host As Forms.Integration.ElementHost = New Forms.Integration.ElementHost()
+            Dim host As System.Windows.Forms.Integration.ElementHost = New System.Windows.Forms.Integration.ElementHost()
             host.Dock = DockStyle.Fill
             panRegistration.Controls.Add(host)
 

@@ -90,7 +90,7 @@ Partial Public Class frmSplashRegistration
     ''' Application.Exit.
     ''' </summary>
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Application.Exit()
+        System.Windows.Forms.Application.Exit()
         Environment.Exit(0)
     End Sub
 
@@ -157,7 +157,7 @@ Partial Public Class frmSplashRegistration
 
         Try
 
-            Dim FiLocal As New System.IO.FileInfo(Application.ExecutablePath)
+            Dim FiLocal As New System.IO.FileInfo(System.Windows.Forms.Application.ExecutablePath)
 
             _FileName_ConfigurationFile = _
             System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData).Trim
