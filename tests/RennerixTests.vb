@@ -30,6 +30,12 @@ Public Class RennerixTests
     End Sub
 
     <Fact>
+    Public Sub PartWithoutOwnTable_ReadsTheSteelTable()
+        Assert.Equal("walzblank", _Katalog.GetDetanItem("E#Hakenschluessel", "MatAusfuehrung_p", 16))
+        Assert.Equal("S-HS-M16", _Katalog.GetDetanItem("D#Hakenschluessel HP", "Artikelnummer", 16))
+    End Sub
+
+    <Fact>
     Public Sub DuplexCrossSleeveRod_ReadsItsOwnTable()
         Assert.Equal(12000.0, _Katalog.GetMaxStabLaenge_KrzMuffStab("M20", rennerix.cRenneRix.enStabMaterial.DUPLEX75))
         Assert.Equal(24000.0, _Katalog.GetMaxStabLaenge_KrzMuffStab("M20", rennerix.cRenneRix.enStabMaterial.VZ))

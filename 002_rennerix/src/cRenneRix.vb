@@ -404,9 +404,11 @@ Public Class cRenneRix
         Next
         ' A table name not found in the dataset is mapped onto the S table. TrimStart removes
         ' every leading E and D character, not only one. So "E_Bolzen" and "D_Bolzen" both become
-        ' "S_Bolzen", and a name without such a prefix just gets "S" put in front.
+        ' "S_Bolzen", and a name without such a prefix just gets "S" put in front. A Duplex finish
+        ' suffix is dropped with the prefix, as the S tables have none: "D#Dichtung EP" reads
+        ' "S#Dichtung".
         If Not HasTable Then
-            tableName = "S" & tableName.TrimStart("E"c, "D"c)
+            tableName = "S" & tableName.TrimStart("E"c, "D"c).Split(" "c)(0)
             ' In the fallback, any column name starting with MatAusfuehrung is read as
             ' MatAusfuehrung_wb. All other column names pass through unchanged and must also exist
             ' in the S table.
@@ -443,7 +445,7 @@ Public Class cRenneRix
             End If
         Next
         If Not HasTable Then
-            tableName = "S" & tableName.TrimStart("E"c, "D"c)
+            tableName = "S" & tableName.TrimStart("E"c, "D"c).Split(" "c)(0)
             If columnName.StartsWith("MatAusfuehrung") Then
                 columnName = "MatAusfuehrung_wb"
             End If
