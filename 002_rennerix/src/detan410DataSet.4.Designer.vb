@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On
 
-''' The rest of the typed dataset, in the form the dataset generator gives it: InitClass builds the
-''' 108 catalogue tables, InitVars binds the fields to them again after a schema change, and each
-''' table has its property. Relations are not built: nothing reads them.
+' The rest of the typed dataset, in the form the dataset generator gives it: InitClass builds the
+' 108 catalogue tables, InitVars binds the fields to them again after a schema change, and each
+' table has its property. Relations are not built: nothing reads them.
 Partial Public Class detan410DataSet
     Inherits Global.System.Data.DataSet
     

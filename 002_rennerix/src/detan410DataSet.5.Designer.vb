@@ -3,10 +3,10 @@ Option Explicit On
 
 Partial Public Class detan410DataSet
     
-    ''''<summary>
-    ''''Common part of the catalogue tables. A table is known by its TableName, the name the lookups
-    ''''and the data file use. The tables without typed columns take theirs from the data file.
-    ''''</summary>
+    '''<summary>
+    '''Common part of the catalogue tables. A table is known by its TableName, the name the lookups
+    '''and the data file use. The tables without typed columns take theirs from the data file.
+    '''</summary>
     Public MustInherit Class cDetanDataTable
         Inherits Global.System.Data.DataTable
         
@@ -29,9 +29,9 @@ Partial Public Class detan410DataSet
             Me.MinimumCapacity = table.MinimumCapacity
         End Sub
         
-        ''''<summary>
-        ''''The rows read their columns by name, so there are no column fields to bind again.
-        ''''</summary>
+        '''<summary>
+        '''The rows read their columns by name, so there are no column fields to bind again.
+        '''</summary>
         Friend Sub InitVars()
         End Sub
     End Class

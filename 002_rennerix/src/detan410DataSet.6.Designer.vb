@@ -3,11 +3,11 @@ Option Explicit On
 
 Namespace detan410DataSetTableAdapters
     
-    ''''<summary>
-    ''''Common part of the table adapters. The catalogue is the data file that the connection
-    ''''setting names, with the extension .xml: the dataset's own XML form (DataSet.WriteXml).
-    ''''Fill reads the table of the same TableName from it. The file is read again when it changes.
-    ''''</summary>
+    '''<summary>
+    '''Common part of the table adapters. The catalogue is the data file that the connection
+    '''setting names, with the extension .xml: the dataset's own XML form (DataSet.WriteXml).
+    '''Fill reads the table of the same TableName from it. The file is read again when it changes.
+    '''</summary>
     Public MustInherit Class cDetanTableAdapter
         Inherits Global.System.ComponentModel.Component
         
