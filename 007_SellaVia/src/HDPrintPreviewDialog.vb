@@ -23,6 +23,8 @@ Namespace HDPrintPreviewDialog
             _ToolStrip.Items.AddRange(New ToolStripItem() {btnPageSetup, btnPrint})
             _ToolStrip.Dock = DockStyle.Top
             Controls.Add(_ToolStrip)
+            PrintPreviewControl.Dock = DockStyle.Fill
+            PrintPreviewControl.BringToFront()
         End Sub
 
         Public Property PageSetupDialog As PageSetupDialog

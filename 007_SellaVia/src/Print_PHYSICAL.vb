@@ -45,7 +45,8 @@ Public Class Print_PHYSICAL
     Public Sub SetMarginBounds(ByVal doc As PrintDocument)
         With doc.DefaultPageSettings
             .Margins = New Margins(_Margins.Left, _Margins.Right, _Margins.Top, _Margins.Bottom)
-            Dim paper As Rectangle = .Bounds
+            Dim paper As New Size(.PaperSize.Width, .PaperSize.Height)
+            If .Landscape Then paper = New Size(paper.Height, paper.Width)
             Dim left As Single = Math.Max(0, _Margins.Left - .HardMarginX)
             Dim top As Single = Math.Max(0, _Margins.Top - .HardMarginY)
             _MarginBounds = New RectangleF(ToMillimeter(left), ToMillimeter(top),
@@ -70,7 +71,7 @@ Public Class Print_PHYSICAL
         If device.Height <= device.Width Then Return
         If Math.Abs(g.Transform.Elements(0)) < 0.5 Then Return
         With _PrintDocument.DefaultPageSettings
-            Dim sheetLength As Single = Math.Max(.Bounds.Width, .Bounds.Height) - 2 * .HardMarginY
+            Dim sheetLength As Single = Math.Max(.PaperSize.Width, .PaperSize.Height) - 2 * .HardMarginY
             g.TranslateTransform(0, ToMillimeter(sheetLength))
         End With
         g.RotateTransform(270)

@@ -164,7 +164,7 @@ Namespace PulseButton
             End Using
 
             If Image IsNot Nothing Then
-                Dim scale As Single = Math.Min(1.0F, Math.Min(button.Width * 0.8F / Image.Width, button.Height * 0.8F / Image.Height))
+                Dim scale As Single = Math.Min(1.0F, Math.Min(button.Width * 0.7F / Image.Width, button.Height * 0.7F / Image.Height))
                 Dim w As Single = Image.Width * scale
                 Dim h As Single = Image.Height * scale
                 If Enabled Then
