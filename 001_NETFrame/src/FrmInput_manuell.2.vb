@@ -92,7 +92,7 @@ Partial Public Class frmInput_Manuell
     Public Sub New()
         ' Runs before InitializeComponent, so it must not touch any designer control; all of them
         ' are still Nothing at this point.
-        SetDetanSystemMasse()
+        cCalculation_DetanKonfig.SetDetanSystemMasse(dsDetanSystem)
         InitializeComponent()
         ' The slot arrays can only be filled here, after InitializeComponent has created the
         ' controls. Index 0..3 maps to part lengths A..D.

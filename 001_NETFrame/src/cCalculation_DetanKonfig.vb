@@ -183,9 +183,9 @@ Partial Public Class cCalculation_DetanKonfig
     ''' Builds the "DetanMasstab" table: one row per quantity, found by the Name column, and one
     ''' Double column per rod diameter, named by the diameter as text. A row is read with a string
     ''' key such as "30", not a numeric index. Adding the table a second time to the same DataSet
-    ''' throws DuplicateNameException, so this runs only from the constructor.
+    ''' throws DuplicateNameException, so this runs only from a constructor, once per DataSet.
     ''' </summary>
-    Private Sub SetDetanSystemMasse()
+    Friend Shared Sub SetDetanSystemMasse(ByVal dsDetanSystem As DataSet)
         Dim dtStringColumn As Type = Type.GetType("System.String")
         Dim dtIntColumn As Type = Type.GetType("System.Int32")
         Dim dtDoubleColumn As Type = Type.GetType("System.Double")
@@ -494,7 +494,7 @@ Partial Public Class cCalculation_DetanKonfig
     ''' </summary>
     Public Sub New()
         SetKonfiguratorTabelle()
-        SetDetanSystemMasse()
+        SetDetanSystemMasse(dsDetanSystem)
     End Sub
 
     Public IsMovexConfigValid As Boolean = False

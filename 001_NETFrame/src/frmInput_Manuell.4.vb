@@ -733,4 +733,174 @@ Partial Public Class frmInput_Manuell
         panZubehor.Size = New System.Drawing.Size(Line3D1.Right, panElementPreview.Bottom + vDiff / 2)
     End Sub
 
+#Region "Input Helpers"
+    ''' <summary>
+    ''' Selects the item with the text value, or the first item when the list has no such item.
+    ''' </summary>
+    Private Sub SetSelectedIndex(ByVal cbo As ComboBox, ByVal value As String)
+        Dim index As Integer = cbo.FindStringExact(value)
+        If index < 0 AndAlso cbo.Items.Count > 0 Then index = 0
+        cbo.SelectedIndex = index
+    End Sub
+
+    ''' <summary>
+    ''' The number in the field, 0 while it holds none (empty while being typed).
+    ''' </summary>
+    Private Function GetValue(ByVal num As SellaVia.Windows.NumEdit) As Single
+        Dim value As Single = 0
+        Single.TryParse(num.Value, value)
+        Return value
+    End Function
+
+    Private Function GetPreviewType() As enPreviewType
+        If radKreuzverband.Checked Then Return enPreviewType.Konfig_Kreuzverband
+        If radKreisscheibe.Checked Then Return enPreviewType.Konfig_Kreisscheibe
+        If radZubehor.Checked Then Return enPreviewType.Konfig_Zubehor
+        Return enPreviewType.Konfig_Einzelstabsystem
+    End Function
+
+    ''' <summary>
+    ''' An input changed: the order features and results are no longer valid, and the preview of
+    ''' the shown system is redrawn.
+    ''' </summary>
+    Private Sub InvalidateKonfiguration()
+        _Calculation.IsMovexConfigValid = False
+        RaiseEvent InvalidatePreview(GetPreviewType())
+        RaiseEvent InvalidateResults()
+        ValidResults = False
+    End Sub
+
+    ''' <summary>
+    ''' Every part in use gets the same share of the system length, e.g. 5000 mm in three parts
+    ''' gives 1666.67 mm each; parts not in use get 0.
+    ''' </summary>
+    Private Sub UpdateTeilLaengenVerteilung_Gleichmaessig_MS()
+        Dim sysLaenge As Single = GetValue(numMS_SystemLaenge)
+        For i As Integer = 0 To arrTeilLaengenValues.GetLength(0) - 1
+            If i < localTeillaengenAnzahl Then arrTeilLaengenValues(i) = sysLaenge / localTeillaengenAnzahl
+        Next
+        SetTeilLaengenControls_MS()
+    End Sub
+
+    ''' <summary>
+    ''' Shares what the locked values and the value at fixIndex (-1 for none) leave of summe evenly
+    ''' among the other values in use. Without such a value nothing changes.
+    ''' </summary>
+    Private Sub UpdateTeilVerteilung_Frei(ByVal values() As Single, ByVal securs() As Boolean, ByVal anzahl As Integer, ByVal summe As Single, ByVal fixIndex As Integer)
+        Dim rest As Single = summe
+        Dim freiAnzahl As Integer = 0
+        For i As Integer = 0 To anzahl - 1
+            If securs(i) OrElse i = fixIndex Then
+                rest -= values(i)
+            Else
+                freiAnzahl += 1
+            End If
+        Next
+        If freiAnzahl = 0 Then Exit Sub
+        For i As Integer = 0 To anzahl - 1
+            If Not (securs(i) OrElse i = fixIndex) Then values(i) = rest / freiAnzahl
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the part lengths; parts not in use are 0.
+    ''' </summary>
+    Private Sub SetTeilLaengenControls_MS()
+        For i As Integer = 0 To arrTeilLaengenValues.GetLength(0) - 1
+            If i >= localTeillaengenAnzahl Then arrTeilLaengenValues(i) = 0
+            arrTeilLaengenControls(i).Value = arrTeilLaengenValues(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The number of holes of the plate, which is the number of angles (at most 8).
+    ''' </summary>
+    Private Function GetLoecherAnzahl_KS() As Integer
+        Dim anzahl As Integer = 0
+        Integer.TryParse(numKS_LoecherAnzahl.Value, anzahl)
+        Return Math.Max(0, Math.Min(anzahl, arrTeilWinkelControls.GetLength(0)))
+    End Function
+
+    ''' <summary>
+    ''' One angle per hole: even angles are 360° shared out and cannot be typed; free ones can be
+    ''' typed and locked, the unlocked ones sharing what the locked ones leave of 360°.
+    ''' </summary>
+    Private Sub UpdateTeilWinkelVerteilung_KS()
+        Dim anzahl As Integer = GetLoecherAnzahl_KS()
+        Dim gleich As Boolean = (cboKS_WinkelVerteilung.SelectedIndex <> 1)
+        For i As Integer = 0 To arrTeilWinkelControls.GetLength(0) - 1
+            arrTeilWinkelControls(i).Enabled = (i < anzahl)
+            arrTeilWinkelChecks(i).Enabled = (i < anzahl) And Not gleich
+            arrTeilWinkelControls(i).ReadOnly = gleich Or arrTeilWinkelSecurs(i)
+            If gleich And i < anzahl Then arrTeilWinkelValues(i) = 360 / anzahl
+        Next
+        If Not gleich Then UpdateTeilVerteilung_Frei(arrTeilWinkelValues, arrTeilWinkelSecurs, anzahl, 360, -1)
+        SetTeilWinkelControls_KS()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the angles; angles without a hole are 0.
+    ''' </summary>
+    Private Sub SetTeilWinkelControls_KS()
+        Dim anzahl As Integer = GetLoecherAnzahl_KS()
+        For i As Integer = 0 To arrTeilWinkelValues.GetLength(0) - 1
+            If i >= anzahl Then arrTeilWinkelValues(i) = 0
+            arrTeilWinkelControls(i).Value = arrTeilWinkelValues(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A rod system with a circular plate shows the plate's bolt circle for the rod diameter (from
+    ''' the DetanMasstab table) as the tip of its cross connection.
+    ''' </summary>
+    Private Sub UpdateLochkreisInfo_KS()
+        Dim info As String = ""
+        If cboMS_Kreuzverbindung.SelectedIndex = 1 AndAlso cboStabDurchmesser.SelectedItem IsNot Nothing Then
+            Dim zeile As String = "KS_Lochkreis_fi_bei40"
+            If cboMaterial.SelectedIndex = enMaterial.Duplexstahl Then zeile &= "_Duplex"
+            Dim spalte As String = cboStabDurchmesser.SelectedItem.ToString
+            Dim tabelle As DataTable = dsDetanSystem.Tables("DetanMasstab")
+            If tabelle.Columns.Contains(spalte) Then
+                For Each row As DataRow In tabelle.Rows
+                    If CStr(row("Name")) = zeile Then info = My.Resources.frmResult_cdcKS_Lochkreis_fi_bei40 & " = " & CStr(row(spalte)) & " mm"
+                Next
+            End If
+        End If
+        ToolTip1.SetToolTip(cboMS_Kreuzverbindung, info)
+    End Sub
+
+    ''' <summary>
+    ''' Names the chosen accessory with its option below the accessory picture.
+    ''' </summary>
+    Private Sub UpdateZubehorInfo()
+        Dim info As String = cboZubehorGruppe.Text
+        If cboZubehorOption.SelectedIndex >= 0 Then info &= " - " & cboZubehorOption.Text
+        lblZubehorInfo.Text = info
+    End Sub
+
+    Private Sub AddHandler_numTeilWinkel()
+        For Each num As SellaVia.Windows.NumEdit In arrTeilWinkelControls
+            AddHandler num.TextChanged, AddressOf numKS_TeilWinkel_TextChanged
+        Next
+    End Sub
+
+    Private Sub RemoveHandler_numTeilWinkel()
+        For Each num As SellaVia.Windows.NumEdit In arrTeilWinkelControls
+            RemoveHandler num.TextChanged, AddressOf numKS_TeilWinkel_TextChanged
+        Next
+    End Sub
+
+    Private Sub AddHandler_chkTeilWinkel()
+        For Each chk As CheckBox In arrTeilWinkelChecks
+            AddHandler chk.Click, AddressOf chkKS_TeilWinkel_Click
+        Next
+    End Sub
+
+    Private Sub RemoveHandler_chkTeilWinkel()
+        For Each chk As CheckBox In arrTeilWinkelChecks
+            RemoveHandler chk.Click, AddressOf chkKS_TeilWinkel_Click
+        Next
+    End Sub
+#End Region
+
 End Class

@@ -307,6 +307,359 @@ Partial Public Class frmInput_Manuell
 
 #End Region
 
+#Region " Input Handlers"
+
+    ''' <summary>
+    ''' Calculates the configuration from the inputs. A rod system with a cross coupler first has
+    ''' its total length brought into the catalogue's limits, a cross bracing needs an angle its
+    ''' connection allows.
+    ''' </summary>
+    Private Sub Btn_Cal_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        SaveInputValuesToDataElement(_Calculation.PositionData)
+        If radStab.Checked AndAlso cboMS_Kreuzverbindung.SelectedIndex = 2 Then
+            ' A length out of range is corrected to the limit, which then has to be saved again.
+            If Not ValidateGesamtStabSyslaenge_KreuzmuffenStab() Then SaveInputValuesToDataElement(_Calculation.PositionData)
+        ElseIf radKreuzverband.Checked Then
+            If cboKV_KreuzVerbindung.SelectedIndex = 1 AndAlso Not IsKreisscheibeWinkelValid() Then Exit Sub
+            If cboKV_KreuzVerbindung.SelectedIndex = 2 AndAlso Not IsKreuzmuffeWinkelValid() Then Exit Sub
+        End If
+        _Calculation.Calculation()
+        ValidResults = True
+        RaiseEvent InvalidatePreview(GetPreviewType())
+    End Sub
+
+    ''' <summary>
+    ''' The user chose another system type: its panel is shown, and the finishes and diameters on
+    ''' offer follow the new type.
+    ''' </summary>
+    Private Sub radKonfigOption_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If sender Is previousConfigOption Then Exit Sub
+        previousConfigOption = CType(sender, RadioButton)
+        radKonfigOption_CheckedChanged(sender, e)
+
+        With _Data.LocalDataElement.DetanConfig
+            If radStab.Checked Then
+                .ConfigType = enDetanConfigType.MuffenStab
+            ElseIf radKreuzverband.Checked Then
+                .ConfigType = enDetanConfigType.Kreuzverband
+            ElseIf radKreisscheibe.Checked Then
+                .ConfigType = enDetanConfigType.Kreisscheibe
+            Else
+                .ConfigType = enDetanConfigType.Gabelstueck
+            End If
+        End With
+        RemoveEventHandlers()
+        cboMaterial_SelectedIndexChanged(cboMaterial, e)
+        AddEventHandlers()
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the panel of the checked system type and hides the others.
+    ''' </summary>
+    Private Sub radKonfigOption_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim rad As RadioButton = CType(sender, RadioButton)
+        If Not rad.Checked Then Exit Sub
+        panMuffenStab.Visible = (rad Is radStab)
+        panKreuzverband.Visible = (rad Is radKreuzverband)
+        panKreisscheibe.Visible = (rad Is radKreisscheibe)
+        panZubehor.Visible = (rad Is radZubehor)
+        RaiseEvent InvalidatePreview(GetPreviewType())
+    End Sub
+
+    ''' <summary>
+    ''' Refills the finishes of the chosen material, keeping the finish chosen before where the new
+    ''' list has it, and the diameters, keeping the diameter where offered.
+    ''' </summary>
+    Private Sub cboMaterial_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If cboMaterial.SelectedIndex < 0 Then Exit Sub
+        Dim currentAusfuehrung As Object = Nothing
+        If cboMaterialAusfuehrung.SelectedIndex >= 0 AndAlso cboMaterialAusfuehrung.SelectedIndex < liCurrMatAusf.Count Then
+            currentAusfuehrung = liCurrMatAusf(cboMaterialAusfuehrung.SelectedIndex)
+        End If
+        SetMaterialAusfuehrung(_Data.LocalDataElement, cboMaterial.SelectedIndex, 0)
+        Dim ausfuehrungIndex As Integer = -1
+        If currentAusfuehrung IsNot Nothing Then ausfuehrungIndex = liCurrMatAusf.IndexOf(CType(currentAusfuehrung, enMaterialAusfuehrung))
+        If ausfuehrungIndex < 0 AndAlso liCurrMatAusf.Count > 0 Then ausfuehrungIndex = 0
+        cboMaterialAusfuehrung.SelectedIndex = ausfuehrungIndex
+
+        Dim currentTube As String = ""
+        If cboStabDurchmesser.SelectedItem IsNot Nothing Then currentTube = cboStabDurchmesser.SelectedItem.ToString
+        SetStabDurchmesser(cboMaterial.SelectedIndex, cboMaterialAusfuehrung.SelectedIndex)
+        SetSelectedIndex(cboStabDurchmesser, currentTube)
+
+        htRunTimeBcpValues(cboMaterial.Name) = cboMaterial.SelectedIndex
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub cboMaterialAusfuehrung_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        htRunTimeBcpValues(cboMaterialAusfuehrung.Name) = cboMaterialAusfuehrung.SelectedIndex
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' The bolt circle of the plate depends on the diameter.
+    ''' </summary>
+    Private Sub cboStabDurchmesser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        htRunTimeBcpValues(cboStabDurchmesser.Name) = cboStabDurchmesser.SelectedIndex
+        UpdateLochkreisInfo_KS()
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' With even part lengths each part follows the system length; with free ones the unlocked
+    ''' parts share what the locked ones leave of it.
+    ''' </summary>
+    Private Sub numMS_SystemLaenge_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If cboMS_Teillaengen.SelectedIndex = 0 Then
+            UpdateTeilLaengenVerteilung_Gleichmaessig_MS()
+        Else
+            UpdateTeilVerteilung_Frei(arrTeilLaengenValues, arrTeilLaengenSecurs, localTeillaengenAnzahl, GetValue(numMS_SystemLaenge), -1)
+            SetTeilLaengenControls_MS()
+        End If
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub cboMS_Gabel_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' A circular plate or a cross coupler offers no or two couplers and its own diameters; the
+    ''' couplers and part lengths follow from the new choice.
+    ''' </summary>
+    Private Sub cboMS_Kreuzverbindung_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveEventHandlers()
+        SetMS_Muffen(cboMS_Kreuzverbindung.SelectedIndex)
+        If cboMS_Muffen.Items.Count > 0 Then cboMS_Muffen.SelectedIndex = 0
+        cboMS_Muffen_SelectedIndexChanged(cboMS_Muffen, e)
+
+        Dim currentTube As String = ""
+        If cboStabDurchmesser.SelectedItem IsNot Nothing Then currentTube = cboStabDurchmesser.SelectedItem.ToString
+        cboStabDurchmesser.Items.Clear()
+        ' Index 0 of the material list is steel, 1 duplex steel.
+        If cboMS_Kreuzverbindung.SelectedIndex = 2 AndAlso cboMaterial.SelectedIndex = 0 Then
+            cboStabDurchmesser.Items.AddRange(arrStabDurchm_Stahl_Kreuzmuffe)
+        ElseIf cboMaterial.SelectedIndex = 0 Then
+            cboStabDurchmesser.Items.AddRange(arrStabDurchm_Stahl)
+        Else
+            cboStabDurchmesser.Items.AddRange(arrStabDurchm_Duplexstahl)
+        End If
+        SetSelectedIndex(cboStabDurchmesser, currentTube)
+
+        htRunTimeBcpValues(cboMS_Kreuzverbindung.Name) = cboMS_Kreuzverbindung.SelectedIndex
+        UpdateLochkreisInfo_KS()
+        InvalidateKonfiguration()
+        AddEventHandlers()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the number of part lengths: without a cross connection one more than the couplers (none
+    ''' without couplers), with a plate or cross coupler two, or four with its two couplers. Only
+    ''' the coupler type boxes of existing couplers are enabled.
+    ''' </summary>
+    Private Sub cboMS_Muffen_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim muffenAnzahl As Integer
+        If cboMS_Kreuzverbindung.SelectedIndex <= 0 Then
+            muffenAnzahl = Math.Max(cboMS_Muffen.SelectedIndex, 0)
+            localTeillaengenAnzahl = If(muffenAnzahl > 0, muffenAnzahl + 1, 0)
+        Else
+            muffenAnzahl = 2 * Math.Max(cboMS_Muffen.SelectedIndex, 0)
+            localTeillaengenAnzahl = If(muffenAnzahl > 0, 4, 2)
+        End If
+        cboMS_Muffe1.Enabled = (muffenAnzahl >= 1)
+        cboMS_Muffe2.Enabled = (muffenAnzahl >= 2)
+        cboMS_Muffe3.Enabled = (muffenAnzahl >= 3)
+
+        htRunTimeBcpValues(cboMS_Muffen.Name) = cboMS_Muffen.SelectedIndex
+        chkMS_TeilLaengen_Click(sender, e)
+        If cboMS_Teillaengen.SelectedIndex = 0 Then
+            UpdateTeilLaengenVerteilung_Gleichmaessig_MS()
+        Else
+            UpdateTeilVerteilung_Frei(arrTeilLaengenValues, arrTeilLaengenSecurs, localTeillaengenAnzahl, GetValue(numMS_SystemLaenge), -1)
+            SetTeilLaengenControls_MS()
+        End If
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' The coupler types are kept per coupler slot (cboMS_Muffe1 to 3).
+    ''' </summary>
+    Private Sub cboMS_Muffentyp_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim slot As Integer = Array.IndexOf(New ComboBox() {cboMS_Muffe1, cboMS_Muffe2, cboMS_Muffe3}, sender)
+        Dim cbo As ComboBox = CType(sender, ComboBox)
+        If slot >= 0 AndAlso cbo.SelectedIndex >= 0 Then arrSelMuffentyp(slot) = arrMuffentypen(slot)(cbo.SelectedIndex)
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub chkMS_MuffenSegel_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        htRunTimeBcpValues(CType(sender, CheckBox).Name) = CType(sender, CheckBox).Checked
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' Even part lengths are all set from the system length; free ones can be typed and locked.
+    ''' </summary>
+    Private Sub cboMS_Teillaengen_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        htRunTimeBcpValues(cboMS_Teillaengen.Name) = cboMS_Teillaengen.SelectedIndex
+        chkMS_TeilLaengen_Click(sender, e)
+        If cboMS_Teillaengen.SelectedIndex = 0 Then UpdateTeilLaengenVerteilung_Gleichmaessig_MS()
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub numMS_TeilLaengen_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilLaengenControls, sender)
+        If i < 0 Then Exit Sub
+        arrTeilLaengenValues(i) = GetValue(arrTeilLaengenControls(i))
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub numMS_TeilLaengen_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilLaengenControls, sender)
+        If i >= 0 Then arrTeilLaengenHasFocus(i) = True
+    End Sub
+
+    ''' <summary>
+    ''' After a free part length was typed, the other unlocked parts share the rest of the system
+    ''' length.
+    ''' </summary>
+    Private Sub numMS_TeilLaengen_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilLaengenControls, sender)
+        If i < 0 Then Exit Sub
+        arrTeilLaengenHasFocus(i) = False
+        If cboMS_Teillaengen.SelectedIndex = 1 Then
+            UpdateTeilVerteilung_Frei(arrTeilLaengenValues, arrTeilLaengenSecurs, localTeillaengenAnzahl, GetValue(numMS_SystemLaenge), i)
+            SetTeilLaengenControls_MS()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Brings the part length fields in line with the number of parts, the distribution and the
+    ''' locks: only parts in use are enabled, locks only with a free distribution, and a part
+    ''' cannot be typed while even or locked.
+    ''' </summary>
+    Private Sub chkMS_TeilLaengen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim frei As Boolean = (cboMS_Teillaengen.SelectedIndex = 1)
+        cboMS_Teillaengen.Enabled = (localTeillaengenAnzahl > 0)
+        For i As Integer = 0 To arrTeilLaengenControls.GetLength(0) - 1
+            arrTeilLaengenSecurs(i) = arrTeilLaengenChecks(i).Checked
+            arrTeilLaengenControls(i).Enabled = (i < localTeillaengenAnzahl)
+            arrTeilLaengenChecks(i).Enabled = (i < localTeillaengenAnzahl) And frei
+            arrTeilLaengenControls(i).ReadOnly = Not frei Or arrTeilLaengenSecurs(i)
+        Next
+    End Sub
+
+    Private Sub numKV_HoeheBreite_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' A plate or a cross coupler allows only certain angles between the diagonals: a height or
+    ''' width giving another angle is refused and the last valid value put back.
+    ''' </summary>
+    Private Sub numKV_HoeheBreite_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim num As NumEdit = CType(sender, NumEdit)
+        Dim isValid As Boolean = True
+        If cboKV_KreuzVerbindung.SelectedIndex = 1 Then isValid = IsKreisscheibeWinkelValid()
+        If cboKV_KreuzVerbindung.SelectedIndex = 2 Then isValid = IsKreuzmuffeWinkelValid()
+        If isValid Then
+            htRunTimeBcpValues(num.Name) = num.Value
+        Else
+            num.Value = htRunTimeBcpValues(num.Name)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter takes the value as leaving the field would.
+    ''' </summary>
+    Private Sub numKV_HoeheBreite_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then Me.Validate()
+    End Sub
+
+    Private Sub numKS_LoecherAnzahl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateTeilWinkelVerteilung_KS()
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub cboKS_WinkelVerteilung_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        htRunTimeBcpValues(cboKS_WinkelVerteilung.Name) = cboKS_WinkelVerteilung.SelectedIndex
+        UpdateTeilWinkelVerteilung_KS()
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' The preview marks the angle being typed.
+    ''' </summary>
+    Private Sub numKS_TeilWinkel_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilWinkelControls, sender)
+        If i < 0 Then Exit Sub
+        arrTeilWinkelHasFocus(i) = True
+        RaiseEvent InvalidatePreview(enPreviewType.Konfig_Kreisscheibe)
+    End Sub
+
+    ''' <summary>
+    ''' After a free angle was typed, the other unlocked angles share the rest of the 360°.
+    ''' </summary>
+    Private Sub numKS_TeilWinkel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilWinkelControls, sender)
+        If i < 0 Then Exit Sub
+        arrTeilWinkelHasFocus(i) = False
+        If cboKS_WinkelVerteilung.SelectedIndex = 1 Then
+            UpdateTeilVerteilung_Frei(arrTeilWinkelValues, arrTeilWinkelSecurs, GetLoecherAnzahl_KS(), 360, i)
+            SetTeilWinkelControls_KS()
+        End If
+        RaiseEvent InvalidatePreview(enPreviewType.Konfig_Kreisscheibe)
+    End Sub
+
+    Private Sub numKS_TeilWinkel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilWinkelControls, sender)
+        If i < 0 Then Exit Sub
+        arrTeilWinkelValues(i) = GetValue(arrTeilWinkelControls(i))
+        InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' A locked angle keeps its value when the others are shared out, and cannot be typed.
+    ''' </summary>
+    Private Sub chkKS_TeilWinkel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim i As Integer = Array.IndexOf(arrTeilWinkelChecks, sender)
+        If i < 0 Then Exit Sub
+        arrTeilWinkelSecurs(i) = arrTeilWinkelChecks(i).Checked
+        arrTeilWinkelControls(i).ReadOnly = arrTeilWinkelSecurs(i)
+    End Sub
+
+    ''' <summary>
+    ''' Offers the options of the chosen accessory group, the first one chosen.
+    ''' </summary>
+    Private Sub cboZubehorGruppe_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        With cboZubehorOption.Items
+            .Clear()
+            Select Case CType(cboZubehorGruppe.SelectedIndex, enZubehorGruppe)
+                Case enZubehorGruppe.AnschlussSet, enZubehorGruppe.Gabelstueck
+                    .AddRange(New String() {My.Resources.frmInput_Manuell_Linksgewinde, My.Resources.frmInput_Manuell_Rechtsgewinde})
+                Case enZubehorGruppe.Kontermutter
+                    .AddRange(New String() {My.Resources.frmInput_Manuell_Linksgewinde, My.Resources.frmInput_Manuell_Rechtsgewinde,
+                                            My.Resources.frmInput_Manuell_Linksgewinde_Lang, My.Resources.frmInput_Manuell_Rechtsgewinde_Lang})
+                Case enZubehorGruppe.MuffenSet, enZubehorGruppe.Muffe
+                    .AddRange(New String() {My.Resources.frmInput_Manuell_OhneSegel, My.Resources.frmInput_Manuell_MitSegel,
+                                            My.Resources.frmInput_Manuell_Vorspannmuffe})
+                Case enZubehorGruppe.Dichtung
+                    .AddRange(New String() {My.Resources.frmInput_Manuell_Flachdichtung, My.Resources.frmInput_Manuell_Runddichtung})
+            End Select
+            cboZubehorOption.Enabled = (.Count > 0)
+            If .Count > 0 Then cboZubehorOption.SelectedIndex = 0
+        End With
+        UpdateZubehorInfo()
+        InvalidateKonfiguration()
+    End Sub
+
+    Private Sub cboZubehorOption_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateZubehorInfo()
+        InvalidateKonfiguration()
+    End Sub
+
+#End Region
+
 #Region " Properties"
 
     ''' <summary>
