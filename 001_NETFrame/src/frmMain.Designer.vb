@@ -41,6 +41,7 @@ Partial Class frmMain
         Me.Splitter_V = New System.Windows.Forms.Splitter()
         Me.PanelManagement = New System.Windows.Forms.Panel()
         Me.panProjectExplorer = New System.Windows.Forms.Panel()
+        Me.panProjectExplorerCaption = New System.Windows.Forms.Panel()
         Me.MainToolBar = New System.Windows.Forms.ToolBar()
         Me.TBB_New = New System.Windows.Forms.ToolBarButton()
         Me.TBB_Open = New System.Windows.Forms.ToolBarButton()
@@ -270,11 +271,18 @@ Partial Class frmMain
         '
         'PanelManagement
         '
-        Me.PanelManagement.Controls.Add(Me.lblProjExplCaption_Close)
         Me.PanelManagement.Controls.Add(Me.panProjectExplorer)
-        Me.PanelManagement.Controls.Add(Me.lblProjectExplorerCaption)
+        Me.PanelManagement.Controls.Add(Me.panProjectExplorerCaption)
         resources.ApplyResources(Me.PanelManagement, "PanelManagement")
         Me.PanelManagement.Name = "PanelManagement"
+        '
+        'panProjectExplorerCaption
+        '
+        Me.panProjectExplorerCaption.Controls.Add(Me.lblProjectExplorerCaption)
+        Me.panProjectExplorerCaption.Controls.Add(Me.lblProjExplCaption_Close)
+        Me.panProjectExplorerCaption.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panProjectExplorerCaption.Name = "panProjectExplorerCaption"
+        Me.panProjectExplorerCaption.Size = New System.Drawing.Size(220, 20)
         '
         'panProjectExplorer
         '
