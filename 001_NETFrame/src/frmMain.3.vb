@@ -306,7 +306,7 @@ Partial Public Class frmMain
     ''' form restores the position's values on the same event) and the position is selected in
     ''' the project explorer.
     ''' </summary>
-    Private Sub _Data_IndexChanged()
+    Private Sub _Data_IndexChanged() Handles _Data.IndexChanged
         If _Data.CurrElement Is Nothing Then Return
         tabMain.SelectedIndex = _Data.CurrElement.PositionType
         wProjectExplorer.SelectPosition(_Data.CurrElementIndex)
