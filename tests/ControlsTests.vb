@@ -1,6 +1,6 @@
 Imports SellaVia.Windows
 
-Public Class NumEditTests
+Public Class ControlsTests
 
     Private Shared Function Field(ByVal kind As NumEdit.RangeValue, ByVal value As String) As NumEdit
         Return New NumEdit With {.RangeOfValue = kind, .Min = 1, .Max = 20000, .Value = value}
@@ -39,6 +39,16 @@ Public Class NumEditTests
         NumEdit.Changed = False
         num.Text = "2"
         Assert.True(NumEdit.Changed)
+    End Sub
+
+    <Fact>
+    Public Sub DropDownButtonCollapsesTheExpandablePanel()
+        Using pan As New ExpandablePanel With {.Max = 200, .Min = 26, .Height = 200}
+            Dim button As Control = pan.Controls("DropDownButton1")
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, New Object() {EventArgs.Empty})
+            Assert.False(pan.Expanded)
+            Assert.Equal(26, pan.Height)
+        End Using
     End Sub
 
 End Class
