@@ -10,6 +10,11 @@ Public Class FString
     Private Const _SymbolCharacters As String = "αβχδεφγηιϕκλμνοπθρστυϖωξψζ√"
 
     Private _Format As StringFormat
+    ''' <summary>
+    ''' Text is measured on this 96 dpi bitmap: Mono's GDI+ measures in 96 dpi pixels on every
+    ''' device and in every page unit, so sizes are taken in inches and turned into g's page units.
+    ''' </summary>
+    Private Shared _MeasureGraphics As Graphics = Graphics.FromImage(New Bitmap(1, 1))
 
     Public Sub New()
         _Format = CType(StringFormat.GenericTypographic.Clone, StringFormat)
@@ -48,7 +53,7 @@ Public Class FString
                 pieceFont = New Font(font, font.Style Or FontStyle.Underline)
             Case "bot", "top"
                 pieceFont = New Font(font.FontFamily, font.Size * 0.7F, font.Style, font.Unit)
-                Dim height As Single = font.GetHeight(g)
+                Dim height As Single = ToPageUnits(g, font.GetHeight(1))
                 pieceY = If(tag = "bot", y + height * 0.4F, y - height * 0.15F)
             Case "sym"
                 Dim symbol As New System.Text.StringBuilder
@@ -58,8 +63,30 @@ Public Class FString
                 Next
                 piece = symbol.ToString
         End Select
-        g.DrawString(piece, pieceFont, brush, x, pieceY, _Format)
-        Return x + g.MeasureString(piece, pieceFont, New PointF(x, pieceY), _Format).Width
+        ' Drawn at the origin of a moved g: Mono's GDI+ takes the point of DrawString in pixels
+        ' whatever the page unit, but moves g right.
+        Dim state As Drawing2D.GraphicsState = g.Save()
+        g.TranslateTransform(x, pieceY)
+        g.DrawString(piece, pieceFont, brush, 0, 0, _Format)
+        g.Restore(state)
+        Dim width As Single = _MeasureGraphics.MeasureString(piece, pieceFont, New PointF(0, 0), _Format).Width
+        Return x + ToPageUnits(g, width / _MeasureGraphics.DpiX)
+    End Function
+
+    ''' <summary>
+    ''' A length in inches in g's page units.
+    ''' </summary>
+    Friend Shared Function ToPageUnits(ByVal g As Graphics, ByVal inches As Single) As Single
+        Dim unitsPerInch As Single
+        Select Case g.PageUnit
+            Case GraphicsUnit.Millimeter : unitsPerInch = 25.4F
+            Case GraphicsUnit.Inch : unitsPerInch = 1
+            Case GraphicsUnit.Point : unitsPerInch = 72
+            Case GraphicsUnit.Document : unitsPerInch = 300
+            Case GraphicsUnit.Display : unitsPerInch = 100
+            Case Else : unitsPerInch = g.DpiX
+        End Select
+        Return inches * unitsPerInch / g.PageScale
     End Function
 
 End Class

@@ -65,7 +65,8 @@ Public Class PageFrame
         If _Printer.PrintDocument.DefaultPageSettings.Landscape Then _Printer.Drive270(g)
 
         Dim pen As New Pen(Color.Black, 0.2F)
-        Dim lineHeight As Single = _Font.GetHeight(g)
+        Dim text As New FString
+        Dim lineHeight As Single = FString.ToPageUnits(g, _Font.GetHeight(1))
         With _Frame
             Dim headerBottom As Single = .Top + _HeaderHeight
             Dim footerTop As Single = .Bottom - _FooterHeight
@@ -87,17 +88,17 @@ Public Class PageFrame
 
             If _Data_Project IsNot Nothing Then
                 For i As Integer = 0 To 2
-                    g.DrawString(_Data_Project.BP(i), _Font, Brushes.Black, .Left + _LogoWidth + 2, .Top + 2 + i * lineHeight)
+                    text.Draw(_Data_Project.BP(i), g, _Font, Brushes.Black, .Left + _LogoWidth + 2, .Top + 2 + i * lineHeight)
                 Next
                 For i As Integer = 0 To 1
-                    g.DrawString(_Data_Project.Adr(i), _Font, Brushes.Black, .Left + 2, footerTop + 1 + i * lineHeight)
+                    text.Draw(_Data_Project.Adr(i), g, _Font, Brushes.Black, .Left + 2, footerTop + 1 + i * lineHeight)
                 Next
-                g.DrawString(_Data_Project.PrNr, _Font, Brushes.Black, captionLeft + 2, footerTop + 1)
+                text.Draw(_Data_Project.PrNr, g, _Font, Brushes.Black, captionLeft + 2, footerTop + 1)
             End If
 
-            g.DrawString(caption, _CaptionFont, Brushes.Black, captionLeft + 2, .Top + 2)
-            g.DrawString(pageText, _Font, Brushes.Black, captionLeft + 2, headerBottom - 2 - lineHeight)
-            g.DrawString(DateTime.Now.ToShortDateString, _Font, Brushes.Black, captionLeft + 2, footerTop + 1 + lineHeight)
+            text.Draw(caption, g, _CaptionFont, Brushes.Black, captionLeft + 2, .Top + 2)
+            text.Draw(pageText, g, _Font, Brushes.Black, captionLeft + 2, headerBottom - 2 - lineHeight)
+            text.Draw(DateTime.Now.ToShortDateString, g, _Font, Brushes.Black, captionLeft + 2, footerTop + 1 + lineHeight)
         End With
         g.Restore(state)
     End Sub
