@@ -14,7 +14,7 @@ Public Class FString
     ''' Text is measured on this 96 dpi bitmap: Mono's GDI+ measures in 96 dpi pixels on every
     ''' device and in every page unit, so sizes are taken in inches and turned into g's page units.
     ''' </summary>
-    Private Shared _MeasureGraphics As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+    Friend Shared MeasureGraphics As Graphics = Graphics.FromImage(New Bitmap(1, 1))
 
     Public Sub New()
         _Format = CType(StringFormat.GenericTypographic.Clone, StringFormat)
@@ -69,8 +69,8 @@ Public Class FString
         g.TranslateTransform(x, pieceY)
         g.DrawString(piece, pieceFont, brush, 0, 0, _Format)
         g.Restore(state)
-        Dim width As Single = _MeasureGraphics.MeasureString(piece, pieceFont, New PointF(0, 0), _Format).Width
-        Return x + ToPageUnits(g, width / _MeasureGraphics.DpiX)
+        Dim width As Single = MeasureGraphics.MeasureString(piece, pieceFont, New PointF(0, 0), _Format).Width
+        Return x + ToPageUnits(g, width / MeasureGraphics.DpiX)
     End Function
 
     ''' <summary>

@@ -6,8 +6,8 @@ Namespace StringSplitter
     Public Class cStringSplitter
 
         ''' <summary>
-        ''' The lines of p.TextLine, each measured on p.Graphics in p.TextFont and no wider than
-        ''' p.Width, except a single character that alone is wider. The text's own line breaks are
+        ''' The lines of p.TextLine, each in p.TextFont no wider than p.Width in the page units of
+        ''' p.Graphics, except a single character that alone is wider. The text's own line breaks are
         ''' kept; spaces at which a line is broken are dropped. An empty text gives one empty line.
         ''' </summary>
         Public Function SplitLine(ByVal p As cStringSplitterParams) As IEnumerable(Of String)
@@ -42,8 +42,12 @@ Namespace StringSplitter
             If rest.Length > 0 OrElse lines.Count = count Then lines.Add(rest)
         End Sub
 
+        ''' <summary>
+        ''' Measured in inches as FString measures, then in the page units of p.Graphics.
+        ''' </summary>
         Private Function Fits(ByVal text As String, ByVal p As cStringSplitterParams) As Boolean
-            Return p.Graphics.MeasureString(text, p.TextFont).Width <= p.Width
+            Dim inches As Single = FString.MeasureGraphics.MeasureString(text, p.TextFont).Width / FString.MeasureGraphics.DpiX
+            Return FString.ToPageUnits(p.Graphics, inches) <= p.Width
         End Function
 
     End Class
