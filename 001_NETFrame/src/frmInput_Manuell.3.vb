@@ -343,4 +343,142 @@ Partial Public Class frmInput_Manuell
 #Region "Properties..."
 #End Region
 
+#Region " Handler der Maske"
+
+    Public Sub SaveValuesResult_EventHandler(ByVal userAnswer As Boolean) Handles _Data.SaveValuesResult
+        If userAnswer = True Then
+            SaveInputValuesToCurrElement()
+            SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
+        End If
+    End Sub
+
+    Public Sub btnAdoptPosition_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdoptPosition.Click
+        RaiseEvent AdoptPosition()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the order features (Movex configuration) of the last calculation.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim sMsg As String = ""
+        For Each liEntry As List(Of DictionaryEntry) In _Calculation.PositionData.DetanConfig.MovexConfig
+            For Each entry As DictionaryEntry In liEntry
+                sMsg &= CStr(entry.Key) & " = " & CStr(entry.Value) & vbCrLf
+            Next
+        Next
+        MessageBox.Show(sMsg, "DETAN")
+    End Sub
+
+    ''' <summary>
+    ''' The thread ends of a rod without forks: the dialog is preset from the diameter, the forks,
+    ''' the material and the catalogue's thread lengths for them; its result is read from its
+    ''' shared fields when the inputs are saved.
+    ''' </summary>
+    Private Sub btnStabGewinde_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStabGewinde.Click
+        Dim stabMat As rennerix.cRenneRix.enStabMaterial = GetStabMat(cboMaterial.SelectedIndex, liCurrMatAusf(cboMaterialAusfuehrung.SelectedIndex))
+        Dim stabDurchm As String = GetStabDurchm(CInt(cboStabDurchmesser.SelectedItem))
+        frmStabGewinde.SelGabelDurchm = CInt(cboStabDurchmesser.SelectedItem)
+        frmStabGewinde.SelGabelOption = cboMS_Gabel.SelectedIndex
+        frmStabGewinde.GewMinLaenge = CInt(_DetanValidierung.GetMinGewindeLaenge(stabDurchm, stabMat))
+        frmStabGewinde.GewMaxLaenge = CInt(_DetanValidierung.GetMaxGewindeLaenge(stabDurchm, stabMat))
+        frmStabGewinde.GewMinLaenge_Lang = CInt(_DetanValidierung.GetMinGewindeLaenge_Lang(stabDurchm, stabMat))
+        frmStabGewinde.GewMaxlaenge_Lang = CInt(_DetanValidierung.GetMaxGewindeLaenge_Lang(stabDurchm, stabMat))
+        Dim frm As New frmStabGewinde
+        frm.SelMaterial = cboMaterial.SelectedIndex
+        If frm.ShowDialog(Me) = DialogResult.OK Then InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' The options of the circular plate preview: turned plate, forks shown.
+    ''' </summary>
+    Private Sub chkKSDrehen_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkKSDrehen.CheckedChanged, chkShowGabel.CheckedChanged
+        cPreview2D_Kreisscheibe.KreisscheibeDrehen = chkKSDrehen.Checked
+        cPreview2D_Kreisscheibe.GabelZeigen = chkShowGabel.Checked
+        RaiseEvent InvalidatePreview(enPreviewType.Konfig_Kreisscheibe)
+    End Sub
+
+    ''' <summary>
+    ''' Quantity and customer stamp: the value on entering is kept, so that leaving marks the basic
+    ''' data changed only after a real edit; every edit makes the order features and results invalid.
+    ''' </summary>
+    Private Sub numAnzahl_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles numAnzahl.Enter, txtKdnPraegung.Enter
+        htRunTimeBcpValues(CType(sender, Control).Name) = CType(sender, Control).Text
+    End Sub
+
+    Private Sub numAnzahl_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles numAnzahl.Leave, txtKdnPraegung.Leave
+        If CType(sender, Control).Text <> CStr(htRunTimeBcpValues(CType(sender, Control).Name)) Then _Data.BasicDataChanged = True
+    End Sub
+
+    Private Sub numAnzahl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numAnzahl.TextChanged, txtKdnPraegung.TextChanged
+        ' The quantity is set by InitializeComponent, before Display hands over the calculation.
+        If _Calculation IsNot Nothing Then InvalidateKonfiguration()
+    End Sub
+
+    ''' <summary>
+    ''' Renaming the position by hand: the name before the edit is kept for Escape and for a name
+    ''' that is refused; meanwhile the position and its tree node follow the text.
+    ''' </summary>
+    Private Sub txtPositionName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.Enter
+        strPosNameBackup = txtPositionName.Text
+        _flag = True
+    End Sub
+
+    Private Sub txtPositionName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPositionName.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            txtPositionName_Leave(sender, e)
+            txtPositionName_Enter(sender, e)
+        ElseIf e.KeyCode = Keys.Escape Then
+            txtPositionName.Text = strPosNameBackup
+        End If
+    End Sub
+
+    Private Sub txtPositionName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.TextChanged
+        If Not _flag OrElse _Data.CurrElement Is Nothing Then Exit Sub
+        _Data.CurrElement.Position = txtPositionName.Text
+        _Data.LocalDataElement.Position = txtPositionName.Text
+        RaiseEvent PositionStringChanged()
+    End Sub
+
+    ''' <summary>
+    ''' An empty name, or the name of another position, is refused and the name before the edit put
+    ''' back.
+    ''' </summary>
+    Private Sub txtPositionName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.Leave
+        If Not _flag OrElse _Data.CurrElement Is Nothing Then Exit Sub
+        Dim isNameValid As Boolean = (txtPositionName.Text <> "")
+        For x As Integer = 0 To _Data.Count - 1
+            If x <> _Data.CurrElementIndex AndAlso _Data(x).Position.Equals(txtPositionName.Text) Then
+                MessageBox.Show(My.Resources.frmInput_NameAlreadyExists, "DETAN")
+                isNameValid = False
+                Exit For
+            End If
+        Next
+        If Not isNameValid Then txtPositionName.Text = strPosNameBackup
+        If txtPositionName.Text <> strPosNameBackup Then _Data.BasicDataChanged = True
+        _flag = False
+    End Sub
+
+#End Region
+
+#Region " Rand um Eingabefarben "
+    Private Sub panBackground_Bottom_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panBackground_Bottom.Paint
+        Dim LinePen As New Pen(System.Drawing.SystemColors.ControlDark)
+        LinePen.DashPattern = New Single() {1, 2, 1, 2}
+        e.Graphics.DrawLine(LinePen, 4, 10, panBackground_Bottom.Width - 4, 10)
+    End Sub
+
+    ''' <summary>
+    ''' The frame around the inputs and around the accessory picture.
+    ''' </summary>
+    Private Sub panBackground_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panBackground.Paint, panElementPreview.Paint
+        Dim pan As Panel = CType(sender, Panel)
+        e.Graphics.DrawRectangle(New Pen(System.Drawing.SystemColors.ControlDark), 0, 0, pan.Width - 1, pan.Height - 1)
+    End Sub
+
+    Private Sub panBackground_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles panBackground.Resize
+        ' Redraws the frame at the new size.
+        panBackground.Invalidate()
+    End Sub
+#End Region
+
 End Class 'frmInput_Manuell

@@ -314,7 +314,7 @@ Partial Public Class frmInput_Manuell
     ''' its total length brought into the catalogue's limits, a cross bracing needs an angle its
     ''' connection allows.
     ''' </summary>
-    Private Sub Btn_Cal_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Cal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Cal.Click
         SaveInputValuesToDataElement(_Calculation.PositionData)
         If radStab.Checked AndAlso cboMS_Kreuzverbindung.SelectedIndex = 2 Then
             ' A length out of range is corrected to the limit, which then has to be saved again.
