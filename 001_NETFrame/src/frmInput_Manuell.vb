@@ -111,4 +111,13 @@ Partial Public Class frmInput_Manuell
 
     ' Zulässige Materialien etc. für das jeweilige S-System
 
+    ''' <summary>
+    ''' KeyPreview is set in the designer, so F1 reaches the form from any control.
+    ''' </summary>
+    Private Sub frmInput_Manuell_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F1 Then
+            Help.ShowHelp(Me, meldeFen.cLanguage.Obj.HelpFile)
+        End If
+    End Sub
+
 End Class

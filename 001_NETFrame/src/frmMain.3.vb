@@ -224,6 +224,39 @@ Partial Public Class frmMain
 
         End Using
     End Sub
+    Private Sub mnuOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
+        Using frm As New frmOptions
+            frm.ShowDialog()
+        End Using
+    End Sub
+    Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
+        Help.ShowHelp(Me, _Language.HelpFile)
+    End Sub
+    Private Sub mnuContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContact.Click
+        Using frm As New frmContact
+            frm.ShowDialog()
+        End Using
+    End Sub
+    Private Sub mnuEMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEMail.Click
+        Try
+            'neuen Email-Client starten
+            System.Diagnostics.Process.Start("mailto:" & My.Resources.frmContact_lblCC_Zeile4)
+        Catch Exp As ComponentModel.Win32Exception
+            frmSplashRegistration.Msg_NoEmailClient()
+        End Try
+    End Sub
+    Private Sub mnuWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWeb.Click
+        Try
+            System.Diagnostics.Process.Start("www.vendor.example")
+        Catch ex As Exception
+            MessageBox.Show(My.Resources.Msg_TheRequestedSiteCouldNotBeOpened, My.Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+    Private Sub mnuInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInfo.Click
+        Using frm As New frmAbout
+            frm.ShowDialog()
+        End Using
+    End Sub
 
     ''' <summary>
     ''' The margins of the last page setup, in hundredths of an inch; the listings print with
@@ -235,7 +268,7 @@ Partial Public Class frmMain
     ''' The full version of the program, e.g. "4.2.0.0", as the about box shows it.
     ''' </summary>
     Public Shared Function GetApplicationVersion() As String
-        Return My.Application.Info.Version.ToString
+        Return System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString
     End Function
 
     ''' <summary>

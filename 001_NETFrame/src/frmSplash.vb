@@ -20,7 +20,7 @@ Partial Public Class frmSplash
     ''' Built when the field is initialised, before the constructor runs InitializeComponent.
     ''' </summary>
     Dim _SoftReg As IHDSoftReg = SellaVia.SoftReg.SRFactory.SoftReg(cSoftReg_DETAN.RegCode, cSoftReg_DETAN.RegGeneralKey)
-    Dim _frmSplashRegistration As RegistrationControl
+    Dim _frmSplashRegistration As frmSplashRegistration
     Dim _HeaderText As String = "DETAN Stabsysteme"
     Dim _StartButtonText As String = "Start"
     ''' <summary>
