@@ -224,17 +224,17 @@ Partial Public Class frmMain
         DockWinInControl(wProject, PanelInput)
         DockWinInControl(wVorschau, PanelVorschau)
         DockWinInControl(wResult, PanelOutput)
-        AddHandler _Data.BeforeIndexChanged, AddressOf wInput._Data_BeforeIndexChanged
 
         wResult.Display(_Calculation, _Calculation_DetanConfig)
+        wVorschau.CurrentPositionData = _Calculation_DetanConfig.PositionData
         wVorschau.Show()
         wProject.Display(_Data)
         wInput_Manuell.Display(_Data, _Calculation_DetanConfig)
         wInput_Manuell.Show()
         wInput.Display(_Data, _Calculation)
-        ' The design input's start values are the begin-edit state of the first position.
-        wInput.SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
         wProjectExplorer.Display(_Data)
+        ' Joined once the first position has filled the design input.
+        AddHandler _Data.BeforeIndexChanged, AddressOf wInput._Data_BeforeIndexChanged
     End Sub
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
