@@ -283,6 +283,7 @@ Partial Public Class frmMain
         If _Data.CurrElement IsNot Nothing Then tabMain.SelectedIndex = _Data.CurrElement.PositionType
         wInput.Visible = (tabMain.SelectedIndex = enPositionType.Bemessung)
         wInput_Manuell.Visible = Not wInput.Visible
+        wInput_InvalidatePreview(enPreviewType.Bemessung_StabRohr)
     End Sub
 
     Private Sub wProjectExplorer_ShowProject() Handles wProjectExplorer.ShowProject
