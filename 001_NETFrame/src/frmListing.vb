@@ -1574,7 +1574,7 @@ Partial Public Class frmListing
         Dim rowNumber As Integer = dataList.CurrentCell.RowNumber
         ' A position is identified only by the text in column 0. If two positions share a name,
         ' the first one in _Data is always chosen.
-        Dim positionName As String = CType(dataList.Item(rowNumber, 0), String)
+        Dim positionName As String = dataList.Item(rowNumber, 0).ToString
         Dim Anzahl As Integer = _Data.Count - 1
         For i As Integer = 0 To Anzahl
             If _Data(i).Position = positionName Then
@@ -1698,7 +1698,7 @@ Partial Public Class frmListing
         If ListType = enListType.Data Then
             If dg.CurrentRowIndex < 0 Then
             Else
-                Dim positionName As String = CType(dg.Item(i, 0), String)
+                Dim positionName As String = dg.Item(i, 0).ToString
                 Dim Anzahl As Integer = _Data.Count - 1
                 For x As Integer = 0 To Anzahl
                     If _Data(x).Position = positionName Then

@@ -123,6 +123,75 @@ Partial Public Class frmMain
         If wInput_Manuell.Visible = True Then wInput_Manuell.Btn_Cal.PerformClick()
 
     End Sub
+    Private Sub mnuPageSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPageSetting.Click
+        If Not IsPrinterInstalled() Then Return
+        If PageSetupDialog1.ShowDialog() = DialogResult.OK Then SetPrintPage(PageSetupDialog1)
+    End Sub
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        If Not SetPrintGroup() Then Return
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+    End Sub
+    Private Sub mnuPageView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPageView.Click
+        If Not SetPrintGroup() Then Return
+        Dim wPrintPreview As New SellaVia.HDPrintPreviewDialog.HDPrintPreviewDialog
+        With wPrintPreview
+            .Document = PrintDocument1
+            .PageSetupDialog = PageSetupDialog1
+            .PrintDialog = PrintDialog1
+            .ShowDialog()
+        End With
+    End Sub
+    ''' <summary>
+    ''' Asks what to print (design or configuration of the current position, or all positions as the
+    ''' parts list) and hands cPrinting the result pages, the result lines and the previews for it.
+    ''' False when no printer is installed or the user cancels.
+    ''' </summary>
+    Private Function SetPrintGroup() As Boolean
+        If Not IsPrinterInstalled() Then Return False
+        Using frm As New frmPrintSelect
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Return False
+            If frm.radBemessung.Checked Then
+                myPrinting.PrintGroup = cPrinting.enPrintGroup.AktivePosition_Bemessung
+            ElseIf frm.radKonfiguration.Checked Then
+                myPrinting.PrintGroup = cPrinting.enPrintGroup.AktivePosition_Konfig
+            Else
+                myPrinting.PrintGroup = cPrinting.enPrintGroup.Stueckliste
+            End If
+        End Using
+        SaveInputValuesToDataElement(_Data.LocalDataElement)
+        _Data.ValidateLocalData()
+
+        Dim bParts As Boolean = (myPrinting.PrintGroup = cPrinting.enPrintGroup.Stueckliste)
+        If bParts Then
+            wListing = New frmListing(_Data, frmListing.enListType.Parts, _Printer, PrintDocument1.PrinterSettings)
+        Else
+            wListing = New frmListing(_Data, frmListing.enListType.CurrentPosition, _Printer, PrintDocument1.PrinterSettings)
+        End If
+        wListing.PageFrame = _PageFrame
+        If bParts Then
+            ' Recalculates every position, as the parts list does.
+            wListing.frmListing_Load(Me, System.EventArgs.Empty)
+        Else
+            wListing.SetPrinterObj(_Printer, _Printer.PrintDocument)
+            wListing.SetPageResult_Bemessung()
+        End If
+
+        myPrinting.PageResult_Bemessung = wListing.PageResult_Bemessung
+        myPrinting.Calculation = wListing.PageResult_Bemessung.Calculation
+        myPrinting.PageResult_Listing = wListing.PageResult_Listing
+        With myPrinting.PageResult_Listing
+            .PreviewType = wVorschau.PreviewType
+            .ConfigPreview2D = wVorschau.ConfigPreview2D
+            .KreuzverbandPreview2D = wVorschau.KreuzverbandPreview2D
+            .KreisscheibePreview2D = wVorschau.KreisscheibePreview2D
+            .GabelstueckPreview2D = wVorschau.GabelstueckPreview2D
+        End With
+        myPrinting.arlResultStrings = CType(wResult.arlResultStrings.Clone(), System.Collections.ArrayList)
+
+        PageSetupDialog1.PageSettings.Landscape = bParts
+        SetPrintPage(PageSetupDialog1)
+        Return True
+    End Function
     Private Sub Splitter_H_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Splitter_H.Paint
         Dim g As Drawing.Graphics = e.Graphics
         g.FillRectangle(New Drawing.SolidBrush(Me.BackColor), e.ClipRectangle)
