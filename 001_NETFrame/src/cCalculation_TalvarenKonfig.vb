@@ -59,7 +59,7 @@ Partial Public Class cCalculation_DetanKonfig
         enStabMat = GetStabMat(datTalvarenConfig.Einzelstabsystem.Material, datTalvarenConfig.Einzelstabsystem.MatAusfuehrung)
         ' Starting status, used as it stands by the circular-plate branch without couplers and by
         ' the plain rod. Every coupler branch sets its own status per section.
-        enStabStat = enStabStatus.SysStab_Gab_Gab
+        enStabStat = enStabStatus.alleStaebeGekuerzt
 
         Dim longSysLaenge As Single
 
@@ -154,14 +154,14 @@ Partial Public Class cCalculation_DetanKonfig
                     If longBolzLgIn > 0 Then
                         longSysLaenge = longBolzLgIn
 
-                        enStabStat = enStabStatus.SysStab_Gab_KrzMuff
+                        enStabStat = enStabStatus.zweiStaebeGekuerzt
 
                         ' This is the deduction for two shortened rods. Without a fork, half of
                         ' the all-rods deduction is added back, so net = length − D(two rods) +
                         ' D(all rods) / 2.
                         longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                            enStabStat = enStabStatus.SysStab_Gab_Gab
+                            enStabStat = enStabStatus.alleStaebeGekuerzt
                             longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                         End If
                     End If
@@ -236,21 +236,21 @@ Partial Public Class cCalculation_DetanKonfig
                         ' shortened rod, plus the half all-rods add-back when there is no fork.
                         ' Inner sections get the one-rod deduction only.
                         If ii = 0 Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ii = datTalvarenConfig.Einzelstabsystem.arrTeillaengen.GetLength(0) - 1 Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If
@@ -288,23 +288,23 @@ Partial Public Class cCalculation_DetanKonfig
                         longSysLaenge = longBolzLgIn
 
                         If ii = 0 Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ii = datTalvarenConfig.Einzelstabsystem.arrTeillaengen.GetLength(0) - 1 Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ii) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
                             ' Inner sections at the cross coupler use the four-rods deduction and
                             ' never get the fork add-back.
-                            enStabStat = enStabStatus.SysStab_Muff_KrzMuff
+                            enStabStat = enStabStatus.vierStaebeGekuerzt
                             longBolzLgInWerteArr(ii) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If
@@ -338,24 +338,24 @@ Partial Public Class cCalculation_DetanKonfig
                     longBolzLgIn = arrMS_BolzMuffLaengen(ll)
                     If longBolzLgIn > 0 Then
                         If ll = 0 Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ll) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         ElseIf ll = datTalvarenConfig.Einzelstabsystem.MuffenAnzahl Then
-                            enStabStat = enStabStatus.SysStab_Gab_Muff
+                            enStabStat = enStabStatus.einStabGekuerzt
                             longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                             If datTalvarenConfig.Einzelstabsystem.GabelKonfig = enGabelConfig.Keine Then
-                                enStabStat = enStabStatus.SysStab_Gab_Gab
+                                enStabStat = enStabStatus.alleStaebeGekuerzt
                                 longBolzLgInWerteArr(ll) += _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm) / 2
                             End If
                         Else
                             ' Inner sections between couplers use the three-rods deduction. Only
                             ' the sections at index 0 and at index MuffenAnzahl are treated as
                             ' ends.
-                            enStabStat = enStabStatus.SysStab_Muff_Muff
+                            enStabStat = enStabStatus.dreiStaebeGekuerzt
                             longBolzLgInWerteArr(ll) = longBolzLgIn - _DetanValidierung.GetAbzugsmass(enStabStat, enStabMat, strDurchm)
                         End If
                     End If

@@ -384,7 +384,7 @@ Partial Public Class frmInput_Manuell
         Dim isErrorFound As Boolean
         Dim absMinLaenge As Integer
         Dim absMaxLaenge As Integer
-        Dim stabStatus As rennerix.cRenneRix.enStabStatus
+        Dim stabStatus As rennerix.cRenneRix.enStabStatus = rennerix.cRenneRix.enStabStatus.stUndefiniert
         Dim stabMat As rennerix.cRenneRix.enStabMaterial = rennerix.cRenneRix.enStabMaterial.stStahl12LF2
         Dim stabDurchm As String = String.Empty
         Dim absMinLaengeAdjusted As Integer

@@ -59,6 +59,14 @@ Public Class cRenneRix
         NettoStablaenge = SysStab_Muff_Muff
         Muffe = SysStab_Muff_KrzMuff
         stMuffenKreuzmuffenStab = SysStab_Muff_KrzMuff
+        ' The net-length check names the rod pieces by how many of them are shortened.
+        alleStaebeGekuerzt = SysStab_Gab_Gab
+        einStabGekuerzt = SysStab_Gab_Muff
+        zweiStaebeGekuerzt = SysStab_Gab_KrzMuff
+        dreiStaebeGekuerzt = SysStab_Muff_Muff
+        vierStaebeGekuerzt = SysStab_Muff_KrzMuff
+        ' Only a starting value, never looked up.
+        stUndefiniert = -1
     End Enum
 
 
