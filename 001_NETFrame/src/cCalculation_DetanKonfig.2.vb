@@ -45,13 +45,13 @@ Partial Public Class cCalculation_DetanKonfig
 
         With dataElement.DetanConfig.Einzelstabsystem
 
-            If .Material = SellaVia.enMaterial.Stahl Then
+            If .Material = enMaterial.Stahl Then
                 tmpString = tmpString & detailDict("DETAN-S")
             End If
-            If .Material = SellaVia.enMaterial.Edelstahl Then
+            If .Material = enMaterial.Edelstahl Then
                 tmpString = tmpString & detailDict("DETAN-E")
             End If
-            If .Material = SellaVia.enMaterial.Duplexstahl Then
+            If .Material = enMaterial.Duplexstahl Then
                 tmpString = tmpString & detailDict("DETAN-D")
             End If
             ' The separator is always written, so a material outside the three cases leaves the
