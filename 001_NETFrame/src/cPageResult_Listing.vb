@@ -1137,8 +1137,10 @@ NextItem_DC:
         Dim size As System.Drawing.SizeF
 
 		'Messen des Textes und die Zeilenhöhe festlegen
-        sizeF = g.MeasureString("ABC", mainTitleFont)
-        size = g.MeasureString("ABC", textFont)
+        ' Heights in millimetres from the fonts: Mono measures in pixels whatever the page unit.
+        sizeF = New SizeF(0, mainTitleFont.GetHeight(1) * 25.4F)
+        size = New SizeF(0, textFont.GetHeight(1) * 25.4F)
+        Dim text As New FString
 
 		' The line gap here is 1.2 times the text height, not 1.25 as in the lists.
 		Dim iLineSpace As Integer = CInt(size.Height * 1.2)
@@ -1164,14 +1166,14 @@ NextItem_DC:
                 tmpPointF.Y = tmpPointF.Y + iLineSpace		' Upper top
                 Dim strTitle As String = _
                 [Global].ProductName() & " - " & My.Resources.frmResult_Application_ProductName.ToString.Replace("DETAN", "").Trim.ToUpper()
-                g.DrawString(strTitle, mainTitleFont, myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(strTitle, g, mainTitleFont, myBrush, tmpPointF.X, tmpPointF.Y)
 
                 tmpPointF.Y = tmpPointF.Y + sizeF.Height
                 Dim caption As String
                 ' arlResultStrings must hold at least one entry, because entry 0 becomes the
                 ' subtitle.
                 caption = My.Resources.frmListing_Caption_CurrPos_Konfig & " | " & arlResultStrings(0)
-                g.DrawString(caption, subTitleFont, myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(caption, g, subTitleFont, myBrush, tmpPointF.X, tmpPointF.Y)
 
                 'Veröffentlichung des Titels **********************************
                 Me._Title = strTitle
@@ -1184,16 +1186,16 @@ NextItem_DC:
 
 				tmpPointF.Y = tmpPointF.Y + (iLineSpace * 2)
 
-                g.DrawString(My.Resources.disclaimer_zeile1, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(My.Resources.disclaimer_zeile1, g, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
 
                 tmpPointF.Y = tmpPointF.Y + iLineSpace
-                g.DrawString(My.Resources.disclaimer_zeile2, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(My.Resources.disclaimer_zeile2, g, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
 
                 tmpPointF.Y = tmpPointF.Y + iLineSpace
-                g.DrawString(My.Resources.disclaimer_zeile3, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(My.Resources.disclaimer_zeile3, g, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
 
                 tmpPointF.Y = tmpPointF.Y + iLineSpace
-                g.DrawString(My.Resources.disclaimer_zeile4, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
+                text.Draw(My.Resources.disclaimer_zeile4, g, New Font("Arial", 9, FontStyle.Bold), myBrush, tmpPointF.X, tmpPointF.Y)
 
                 tmpPointF.Y = tmpPointF.Y + iLineSpace
                 ' The circular-disc preview gets one extra line of space above it.
@@ -1361,9 +1363,9 @@ NextItem_DC:
                     If Line.EndsWith(">>ERROR<<") Then
                         ' The marker is removed before drawing and only selects the red bold font.
                         Line = Line.Replace(">>ERROR<<", "")
-                        g.DrawString(Line, topicTitleFont, Brushes.Red, tmpPointF.X, tmpPointF.Y)
+                        text.Draw(Line, g, topicTitleFont, Brushes.Red, tmpPointF.X, tmpPointF.Y)
                     Else
-                        g.DrawString(Line, textFont, myBrush, tmpPointF.X, tmpPointF.Y)
+                        text.Draw(Line, g, textFont, myBrush, tmpPointF.X, tmpPointF.Y)
                     End If
 
                     tmpPointF.Y = tmpPointF.Y + iLineSpace

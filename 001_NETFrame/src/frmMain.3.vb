@@ -233,8 +233,27 @@ Partial Public Class frmMain
         regWindow.ShowDialog()
 
     End Sub
+    ''' <summary>
+    ''' Each page is drawn on a bitmap of the sheet as it lies, a pixel for each hundredth of an
+    ''' inch as in the print preview, and then put on the page: under Mono a printer's Graphics
+    ''' sets text apart from the lines and keeps the page unit of the page before, and the preview
+    ''' gives a landscape sheet upright (Drive270 turns it there).
+    ''' </summary>
     Private Sub PrintDocument1_PrintPage_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        myPrinting.Print(e)
+        Dim sheet As New SizeF(e.PageSettings.PaperSize.Width, e.PageSettings.PaperSize.Height)
+        If e.PageSettings.Landscape Then sheet = New SizeF(sheet.Height, sheet.Width)
+        Using bmp As New Bitmap(CInt(sheet.Width), CInt(sheet.Height))
+            bmp.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                Dim page As New System.Drawing.Printing.PrintPageEventArgs(g, e.MarginBounds, e.PageBounds, e.PageSettings)
+                myPrinting.Print(page)
+                e.HasMorePages = page.HasMorePages
+            End Using
+            e.Graphics.PageUnit = GraphicsUnit.Millimeter
+            If e.PageSettings.Landscape Then _Printer.Drive270(e.Graphics)
+            e.Graphics.DrawImage(bmp, 0, 0, sheet.Width * 0.254F, sheet.Height * 0.254F)
+        End Using
     End Sub
     Private Sub mnuWebUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebUpdate.Click
         Dim com_Path As String = ""

@@ -54,7 +54,19 @@ Namespace HDPrintPreviewDialog
 
         Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint.Click
             _PrintDialog.Document = Document
-            If _PrintDialog.ShowDialog(Me) = DialogResult.OK Then Document.Print()
+            If _PrintDialog.ShowDialog(Me) = DialogResult.OK Then
+                Document.PrintController = New Drawing.Printing.StandardPrintController
+                Document.Print()
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Mono's preview leaves its preview controller on the document; later prints of the
+        ''' document go to the printer again.
+        ''' </summary>
+        Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+            MyBase.OnFormClosed(e)
+            If Document IsNot Nothing Then Document.PrintController = New Drawing.Printing.StandardPrintController
         End Sub
 
     End Class
