@@ -293,6 +293,10 @@ Partial Public Class frmVorschau
 
         ' Clearing to BackColor removes the drawing of a previously shown type.
         g.Clear(BackColor)
+        ' A clip the size of the buffer: the previews cut their marks out of it (ExcludeClip),
+        ' which libgdiplus cannot do on the unbounded clip a new Graphics starts with.
+        g.SetClip(New Rectangle(0, 0, bmpBuffor.Width, bmpBuffor.Height))
+        SetPreviewData()
 
         '#####################################################################
 
@@ -354,6 +358,38 @@ Partial Public Class frmVorschau
 #End Region
 
 #Region " private Functions "
+    ''' <summary>
+    ''' The configuration previews draw the system of the position data: forks, threads,
+    ''' couplers, cross connection, bracing size and plate angles.
+    ''' </summary>
+    Private Sub SetPreviewData()
+        If _CurrentPositionData Is Nothing Then Exit Sub
+        With _CurrentPositionData.DetanConfig.Einzelstabsystem
+            ConfigPreview2D.GabelMode = CInt(.GabelKonfig)
+            ConfigPreview2D.Gewindetyp_Links = .Gewindetyp_1
+            ConfigPreview2D.Gewindetyp_Rechts = .Gewindetyp_2
+            ConfigPreview2D.GewindelaengeModus_Links = .GewindelaengeModus_1
+            ConfigPreview2D.GewindelaengeModus_Rechts = .GewindelaengeModus_2
+            ConfigPreview2D.MuffenAnzahl = .MuffenAnzahl
+            ConfigPreview2D.arrMuffentyp = .arrMuffentyp
+            ConfigPreview2D.MitKreisscheibe = .MitKreisscheibe
+            ConfigPreview2D.MitKreuzmuffe = .MitKreuzmuffe
+            ConfigPreview2D.KdnPraegung = _CurrentPositionData.KdnPraegung
+        End With
+        With _CurrentPositionData.DetanConfig.Kreuzverband
+            KreuzverbandPreview2D.sizKreuzverband = New SizeF(.Breite, .Hoehe)
+            KreuzverbandPreview2D.ShowKreisscheibe = (.KreuzVerbindung = enKreuzVerbindung.Kreisscheibe)
+            KreuzverbandPreview2D.ShowKreuzmuffe = (.KreuzVerbindung = enKreuzVerbindung.Kreuzmuffe)
+            KreuzverbandPreview2D.MuffenAnzahl = .MuffenAnzahl
+            KreuzverbandPreview2D.Muffentyp = .Muffentyp
+            KreuzverbandPreview2D.KdnPraegung = _CurrentPositionData.KdnPraegung
+        End With
+        With _CurrentPositionData.DetanConfig.Kreisscheibe
+            KreisscheibePreview2D.arrWinkel = .arrWinkel
+            KreisscheibePreview2D.WinkelAnzahl = .LoecherAnzahl
+        End With
+    End Sub
+
     ''' <summary>
     ''' gibt bei Zubehör den richtigen Bitmap-File-Namen zurück
     ''' </summary>
