@@ -1,0 +1,126 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NETFrame
+
+''' <summary>
+''' The data list, the parts list and printing, run from the main window's menus as the program
+''' joins them, for a project with a design (Pos 1) and a configuration (Pos 2). Printing goes to
+''' the default printer, the cups-pdf queue that .ci/run sets up, which writes each job as a PDF
+''' into ~/PDF.
+''' </summary>
+Public Class PrintingTests
+
+    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Shared Function M(target As Object, name As String) As Object
+        Dim p As PropertyInfo = target.GetType().GetProperty(name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return target.GetType().GetField(name, Flags).GetValue(target)
+    End Function
+
+    Private Shared Function Invoke(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    ''' <summary>Clicks the menu item and hands each modal window it opens to answer once.</summary>
+    Private Shared Sub ClickAnswering(f As frmMain, menuItem As String, answer As Action(Of Form))
+        Dim answered As New List(Of Form)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms
+                                   If d.Modal AndAlso d.Visible AndAlso Not answered.Contains(d) Then
+                                       answered.Add(d)
+                                       answer(d)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        CType(M(f, menuItem), MenuItem).PerformClick()
+        t.Stop()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The main window with a new design position, turned into a configuration on the configurator tab.</summary>
+    Private Shared Function NewProject() As frmMain
+        Dim f As New frmMain
+        f.Show()
+        Application.DoEvents()
+        CType(M(M(f, "wProjectExplorer"), "mnuConNew"), MenuItem).PerformClick()
+        CType(M(f, "tabMain"), TabControl).SelectedIndex = enPositionType.Konfiguration
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Data(f As frmMain) As cDataList
+        Return CType(M(f, "_Data"), cDataList)
+    End Function
+
+    Private Shared Function Rows(listing As Form, grid As String) As DataRowCollection
+        Return CType(CType(M(listing, grid), DataGrid).DataSource, DataTable).Rows
+    End Function
+
+    <Fact>
+    Public Sub DataList_HoldsEachPositionWithItsValues_DoubleClickSelectsIt()
+        Using f As frmMain = NewProject()
+            Dim design As cDataElement = Data(f)(0)
+            Dim bemessung As DataRowCollection = Nothing
+            Dim muffenStab As DataRowCollection = Nothing
+            ClickAnswering(f, "mnuDataList", Sub(listing)
+                                                 bemessung = Rows(listing, "dgListing")
+                                                 muffenStab = Rows(listing, "dgList_MuffenStab")
+                                                 Invoke(listing, "dgListing_DoubleClick", M(listing, "dgListing"), EventArgs.Empty)
+                                             End Sub)
+            Assert.Equal(1, bemessung.Count)
+            Assert.Equal({"Pos 1", design.Nz, design.Nd, design.Sl}, {bemessung(0)("Position"), bemessung(0)("Zugkraft"), bemessung(0)("Druckkraft"), bemessung(0)("Systemlaenge")})
+            Assert.Equal(1, muffenStab.Count)
+            Assert.Equal({"Pos 2", "10", 1000.0}, {muffenStab(0)("Position"), muffenStab(0)("Stab"), muffenStab(0)("Systemlaenge")})
+            Assert.Equal(0, Data(f).CurrElementIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PartsList_HoldsThePartsOfBothPositions()
+        Using f As frmMain = NewProject()
+            ClickAnswering(f, "mnuPartsList", Sub(preview) preview.Close())
+            Dim parts = CType(Invoke(M(f, "myPrinting"), "GetArtikelStueckliste_short"), List(Of List(Of String)))
+            Assert.Contains(parts, Function(p) p(0) = "Pos 1" AndAlso p(3) = "BEM")
+            Assert.Contains(parts, Function(p) p(0) = "Pos 2" AndAlso p(3) = "KONF" AndAlso p(1).Contains("M10"))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("radBemessung", 0, 1)>
+    <InlineData("radKonfiguration", 1, 1)>
+    <InlineData("radAlles", 1, 1)>
+    Public Sub PrintGroup_WritesAPdfOfItsPages(choice As String, position As Integer, pages As Integer)
+        Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf").Length, 0)
+        Using f As frmMain = NewProject()
+            Data(f).CurrElementIndex = position
+            ClickAnswering(f, "mnuPrint", Sub(d)
+                                              If TypeOf d Is frmPrintSelect Then
+                                                  CType(M(d, choice), RadioButton).Checked = True
+                                                  d.DialogResult = DialogResult.OK
+                                              Else
+                                                  d.AcceptButton.PerformClick()
+                                              End If
+                                          End Sub)
+        End Using
+        Dim pdf As String = Nothing
+        For i As Integer = 1 To 60
+            Threading.Thread.Sleep(500)
+            If Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder, "*.pdf").Length > before Then
+                pdf = Directory.GetFiles(pdfFolder, "*.pdf").OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
+                Exit For
+            End If
+        Next
+        Assert.NotNull(pdf)
+        Threading.Thread.Sleep(1000)
+        Dim info As New Diagnostics.ProcessStartInfo("pdfinfo", """" & pdf & """") With {.RedirectStandardOutput = True, .UseShellExecute = False}
+        Dim output As String = Diagnostics.Process.Start(info).StandardOutput.ReadToEnd()
+        Assert.Contains("Pages:           " & pages, output)
+    End Sub
+
+End Class
