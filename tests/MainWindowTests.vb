@@ -1,0 +1,170 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports NETFrame
+
+''' <summary>
+''' The jobs of the main window, run through its menus, toolbar and child windows as the program
+''' joins them. The window is created directly, behind the licence gate of the start.
+''' </summary>
+Public Class MainWindowTests
+
+    ''' <summary>A member of a window or control that is not public (controls, WithEvents fields).</summary>
+    Private Shared Function M(target As Object, name As String) As Object
+        Const flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p As PropertyInfo = target.GetType().GetProperty(name, flags)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return target.GetType().GetField(name, flags).GetValue(target)
+    End Function
+
+    ''' <summary>Runs action and answers the first modal window it opens (message box or dialog).</summary>
+    Private Shared Sub Answering(action As Action, answer As Action(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms
+                                   If d.Modal Then
+                                       t.Stop()
+                                       answer(d)
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        action()
+        t.Stop()
+    End Sub
+
+    Private Shared Sub Click(target As Object, name As String)
+        CType(M(target, name), MenuItem).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The program's window, as DETAN.exe runs it: the .DET file names its version attribute and
+    ''' its positions after the program's assembly, which under the test runner is not the entry one.
+    ''' </summary>
+    Private Shared Function NewMain() As frmMain
+        Dim program As Assembly = GetType(frmMain).Assembly
+        Dim app As Object = program.GetType("NETFrame.My.MyProject").GetProperty("Application", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        GetType(Microsoft.VisualBasic.ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(app, New Microsoft.VisualBasic.ApplicationServices.AssemblyInfo(program))
+        Dim f As New frmMain
+        ' A message box or dialog that no test answers is closed, so a broken job fails instead of
+        ' waiting for a user.
+        Dim unanswered As New Timer With {.Interval = 4000}
+        AddHandler unanswered.Tick, Sub()
+                                        For Each d As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                            If d.Modal Then d.DialogResult = DialogResult.Cancel
+                                        Next
+                                    End Sub
+        AddHandler f.Disposed, Sub() unanswered.Dispose()
+        unanswered.Start()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Data(f As frmMain) As cDataList
+        Return CType(M(f, "_Data"), cDataList)
+    End Function
+
+    Private Shared Function PositionNodes(f As frmMain) As TreeNodeCollection
+        Return CType(M(M(f, "wProjectExplorer"), "TreeView_List"), TreeView).Nodes(0).Nodes(1).Nodes
+    End Function
+
+    Private Shared Function SaveAs(f As frmMain) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".DET")
+        Data(f).FileName = file
+        Click(f, "mnuSave")
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub NewProject_HasOnePosition()
+        Using f As frmMain = NewMain()
+            Click(M(f, "wProjectExplorer"), "mnuConNew")
+            Assert.Equal(2, Data(f).Count)
+            SaveAs(f)
+            Click(f, "mnuNew")
+            Assert.Equal(1, Data(f).Count)
+            Assert.Equal("Pos 1", PositionNodes(f)(0).Text)
+            Assert.Equal(1, PositionNodes(f).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedProject_OpensWithSamePositionsAndValues()
+        Using f As frmMain = NewMain()
+            Click(M(f, "wProjectExplorer"), "mnuConNew")
+            Data(f)(1).Nz = 123.5
+            Data(f)(1).Anzahl = 7
+            Dim file As String = SaveAs(f)
+            Click(f, "mnuNew")
+            GetType(frmMain).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {file})
+            Application.DoEvents()
+            Assert.Equal(2, Data(f).Count)
+            Assert.Equal({"Pos 1", "Pos 2"}, {PositionNodes(f)(0).Text, PositionNodes(f)(1).Text})
+            Assert.Equal(123.5, Data(f)(1).Nz)
+            Assert.Equal(7, Data(f)(1).Anzahl)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DesignCalculation_FillsResultsAndPreview()
+        Using f As frmMain = NewMain()
+            Dim wInput As Object = M(f, "wInput")
+            CType(M(wInput, "cboStabTyp"), ComboBox).SelectedIndex = 0
+            CType(M(wInput, "btnCalculation"), Button).PerformClick()
+            Application.DoEvents()
+            Dim results As ListBox = CType(M(M(f, "wResult"), "listboxResults"), ListBox)
+            Assert.True(results.Items.Count > 1)
+            Dim wVorschau As frmVorschau = CType(M(f, "wVorschau"), frmVorschau)
+            Assert.Equal(0, wVorschau.StabTyp)
+            Assert.Equal(enPreviewType.Bemessung_StabRohr, wVorschau.PreviewType)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AdoptPosition_AddsItToTheExplorer()
+        Using f As frmMain = NewMain()
+            CType(M(M(f, "wInput"), "btnAdoptPosition"), Button).PerformClick()
+            Application.DoEvents()
+            Assert.Equal(2, Data(f).Count)
+            Assert.Equal(2, PositionNodes(f).Count)
+            Assert.Equal("Pos 2", PositionNodes(f)(1).Text)
+            Assert.Equal(1, Data(f).CurrElementIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RenameAndDeletePositions()
+        Using f As frmMain = NewMain()
+            Dim explorer As Object = M(f, "wProjectExplorer")
+            Click(explorer, "mnuConNew")
+            Answering(Sub() Click(explorer, "mnuConRename"),
+                      Sub(d)
+                          CType(M(d, "txtPositionsName"), TextBox).Text = "Dach"
+                          d.DialogResult = DialogResult.OK
+                      End Sub)
+            Assert.Equal("Dach", Data(f)(1).Position)
+            Assert.Equal("Dach", PositionNodes(f)(1).Text)
+            Assert.Equal("Dach", CType(M(M(f, "wInput"), "txtPositionName"), TextBox).Text)
+
+            Answering(Sub() Click(explorer, "mnuConDelete"), Sub(d) d.DialogResult = DialogResult.Yes)
+            Assert.Equal(1, Data(f).Count)
+            Assert.Equal("Pos 1", PositionNodes(f)(0).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProjectData_FromProjectForm_AreSavedInTheFile()
+        Using f As frmMain = NewMain()
+            Click(f, "mnuProjectEdit")
+            Dim wProject As frmProject = CType(M(f, "wProject"), frmProject)
+            Assert.True(wProject.Visible)
+            CType(M(wProject, "Project_1"), Control).Text = "Halle 3"
+            Dim file As String = SaveAs(f)
+            Assert.Contains("Halle 3", System.IO.File.ReadAllText(file, Text.Encoding.GetEncoding("ISO-8859-1")))
+        End Using
+    End Sub
+
+End Class
