@@ -1242,6 +1242,16 @@ Public Class cPreview2D_Einzelstabsystem
     ''' Draws the circle with the rod number above a section mark. It uses its own saved state,
     ''' so the shared gs is untouched.
     ''' </summary>
+    ''' <summary>
+    ''' The size of text in millimetres, the unit of a print: measured in pixels on a bitmap, as
+    ''' Mono's MeasureString gives pixels whatever the page unit, and turned into millimetres.
+    ''' </summary>
+    Private Shared Function PrintTextSize(ByVal text As String, ByVal font As Font) As SizeF
+        Using g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+            Dim size As SizeF = g.MeasureString(text, font)
+            Return New SizeF(size.Width / g.DpiX * 25.4F, size.Height / g.DpiY * 25.4F)
+        End Using
+    End Function
     Protected Sub DrawDetanStabNummer(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF, ByVal stabNummer As Integer)
         Dim AR As System.Drawing.Drawing2D.GraphicsState 'aR = AUXILLARY REGISTER
         AR = g.Save()
@@ -1266,7 +1276,7 @@ Public Class cPreview2D_Einzelstabsystem
 
             'print
             fSchnittsymbolMaßkette = New Font("Arial", 8, FontStyle.Bold)
-            stringSize = g.MeasureString(strnumber, fSchnittsymbolMaßkette)
+            stringSize = PrintTextSize(strnumber, fSchnittsymbolMaßkette)
 
             'Create Stringrect
             mr = New Size(1.3 * stringSize.Width, 1.3 * stringSize.Height)
@@ -1294,7 +1304,11 @@ Public Class cPreview2D_Einzelstabsystem
         g.DrawEllipse(New Pen(Color.Black, p.Width), New RectangleF(pt.X - (mr.Width / 2.0), pt.Y - (mr.Height / 2.0), mr.Width, mr.Height))
 
         'Stringtext einfügen
-        g.DrawString(strnumber, fSchnittsymbolMaßkette, New SolidBrush(Color.Black), pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
+        If Me.prevMode = enPrevGraphicsMode.print Then
+            Call New SellaVia.FString().Draw(strnumber, g, fSchnittsymbolMaßkette, Brushes.Black, pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
+        Else
+            g.DrawString(strnumber, fSchnittsymbolMaßkette, New SolidBrush(Color.Black), pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
+        End If
 
         g.ResetTransform()
 
@@ -1310,13 +1324,18 @@ Public Class cPreview2D_Einzelstabsystem
 
         'DrawMLine
         strMText = text
-        g.DrawString(strMText, fontMText, New SolidBrush(Color.Black), ptStart.X + ((ptEnd.X - ptStart.X) / 2S), ptStart.Y, f)
+        Dim mr As SizeF = g.MeasureString(strMText, fontMText)
+        If prevMode = enPrevGraphicsMode.print Then
+            mr = PrintTextSize(strMText, fontMText)
+            Call New SellaVia.FString().Draw(strMText, g, fontMText, Brushes.Black, ptStart.X + ((ptEnd.X - ptStart.X) / 2S) - mr.Width / 2S, ptStart.Y - mr.Height / 2S)
+        Else
+            g.DrawString(strMText, fontMText, New SolidBrush(Color.Black), ptStart.X + ((ptEnd.X - ptStart.X) / 2S), ptStart.Y, f)
+        End If
 
         'Calc Points for offsetted diml (ptDiml)
         Dim ptDimlStart As New PointF(ptStart.X + DimHelpLinesOffset, ptStart.Y)
         Dim ptDimlEnd As New PointF(ptEnd.X - DimHelpLinesOffset, ptEnd.Y)
         'Clear DimlineRect => Important for realistic dimension line
-        Dim mr As SizeF = g.MeasureString(strMText, fontMText)
         ' Cuts the text box out of the clip so the line stops at the label. The Single values
         ' are rounded to whole pixels for Rectangle.
         g.ExcludeClip(New Rectangle(ptStart.X + (((ptEnd.X - ptStart.X) / 2S) - (mr.Width / 2S)), ptStart.Y - (mr.Height / 2S), mr.Width, mr.Height))
@@ -1339,8 +1358,8 @@ Public Class cPreview2D_Einzelstabsystem
             End If
         End If
         ' Setting plain caps removes any custom caps from pDimLines, so the arrowheads come
-        ' only from DrawArrowCap.
-        pDimLines.SetLineCap(Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.DashCap.Flat)
+        ' only from DrawArrowCap (each cap on its own: Mono's SetLineCap keeps custom caps).
+        pDimLines.StartCap = Drawing2D.LineCap.Flat : pDimLines.EndCap = Drawing2D.LineCap.Flat
         g.DrawLine(pDimLines, ptStart, ptEnd)
         pDimLines.SetLineCap(Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.LineCap.Flat, System.Drawing.Drawing2D.DashCap.Flat)
 

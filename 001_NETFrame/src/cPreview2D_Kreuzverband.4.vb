@@ -381,9 +381,9 @@ Partial Public Class cPreview2D_Kreuzverband
         End If
 
 
-        ' Flat caps keep the line from overshooting the arrow tips.
-        Me.pDimLines.SetLineCap(LineCap.Flat, LineCap.Flat, _
-                                       DashCap.Flat)
+        ' Flat caps keep the line from overshooting the arrow tips (each cap on its own: Mono's
+        ' SetLineCap keeps custom caps).
+        Me.pDimLines.StartCap = LineCap.Flat : Me.pDimLines.EndCap = LineCap.Flat
 
         g.DrawLine(Me.pDimLines, ptStart, ptEnd)
 
