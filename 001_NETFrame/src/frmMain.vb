@@ -414,8 +414,15 @@ Partial Public Class frmMain
 
     Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
         If Not SaveChangesAsked() Then Return
+        ' clear empties the positions only: the project data and the rename flag start anew here.
+        wProject.Hide()
         _Data.clear()
         _Data.FileName = ""
+        _Data.BasicDataChanged = False
+        With _Data.Project
+            .BP(0) = "" : .BP(1) = "" : .BP(2) = ""
+            .Adr(0) = "" : .Adr(1) = "" : .PrNr = ""
+        End With
         wProjectExplorer.Update_Tree()
     End Sub
 
@@ -439,8 +446,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OpenFile(ByVal fileName As String)
+        wProject.Hide()
         _Data.FileName = fileName
         _Data.LoadXML()
+        _Data.BasicDataChanged = False
         wProjectExplorer.Update_Tree(0)
         RecentFileList.Add(fileName)
     End Sub
@@ -473,10 +482,11 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Takes over the current input, then asks to save a changed project; False when the user
-    ''' cancels.
+    ''' Takes over the current input and project data, then asks to save a changed project; False
+    ''' when the user cancels.
     ''' </summary>
     Private Function SaveChangesAsked() As Boolean
+        If wProject.Visible Then wProject.Save_Values()
         _Data.Update()
         If Not (_Data.Changed Or _Data.BasicDataChanged) Then Return True
         Select Case MessageBox.Show(My.Resources.frmMain_InputValueChanged, "DETAN", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
