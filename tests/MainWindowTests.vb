@@ -78,6 +78,12 @@ Public Class MainWindowTests
         Return file
     End Function
 
+    ''' <summary>Opens file through its entry in the File menu's recent files (File/Open asks in a dialog).</summary>
+    Private Shared Sub OpenRecent(f As frmMain, file As String)
+        CType(M(f, "mnuFile"), MenuItem).MenuItems.Cast(Of MenuItem)().First(Function(i) file.Equals(i.Tag)).PerformClick()
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub NewProject_HasOnePosition()
         Using f As frmMain = NewMain()
@@ -99,8 +105,7 @@ Public Class MainWindowTests
             Data(f)(1).Anzahl = 7
             Dim file As String = SaveAs(f)
             Click(f, "mnuNew")
-            GetType(frmMain).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {file})
-            Application.DoEvents()
+            OpenRecent(f, file)
             Assert.Equal(2, Data(f).Count)
             Assert.Equal({"Pos 1", "Pos 2"}, {PositionNodes(f)(0).Text, PositionNodes(f)(1).Text})
             Assert.Equal(123.5, Data(f)(1).Nz)
@@ -163,7 +168,10 @@ Public Class MainWindowTests
             Assert.True(wProject.Visible)
             CType(M(wProject, "Project_1"), Control).Text = "Halle 3"
             Dim file As String = SaveAs(f)
-            Assert.Contains("Halle 3", System.IO.File.ReadAllText(file, Text.Encoding.GetEncoding("ISO-8859-1")))
+            Click(f, "mnuNew")
+            Assert.Equal("", Data(f).Project.BP(0))
+            OpenRecent(f, file)
+            Assert.Equal("Halle 3", Data(f).Project.BP(0))
         End Using
     End Sub
 
