@@ -160,6 +160,8 @@ Partial Public Class frmMain
         End Using
         SaveInputValuesToDataElement(_Data.LocalDataElement)
         _Data.ValidateLocalData()
+        ' The results and previews printed are those of the position as kept.
+        wProjectExplorer_UpdateResults()
 
         Dim bParts As Boolean = (myPrinting.PrintGroup = cPrinting.enPrintGroup.Stueckliste)
         If bParts Then
