@@ -1246,7 +1246,7 @@ Public Class cPreview2D_Einzelstabsystem
     ''' The size of text in millimetres, the unit of a print: measured in pixels on a bitmap, as
     ''' Mono's MeasureString gives pixels whatever the page unit, and turned into millimetres.
     ''' </summary>
-    Private Shared Function PrintTextSize(ByVal text As String, ByVal font As Font) As SizeF
+    Friend Shared Function PrintTextSize(ByVal text As String, ByVal font As Font) As SizeF
         Using g As Graphics = Graphics.FromImage(New Bitmap(1, 1))
             Dim size As SizeF = g.MeasureString(text, font)
             Return New SizeF(size.Width / g.DpiX * 25.4F, size.Height / g.DpiY * 25.4F)

@@ -33,7 +33,7 @@ Partial Public Class cPreview2D_Kreuzverband
         End If
         If prevMode = enPrevGraphicsMode.print Then
             fontStabNummer = New Font("Arial", 8, FontStyle.Bold)
-            sizStabNummer = g.MeasureString(sText, fontStabNummer)
+            sizStabNummer = cPreview2D_Einzelstabsystem.PrintTextSize(sText, fontStabNummer)
             ' Ellipse is 30 percent larger than the text; converting to Size rounds to whole
             ' units.
             sizEllipse = New Size(1.3 * sizStabNummer.Width, 1.3 * sizStabNummer.Height)
@@ -54,7 +54,11 @@ Partial Public Class cPreview2D_Kreuzverband
 
         End If
         g.DrawEllipse(New Pen(Color.Black, Me.p.Width), New RectangleF(x.X - sizEllipse.Width / 2, x.Y - sizEllipse.Height / 2, sizEllipse.Width, sizEllipse.Height))
-        g.DrawString(sText, fontStabNummer, New SolidBrush(Color.Black), x.X - (sizStabNummer.Width / 2), x.Y - (sizStabNummer.Height) / 2)
+        If prevMode = enPrevGraphicsMode.print Then
+            Call New SellaVia.FString().Draw(sText, g, fontStabNummer, Brushes.Black, x.X - (sizStabNummer.Width / 2), x.Y - (sizStabNummer.Height) / 2)
+        Else
+            g.DrawString(sText, fontStabNummer, New SolidBrush(Color.Black), x.X - (sizStabNummer.Width / 2), x.Y - (sizStabNummer.Height) / 2)
+        End If
         g.ResetTransform()
         g.Restore(gs)
     End Sub
@@ -350,11 +354,16 @@ Partial Public Class cPreview2D_Kreuzverband
 
         p.Width = 0
         strMText = text
-        g.DrawString(strMText, fontMText, New SolidBrush(Color.Black), ptStart.X + ((ptEnd.X - ptStart.X) / 2), ptStart.Y, f)
+        sizStrg = g.MeasureString(strMText, fontMText)
+        If prevMode = enPrevGraphicsMode.print Then
+            sizStrg = cPreview2D_Einzelstabsystem.PrintTextSize(strMText, fontMText)
+            Call New SellaVia.FString().Draw(strMText, g, fontMText, Brushes.Black, ptStart.X + ((ptEnd.X - ptStart.X) / 2) - sizStrg.Width / 2, ptStart.Y - sizStrg.Height / 2)
+        Else
+            g.DrawString(strMText, fontMText, New SolidBrush(Color.Black), ptStart.X + ((ptEnd.X - ptStart.X) / 2), ptStart.Y, f)
+        End If
 
         g_DimHelpLine1Start = New PointF(ptStart.X + DimHelpLinesOffset, ptStart.Y)
         g_DimHelpLine2Start = New PointF(ptEnd.X - DimHelpLinesOffset, ptEnd.Y)
-        sizStrg = g.MeasureString(strMText, fontMText)
         b1 = New Rectangle(ptStart.X + ((ptEnd.X - ptStart.X) / 2) - (sizStrg.Width / 2), _
                        ptStart.Y - (sizStrg.Height / 2), _
                        sizStrg.Width, _
