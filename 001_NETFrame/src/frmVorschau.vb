@@ -388,6 +388,9 @@ Partial Public Class frmVorschau
             KreisscheibePreview2D.arrWinkel = .arrWinkel
             KreisscheibePreview2D.WinkelAnzahl = .LoecherAnzahl
         End With
+        ' The accessory is printed as its picture, the bitmap named like the part.
+        cPreview2D_Zubehor.Zubehorteil = _CurrentPositionData.DetanConfig.Zubehor.Zubehorteil
+        cPreview2D_Zubehor.ZubehorteilBitmapFileName = CType(My.Resources.ResourceManager.GetObject(cPreview2D_Zubehor.Zubehorteil.ToString), Bitmap)
     End Sub
 
     ''' <summary>
