@@ -33,19 +33,14 @@ Public Class ConfiguratorTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Runs action, answers the message box it shows with OK and returns its text.</summary>
-    Private Shared Function Message(action As Action) As String
-        Dim shown As String = Nothing
+    ''' <summary>Runs action and answers the first modal window it opens.</summary>
+    Private Shared Sub Answering(action As Action, answer As Action(Of Form))
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each d As Form In Application.OpenForms
                                    If d.Modal Then
                                        t.Stop()
-                                       ' Mono's message box keeps its text in a field of its own.
-                                       For Each fi As FieldInfo In d.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                                           If fi.FieldType Is GetType(String) Then shown &= CStr(fi.GetValue(d)) & vbLf
-                                       Next
-                                       d.DialogResult = DialogResult.OK
+                                       answer(d)
                                        Exit For
                                    End If
                                Next
@@ -53,6 +48,18 @@ Public Class ConfiguratorTests
         t.Start()
         action()
         t.Stop()
+    End Sub
+
+    ''' <summary>Runs action, answers the message box it shows with OK and returns its text.</summary>
+    Private Shared Function Message(action As Action) As String
+        Dim shown As String = Nothing
+        Answering(action, Sub(d)
+                              ' Mono's message box keeps its text in a field of its own.
+                              For Each fi As FieldInfo In d.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                                  If fi.FieldType Is GetType(String) Then shown &= CStr(fi.GetValue(d)) & vbLf
+                              Next
+                              d.DialogResult = DialogResult.OK
+                          End Sub)
         Return shown
     End Function
 
@@ -84,6 +91,31 @@ Public Class ConfiguratorTests
             Assert.True(f.ValidResults)
             Assert.Equal("0802.500 *DETAN-S-FV-M16-STAB-6000 (GS-2000-MO-2000-MO-2000-GS)*", calc.arlArtikelNummer(0))
             Assert.Empty(calc.liFehlerMeldungen)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A rod without forks gets its thread ends in frmStabGewinde, preset with the catalogue's
+    ''' thread lengths for its size; the threads chosen there go into the article.
+    ''' </summary>
+    <Fact>
+    Public Sub RodThreadEnds_TakeTheCatalogueLengths()
+        Dim calc As cCalculation_DetanKonfig = Nothing
+        Using f = NewInput(calc)
+            Try
+                Click(f, "radStab")
+                Enter(f, "cboMS_Gabel", enGabelConfig.Keine)
+                Answering(Sub() Click(f, "btnStabGewinde"), Sub(d)
+                                                                 M(d, "btnSetDefaults").PerformClick()
+                                                                 M(d, "btnOK").PerformClick()
+                                                             End Sub)
+                Assert.Equal(32, frmStabGewinde.GewMinLaenge)
+                Click(f, "Btn_Cal")
+                Assert.EndsWith("(LH = 32 mm Standard / RH = 32 mm Standard)", CStr(calc.arlArtikelNummer(0)))
+            Finally
+                frmStabGewinde.GewTyp_Links = enGewindetyp.ohne
+                frmStabGewinde.GewTyp_Rechts = enGewindetyp.ohne
+            End Try
         End Using
     End Sub
 
