@@ -96,7 +96,7 @@ Public Class PrintingTests
     <InlineData("radAlles", 1, 1)>
     Public Sub PrintGroup_WritesAPdfOfItsPages(choice As String, position As Integer, pages As Integer)
         Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before As Integer = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf").Length, 0)
+        Dim before As New HashSet(Of String)(If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf"), New String() {}))
         Using f As frmMain = NewProject()
             Data(f).CurrElementIndex = position
             ClickAnswering(f, "mnuPrint", Sub(d)
@@ -111,10 +111,8 @@ Public Class PrintingTests
         Dim pdf As String = Nothing
         For i As Integer = 1 To 60
             Threading.Thread.Sleep(500)
-            If Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder, "*.pdf").Length > before Then
-                pdf = Directory.GetFiles(pdfFolder, "*.pdf").OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
-                Exit For
-            End If
+            pdf = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf").FirstOrDefault(Function(p) Not before.Contains(p)), Nothing)
+            If pdf IsNot Nothing Then Exit For
         Next
         Assert.NotNull(pdf)
         Threading.Thread.Sleep(1000)
