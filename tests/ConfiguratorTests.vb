@@ -175,8 +175,9 @@ Public Class ConfiguratorTests
     End Sub
 
     ''' <summary>
-    ''' A cross sleeve needs 40° to 140° between the diagonals: a flatter bracing is refused and not
-    ''' calculated; the calculation itself notes a bracing without height.
+    ''' A cross sleeve or a circular plate needs 40° to 140° between the diagonals: a flatter or
+    ''' steeper bracing is refused and not calculated; the calculation itself notes a bracing
+    ''' without height.
     ''' </summary>
     <Fact>
     Public Sub CrossBracingAngles_AreChecked()
@@ -188,6 +189,9 @@ Public Class ConfiguratorTests
             Dim shown As String = Message(Sub() Click(f, "Btn_Cal"))
             Assert.Contains(Text("frmInput_Manuell_MsgBox_KV_Kreuzmuffe_ErrorMinWinkel"), shown)
             Assert.False(f.ValidResults)
+            Enter(f, "cboKV_KreuzVerbindung", 1)
+            Enter(f, "numKV_Hoehe", "3000")
+            Assert.Contains(Text("frmInput_Manuell_MsgBox_ErrorMinAngle"), Message(Sub() Click(f, "Btn_Cal")))
 
             Enter(f, "cboKV_KreuzVerbindung", 0)
             Enter(f, "numKV_Hoehe", "0")

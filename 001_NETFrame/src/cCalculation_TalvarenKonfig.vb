@@ -472,7 +472,7 @@ Partial Public Class cCalculation_DetanKonfig
 
                     strDurchm = .StabDurchmesser.ToString()
 
-                    Dim strTabName As String = "TalvarenMasstab"
+                    Dim strTabName As String = "DetanMasstab"
                     Dim intDBRow As Integer
 
                     intDBRow = 0
@@ -486,7 +486,7 @@ Partial Public Class cCalculation_DetanKonfig
 
                     ' Under Option Strict Off the cell is converted to Single implicitly, so it
                     ' must hold a number. DBNull throws InvalidCastException.
-                    KS_Lochkreis_fi_bei40 = dsTalvarenSystem.Tables(strTabName).Rows(intDBRow)(strDurchm)
+                    KS_Lochkreis_fi_bei40 = dsDetanSystem.Tables(strTabName).Rows(intDBRow)(strDurchm)
 
                     intDBRow = 1
 
@@ -494,7 +494,7 @@ Partial Public Class cCalculation_DetanKonfig
                         intDBRow = 9
                     End If
 
-                    KS_Aussen_fi_bei40 = dsTalvarenSystem.Tables(strTabName).Rows(intDBRow)(strDurchm)
+                    KS_Aussen_fi_bei40 = dsDetanSystem.Tables(strTabName).Rows(intDBRow)(strDurchm)
 
                     ' The circular plate splits each diagonal into two half-rods, four in all,
                     ' each ending at the hole circle. With D = 5000 and a hole circle of 200, each
