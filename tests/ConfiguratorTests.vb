@@ -221,4 +221,23 @@ Public Class ConfiguratorTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' In the main window both input forms follow every position: choosing another position after
+    ''' a change on the configurator asks to keep it, and Yes keeps the configurator's values.
+    ''' </summary>
+    <Fact>
+    Public Sub ChangedConfiguration_IsKeptWhenAnotherPositionIsChosen()
+        Using main As New frmMain
+            main.Show()
+            Application.DoEvents()
+            CType(M(main, "tabMain"), TabControl).SelectedIndex = enPositionType.Konfiguration
+            Dim f As frmInput_Manuell = CType(M(main, "wInput_Manuell"), frmInput_Manuell)
+            Enter(f, "numAnzahl", "5")
+            Answering(Sub() M(M(main, "wProjectExplorer"), "mnuConNew").PerformClick(), Sub(d) d.DialogResult = DialogResult.Yes)
+            Dim data As cDataList = CType(M(main, "_Data"), cDataList)
+            Assert.Equal(1, data.CurrElementIndex)
+            Assert.Equal(5, data(0).Anzahl)
+        End Using
+    End Sub
+
 End Class

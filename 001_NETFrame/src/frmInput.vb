@@ -819,7 +819,7 @@ Partial Public Class frmInput
     End Sub
 
     Public Sub SaveValuesResult_EventHandler(ByVal userAnswer As Boolean) Handles _Data.SaveValuesResult
-        If userAnswer = True Then
+        If userAnswer = True And Me.Visible Then
 
             ' Also moves the begin-edit baseline to the values just saved, so they no longer count
             ' as changes.

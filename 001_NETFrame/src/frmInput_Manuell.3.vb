@@ -345,8 +345,11 @@ Partial Public Class frmInput_Manuell
 
 #Region " Handler der Maske"
 
+    ''' <summary>
+    ''' Both input forms follow every position; the one shown writes its values.
+    ''' </summary>
     Public Sub SaveValuesResult_EventHandler(ByVal userAnswer As Boolean) Handles _Data.SaveValuesResult
-        If userAnswer = True Then
+        If userAnswer = True And Me.Visible Then
             SaveInputValuesToCurrElement()
             SaveInputValuesToDataElement(_Data.LocalDataElementAtBeginEdit)
         End If

@@ -235,6 +235,8 @@ Partial Public Class frmMain
         wProjectExplorer.Display(_Data)
         ' Joined once the first position has filled the design input.
         AddHandler _Data.BeforeIndexChanged, AddressOf wInput._Data_BeforeIndexChanged
+        ' The configurator's values of a configuration position, for the check for changes.
+        AddHandler _Data.BeforeIndexChanged, Sub() SaveInputValuesToDataElement(_Data.LocalDataElement)
     End Sub
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
