@@ -29,6 +29,7 @@ Partial Class frmLieferzeitenRohre
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLieferzeitenRohre))
         Me.lvwRohre = New System.Windows.Forms.ListView()
         Me.colRohr = New System.Windows.Forms.ColumnHeader()
         Me.colStahl = New System.Windows.Forms.ColumnHeader()
@@ -44,59 +45,47 @@ Partial Class frmLieferzeitenRohre
         Me.lvwRohre.FullRowSelect = True
         Me.lvwRohre.GridLines = True
         Me.lvwRohre.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
-        Me.lvwRohre.Location = New System.Drawing.Point(12, 12)
+        resources.ApplyResources(Me.lvwRohre, "lvwRohre")
         Me.lvwRohre.MultiSelect = False
         Me.lvwRohre.Name = "lvwRohre"
-        Me.lvwRohre.Size = New System.Drawing.Size(360, 300)
-        Me.lvwRohre.TabIndex = 0
         Me.lvwRohre.View = System.Windows.Forms.View.Details
         '
         'colRohr
         '
-        Me.colRohr.Text = "Rohr D / t [mm]"
-        Me.colRohr.Width = 130
+        resources.ApplyResources(Me.colRohr, "colRohr")
         '
         'colStahl
         '
-        Me.colStahl.Text = "Stahl"
-        Me.colStahl.Width = 105
+        resources.ApplyResources(Me.colStahl, "colStahl")
         '
         'colEdelstahl
         '
-        Me.colEdelstahl.Text = "Edelstahl"
-        Me.colEdelstahl.Width = 105
+        resources.ApplyResources(Me.colEdelstahl, "colEdelstahl")
         '
         'lblHinweis
         '
-        Me.lblHinweis.Location = New System.Drawing.Point(12, 320)
+        resources.ApplyResources(Me.lblHinweis, "lblHinweis")
         Me.lblHinweis.Name = "lblHinweis"
-        Me.lblHinweis.Size = New System.Drawing.Size(360, 18)
-        Me.lblHinweis.TabIndex = 1
-        Me.lblHinweis.Text = "Lieferzeiten auf Anfrage."
         '
         'Line3D2
         '
         Me.Line3D2.Color1 = System.Drawing.Color.DarkGray
         Me.Line3D2.Color2 = System.Drawing.Color.White
-        Me.Line3D2.Location = New System.Drawing.Point(12, 344)
+        resources.ApplyResources(Me.Line3D2, "Line3D2")
         Me.Line3D2.Name = "Line3D2"
-        Me.Line3D2.Size = New System.Drawing.Size(360, 2)
         Me.Line3D2.TabStop = False
         '
         'btnClose
         '
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnClose.Location = New System.Drawing.Point(297, 356)
+        resources.ApplyResources(Me.btnClose, "btnClose")
         Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(75, 23)
-        Me.btnClose.TabIndex = 2
-        Me.btnClose.Text = "Schließen"
         '
         'frmLieferzeitenRohre
         '
         Me.AcceptButton = Me.btnClose
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(384, 391)
+        resources.ApplyResources(Me, "$this")
         Me.Controls.Add(Me.lvwRohre)
         Me.Controls.Add(Me.lblHinweis)
         Me.Controls.Add(Me.Line3D2)
@@ -106,8 +95,6 @@ Partial Class frmLieferzeitenRohre
         Me.MinimizeBox = False
         Me.Name = "frmLieferzeitenRohre"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Lieferzeiten Rohre"
         Me.ResumeLayout(False)
 
     End Sub

@@ -17,11 +17,12 @@ Partial Public Class frmLieferzeitenRohre
                                                       "168,3 / 4,5", "219,1 / 5,0"}
 
     Private Sub frmLieferzeitenRohre_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)
         lvwRohre.BeginUpdate()
         For Each rohr As String In _RohrAbmessungen_Stahl
             Dim item As ListViewItem = lvwRohre.Items.Add(rohr)
-            item.SubItems.Add("lieferbar")
-            item.SubItems.Add(If(Array.IndexOf(_RohrAbmessungen_Edelstahl, rohr) >= 0, "lieferbar", "–"))
+            item.SubItems.Add(resources.GetString("Lieferbar"))
+            item.SubItems.Add(If(Array.IndexOf(_RohrAbmessungen_Edelstahl, rohr) >= 0, resources.GetString("Lieferbar"), "–"))
         Next
         lvwRohre.EndUpdate()
     End Sub

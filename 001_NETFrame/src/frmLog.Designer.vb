@@ -25,6 +25,7 @@ Partial Class frmLog
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLog))
         Me.rtbLog = New System.Windows.Forms.RichTextBox()
         Me.panBottom = New System.Windows.Forms.Panel()
         Me.btnClose = New System.Windows.Forms.Button()
@@ -34,41 +35,32 @@ Partial Class frmLog
         'rtbLog
         '
         Me.rtbLog.BackColor = System.Drawing.SystemColors.Window
-        Me.rtbLog.Dock = System.Windows.Forms.DockStyle.Fill
+        resources.ApplyResources(Me.rtbLog, "rtbLog")
         Me.rtbLog.Name = "rtbLog"
         Me.rtbLog.ReadOnly = True
-        Me.rtbLog.TabIndex = 1
         '
         'panBottom
         '
         Me.panBottom.Controls.Add(Me.btnClose)
-        Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        resources.ApplyResources(Me.panBottom, "panBottom")
         Me.panBottom.Name = "panBottom"
-        Me.panBottom.Size = New System.Drawing.Size(600, 40)
-        Me.panBottom.TabIndex = 0
         '
         'btnClose
         '
-        Me.btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        resources.ApplyResources(Me.btnClose, "btnClose")
         Me.btnClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnClose.Location = New System.Drawing.Point(513, 8)
         Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(75, 23)
-        Me.btnClose.TabIndex = 0
-        Me.btnClose.Text = "Schließen"
         '
         'frmLog
         '
         Me.CancelButton = Me.btnClose
-        Me.ClientSize = New System.Drawing.Size(600, 450)
+        resources.ApplyResources(Me, "$this")
         Me.Controls.Add(Me.rtbLog)
         Me.Controls.Add(Me.panBottom)
         Me.MinimizeBox = False
         Me.Name = "frmLog"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Änderungsprotokoll"
         Me.panBottom.ResumeLayout(False)
         Me.ResumeLayout(False)
 

@@ -35,6 +35,7 @@ Partial Class frmOptions
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmOptions))
         Me.grpAddressOnPrintout = New System.Windows.Forms.GroupBox()
         Me.rbStandard = New System.Windows.Forms.RadioButton()
         Me.rbNewMarkets_Portugal = New System.Windows.Forms.RadioButton()
@@ -61,117 +62,88 @@ Partial Class frmOptions
         Me.grpAddressOnPrintout.Controls.Add(Me.txtNewMarkets_Spain)
         Me.grpAddressOnPrintout.Controls.Add(Me.rbAlternative)
         Me.grpAddressOnPrintout.Controls.Add(Me.txtAlternative)
-        Me.grpAddressOnPrintout.Location = New System.Drawing.Point(12, 12)
+        resources.ApplyResources(Me.grpAddressOnPrintout, "grpAddressOnPrintout")
         Me.grpAddressOnPrintout.Name = "grpAddressOnPrintout"
-        Me.grpAddressOnPrintout.Size = New System.Drawing.Size(460, 210)
-        Me.grpAddressOnPrintout.TabIndex = 0
         Me.grpAddressOnPrintout.TabStop = False
-        Me.grpAddressOnPrintout.Text = "Adresse auf dem Ausdruck"
         '
         'rbStandard
         '
         Me.rbStandard.AutoSize = True
         Me.rbStandard.Checked = True
-        Me.rbStandard.Location = New System.Drawing.Point(12, 22)
+        resources.ApplyResources(Me.rbStandard, "rbStandard")
         Me.rbStandard.Name = "rbStandard"
-        Me.rbStandard.TabIndex = 0
         Me.rbStandard.TabStop = True
-        Me.rbStandard.Text = "Standard (Kontaktadresse)"
         '
         'rbNewMarkets_Portugal
         '
         Me.rbNewMarkets_Portugal.AutoSize = True
-        Me.rbNewMarkets_Portugal.Location = New System.Drawing.Point(12, 48)
+        resources.ApplyResources(Me.rbNewMarkets_Portugal, "rbNewMarkets_Portugal")
         Me.rbNewMarkets_Portugal.Name = "rbNewMarkets_Portugal"
-        Me.rbNewMarkets_Portugal.TabIndex = 1
-        Me.rbNewMarkets_Portugal.Text = "Neue Märkte Portugal"
         '
         'txtNewMarkets_Portugal
         '
-        Me.txtNewMarkets_Portugal.Location = New System.Drawing.Point(30, 74)
+        resources.ApplyResources(Me.txtNewMarkets_Portugal, "txtNewMarkets_Portugal")
         Me.txtNewMarkets_Portugal.Name = "txtNewMarkets_Portugal"
-        Me.txtNewMarkets_Portugal.Size = New System.Drawing.Size(416, 20)
-        Me.txtNewMarkets_Portugal.TabIndex = 2
         '
         'rbNewMarkets_Spain
         '
         Me.rbNewMarkets_Spain.AutoSize = True
-        Me.rbNewMarkets_Spain.Location = New System.Drawing.Point(12, 100)
+        resources.ApplyResources(Me.rbNewMarkets_Spain, "rbNewMarkets_Spain")
         Me.rbNewMarkets_Spain.Name = "rbNewMarkets_Spain"
-        Me.rbNewMarkets_Spain.TabIndex = 3
-        Me.rbNewMarkets_Spain.Text = "Neue Märkte Spanien"
         '
         'txtNewMarkets_Spain
         '
-        Me.txtNewMarkets_Spain.Location = New System.Drawing.Point(30, 126)
+        resources.ApplyResources(Me.txtNewMarkets_Spain, "txtNewMarkets_Spain")
         Me.txtNewMarkets_Spain.Name = "txtNewMarkets_Spain"
-        Me.txtNewMarkets_Spain.Size = New System.Drawing.Size(416, 20)
-        Me.txtNewMarkets_Spain.TabIndex = 4
         '
         'rbAlternative
         '
         Me.rbAlternative.AutoSize = True
-        Me.rbAlternative.Location = New System.Drawing.Point(12, 152)
+        resources.ApplyResources(Me.rbAlternative, "rbAlternative")
         Me.rbAlternative.Name = "rbAlternative"
-        Me.rbAlternative.TabIndex = 5
-        Me.rbAlternative.Text = "Andere Adresse"
         '
         'txtAlternative
         '
-        Me.txtAlternative.Location = New System.Drawing.Point(30, 178)
+        resources.ApplyResources(Me.txtAlternative, "txtAlternative")
         Me.txtAlternative.Name = "txtAlternative"
-        Me.txtAlternative.Size = New System.Drawing.Size(416, 20)
-        Me.txtAlternative.TabIndex = 6
         '
         'grpPlusTools
         '
         Me.grpPlusTools.Controls.Add(Me.lblPlusTools)
-        Me.grpPlusTools.Location = New System.Drawing.Point(12, 230)
+        resources.ApplyResources(Me.grpPlusTools, "grpPlusTools")
         Me.grpPlusTools.Name = "grpPlusTools"
-        Me.grpPlusTools.Size = New System.Drawing.Size(460, 50)
-        Me.grpPlusTools.TabIndex = 1
         Me.grpPlusTools.TabStop = False
-        Me.grpPlusTools.Text = "PLUS-Tools"
         '
         'lblPlusTools
         '
-        Me.lblPlusTools.Location = New System.Drawing.Point(12, 22)
+        resources.ApplyResources(Me.lblPlusTools, "lblPlusTools")
         Me.lblPlusTools.Name = "lblPlusTools"
-        Me.lblPlusTools.Size = New System.Drawing.Size(434, 18)
-        Me.lblPlusTools.TabIndex = 0
         '
         'Line3D2
         '
         Me.Line3D2.Color1 = System.Drawing.Color.DarkGray
         Me.Line3D2.Color2 = System.Drawing.Color.White
-        Me.Line3D2.Location = New System.Drawing.Point(12, 290)
+        resources.ApplyResources(Me.Line3D2, "Line3D2")
         Me.Line3D2.Name = "Line3D2"
-        Me.Line3D2.Size = New System.Drawing.Size(460, 2)
         Me.Line3D2.TabStop = False
         '
         'btnOK
         '
         Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.btnOK.Location = New System.Drawing.Point(316, 302)
+        resources.ApplyResources(Me.btnOK, "btnOK")
         Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(75, 23)
-        Me.btnOK.TabIndex = 2
-        Me.btnOK.Text = "OK"
         '
         'btnCancel
         '
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCancel.Location = New System.Drawing.Point(397, 302)
+        resources.ApplyResources(Me.btnCancel, "btnCancel")
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
-        Me.btnCancel.TabIndex = 3
-        Me.btnCancel.Text = "Abbrechen"
         '
         'frmOptions
         '
         Me.AcceptButton = Me.btnOK
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(484, 337)
+        resources.ApplyResources(Me, "$this")
         Me.Controls.Add(Me.grpAddressOnPrintout)
         Me.Controls.Add(Me.grpPlusTools)
         Me.Controls.Add(Me.Line3D2)
@@ -182,8 +154,6 @@ Partial Class frmOptions
         Me.MinimizeBox = False
         Me.Name = "frmOptions"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Optionen"
         Me.grpAddressOnPrintout.ResumeLayout(False)
         Me.grpAddressOnPrintout.PerformLayout()
         Me.grpPlusTools.ResumeLayout(False)

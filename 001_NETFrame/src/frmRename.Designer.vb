@@ -27,6 +27,7 @@ Partial Class frmRename
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmRename))
         Me.lblPositionsName = New System.Windows.Forms.Label()
         Me.txtPositionsName = New System.Windows.Forms.TextBox()
         Me.Line3D2 = New SellaVia.Windows.Line3D()
@@ -37,50 +38,39 @@ Partial Class frmRename
         'lblPositionsName
         '
         Me.lblPositionsName.AutoSize = True
-        Me.lblPositionsName.Location = New System.Drawing.Point(12, 15)
+        resources.ApplyResources(Me.lblPositionsName, "lblPositionsName")
         Me.lblPositionsName.Name = "lblPositionsName"
-        Me.lblPositionsName.TabIndex = 0
-        Me.lblPositionsName.Text = "Positionsname:"
         '
         'txtPositionsName
         '
-        Me.txtPositionsName.Location = New System.Drawing.Point(12, 35)
+        resources.ApplyResources(Me.txtPositionsName, "txtPositionsName")
         Me.txtPositionsName.Name = "txtPositionsName"
-        Me.txtPositionsName.Size = New System.Drawing.Size(290, 20)
-        Me.txtPositionsName.TabIndex = 1
         '
         'Line3D2
         '
         Me.Line3D2.Color1 = System.Drawing.Color.DarkGray
         Me.Line3D2.Color2 = System.Drawing.Color.White
-        Me.Line3D2.Location = New System.Drawing.Point(12, 68)
+        resources.ApplyResources(Me.Line3D2, "Line3D2")
         Me.Line3D2.Name = "Line3D2"
-        Me.Line3D2.Size = New System.Drawing.Size(290, 2)
         Me.Line3D2.TabStop = False
         '
         'btnOK
         '
         Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.btnOK.Location = New System.Drawing.Point(146, 80)
+        resources.ApplyResources(Me.btnOK, "btnOK")
         Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(75, 23)
-        Me.btnOK.TabIndex = 2
-        Me.btnOK.Text = "OK"
         '
         'btnCancel
         '
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCancel.Location = New System.Drawing.Point(227, 80)
+        resources.ApplyResources(Me.btnCancel, "btnCancel")
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
-        Me.btnCancel.TabIndex = 3
-        Me.btnCancel.Text = "Abbrechen"
         '
         'frmRename
         '
         Me.AcceptButton = Me.btnOK
         Me.CancelButton = Me.btnCancel
-        Me.ClientSize = New System.Drawing.Size(314, 115)
+        resources.ApplyResources(Me, "$this")
         Me.Controls.Add(Me.lblPositionsName)
         Me.Controls.Add(Me.txtPositionsName)
         Me.Controls.Add(Me.Line3D2)
@@ -91,8 +81,6 @@ Partial Class frmRename
         Me.MinimizeBox = False
         Me.Name = "frmRename"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = "Position umbenennen"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
