@@ -218,12 +218,12 @@ Partial Public Class frmMain
         wProject = New frmProject
         wVorschau = New frmVorschau
         wResult = New frmResult
-        DockWinInControl(wProjectExplorer, panProjectExplorer)
-        DockWinInControl(wInput, PanelInput)
-        DockWinInControl(wInput_Manuell, PanelInput)
-        DockWinInControl(wProject, PanelInput)
-        DockWinInControl(wVorschau, PanelVorschau)
-        DockWinInControl(wResult, PanelOutput)
+        frmSplash.DockWinInControl(wProjectExplorer, panProjectExplorer)
+        frmSplash.DockWinInControl(wInput, PanelInput)
+        frmSplash.DockWinInControl(wInput_Manuell, PanelInput)
+        frmSplash.DockWinInControl(wProject, PanelInput)
+        frmSplash.DockWinInControl(wVorschau, PanelVorschau)
+        frmSplash.DockWinInControl(wResult, PanelOutput)
 
         wResult.Display(_Calculation, _Calculation_DetanConfig)
         wVorschau.CurrentPositionData = _Calculation_DetanConfig.PositionData
@@ -241,13 +241,6 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         e.Cancel = Not SaveChangesAsked()
-    End Sub
-
-    Private Sub DockWinInControl(ByVal wForm As Form, ByVal Cont As Control)
-        wForm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        wForm.TopLevel = False
-        wForm.Dock = DockStyle.Fill
-        Cont.Controls.Add(wForm)
     End Sub
 
     ''' <summary>

@@ -150,7 +150,7 @@ Partial Public Class frmSplash
             Next
         End If
     End Sub
-    Private Sub DockWinInControl(ByVal wForm As Form, _
+    Friend Shared Sub DockWinInControl(ByVal wForm As Form, _
         ByVal Cont As Control)
         wForm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         wForm.TopLevel = False
