@@ -32,13 +32,13 @@ Partial Public Class frmInput
     ''' Index 0 is auto and the last entry is the special D/t tube. Entries use a decimal comma and
     ''' need a "/" after the diameter.
     ''' </summary>
-    Dim arrRohrAbmessungen_Stahl() As String = {"auto", "42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9", "76,1 / 2,9",
+    Friend Shared arrRohrAbmessungen_Stahl() As String = {"auto", "42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9", "76,1 / 2,9",
                                                 "88,9 / 3,2", "114,3 / 3,6", "139,7 / 4,0",
                                                 "168,3 / 4,5", "219,1 / 5,0", "273,0 / 6,3",
                                                 "323,9 / 7,1", "355,6 / 7,1", "406,4 / 7,1",
                                                 "457,0 / 7,1", "508,0 / 7,1", "610,0 / 7,1", " D / t "}
 
-    Dim arrRohrAbmessungen_Edelstahl() As String = {"auto", "42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9",
+    Friend Shared arrRohrAbmessungen_Edelstahl() As String = {"auto", "42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9",
                                                 "76,1 / 2,9", "88,9 / 3,2", "114,3 / 3,6", "139,7 / 4,0",
                                                 "168,3 / 4,5", "219,1 / 5,0", " D / t "}
 

@@ -4,25 +4,15 @@
 ''' </summary>
 Partial Public Class frmLieferzeitenRohre
 
-    ''' <summary>
-    ''' The tube sizes of frmInput's tube lists, without "auto" and the special D / t tube.
-    ''' </summary>
-    Private _RohrAbmessungen_Stahl() As String = {"42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9", "76,1 / 2,9",
-                                                  "88,9 / 3,2", "114,3 / 3,6", "139,7 / 4,0",
-                                                  "168,3 / 4,5", "219,1 / 5,0", "273,0 / 6,3",
-                                                  "323,9 / 7,1", "355,6 / 7,1", "406,4 / 7,1",
-                                                  "457,0 / 7,1", "508,0 / 7,1", "610,0 / 7,1"}
-    Private _RohrAbmessungen_Edelstahl() As String = {"42,4 / 2,6", "54,0 / 2,6", "60,3 / 2,9",
-                                                      "76,1 / 2,9", "88,9 / 3,2", "114,3 / 3,6", "139,7 / 4,0",
-                                                      "168,3 / 4,5", "219,1 / 5,0"}
-
     Private Sub frmLieferzeitenRohre_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim resources As New System.ComponentModel.ComponentResourceManager(Me.GetType)
         lvwRohre.BeginUpdate()
-        For Each rohr As String In _RohrAbmessungen_Stahl
+        ' frmInput's tube lists, without "auto" (first) and the special D / t tube (last).
+        For i As Integer = 1 To frmInput.arrRohrAbmessungen_Stahl.Length - 2
+            Dim rohr As String = frmInput.arrRohrAbmessungen_Stahl(i)
             Dim item As ListViewItem = lvwRohre.Items.Add(rohr)
             item.SubItems.Add(resources.GetString("Lieferbar"))
-            item.SubItems.Add(If(Array.IndexOf(_RohrAbmessungen_Edelstahl, rohr) >= 0, resources.GetString("Lieferbar"), "–"))
+            item.SubItems.Add(If(Array.IndexOf(frmInput.arrRohrAbmessungen_Edelstahl, rohr) >= 0, resources.GetString("Lieferbar"), "–"))
         Next
         lvwRohre.EndUpdate()
     End Sub
