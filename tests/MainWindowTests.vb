@@ -175,4 +175,71 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' An emptied number field stands for its last valid value: the parts list, chosen while the
+    ''' design's system length is empty, takes that value and the field shows it again.
+    ''' </summary>
+    <Fact>
+    Public Sub EmptiedSystemLength_PartsListTakesItsLastValue()
+        Using f As frmMain = NewMain()
+            Dim length As Control = CType(M(M(f, "wInput"), "numSysLaenge"), Control)
+            Dim before As String = length.Text
+            length.Text = ""
+            Answering(Sub() Click(f, "mnuPartsList"), Sub(d) d.DialogResult = DialogResult.Cancel)
+            Assert.Equal(CDbl(before), Data(f).LocalDataElement.Sl)
+            Assert.Equal(before, length.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The configurator's bracing height left empty is checked and calculated as its last valid
+    ''' value.
+    ''' </summary>
+    <Fact>
+    Public Sub EmptiedBracingHeight_LeftAndCalculatedAsItsLastValue()
+        Using f As frmMain = NewMain()
+            CType(M(f, "tabMain"), TabControl).SelectedIndex = enPositionType.Konfiguration
+            Dim wInput As frmInput_Manuell = CType(M(f, "wInput_Manuell"), frmInput_Manuell)
+            CType(M(wInput, "radKreuzverband"), RadioButton).PerformClick()
+            CType(M(wInput, "cboKV_KreuzVerbindung"), ComboBox).SelectedIndex = enKreuzVerbindung.Kreuzmuffe
+            Dim height As Control = CType(M(wInput, "numKV_Hoehe"), Control)
+            Dim before As String = height.Text
+            height.Focus()
+            Application.DoEvents()
+            height.Text = ""
+            CType(M(wInput, "numKV_Breite"), Control).Focus()
+            Application.DoEvents()
+            Assert.Equal(before, height.Text)
+            height.Text = ""
+            CType(M(wInput, "Btn_Cal"), Button).PerformClick()
+            Assert.Equal(CSng(before), CType(M(wInput, "_Calculation"), cCalculation_DetanKonfig).PositionData.DetanConfig.Kreuzverband.Hoehe)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A name typed in the design input renames the position in the explorer and the data; the
+    ''' name of another position is refused and the last name put back.
+    ''' </summary>
+    <Fact>
+    Public Sub DesignInputPositionName_RenamesThePosition()
+        Using f As frmMain = NewMain()
+            Click(M(f, "wProjectExplorer"), "mnuConNew")
+            Dim name As TextBox = CType(M(M(f, "wInput"), "txtPositionName"), TextBox)
+            Dim rename = Sub(text As String)
+                             name.Focus()
+                             Application.DoEvents()
+                             name.Text = text
+                             CType(M(M(f, "wInput"), "numSysLaenge"), Control).Focus()
+                             Application.DoEvents()
+                         End Sub
+            rename("Dach")
+            Assert.Equal("Dach", Data(f)(1).Position)
+            Assert.Equal("Dach", PositionNodes(f)(1).Text)
+            Answering(Sub() rename("Pos 1"), Sub(d) d.DialogResult = DialogResult.OK)
+            Assert.Equal("Dach", name.Text)
+            Assert.Equal("Dach", Data(f)(1).Position)
+            Assert.Equal("Pos 1", PositionNodes(f)(0).Text)
+        End Using
+    End Sub
+
 End Class

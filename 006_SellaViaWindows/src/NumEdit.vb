@@ -31,6 +31,7 @@ Public Class NumEdit
     Private _AcceptedText As String = ""
     Private _ValidText As String = ""
     Private _Reverting As Boolean = False
+    Private _Typing As Boolean = False
 
     ''' <summary>
     ''' Set by every edit of any NumEdit; the forms read it to decide whether to save, and reset it.
@@ -71,9 +72,21 @@ Public Class NumEdit
         End Set
     End Property
 
+    ''' <summary>
+    ''' The text; while it is empty or no number, the last valid value, which the field shows again
+    ''' unless its own TextChanged is being handled (the text is being typed).
+    ''' </summary>
     Public Property Value() As String
         Get
-            Return Text
+            Dim number As Double
+            If _RangeOfValue = RangeValue.Int OrElse Double.TryParse(Text, NumberStyles.Float, CultureInfo.CurrentCulture, number) Then Return Text
+            If Not _Typing Then
+                _Reverting = True
+                Text = _ValidText
+                _AcceptedText = Text
+                _Reverting = False
+            End If
+            Return _ValidText
         End Get
         Set(ByVal value As String)
             Text = value
@@ -110,7 +123,9 @@ Public Class NumEdit
         End If
         _AcceptedText = Text
         _Changed = True
+        _Typing = True
         MyBase.OnTextChanged(e)
+        _Typing = False
     End Sub
 
     ''' <summary>
