@@ -16,4 +16,19 @@ Partial Public Class frmBasis
         Dim linGrBrush As New LinearGradientBrush(rec, Color.Blue, Color.White, LinearGradientMode.Vertical)
 
     End Sub
+
+    ''' <summary>
+    ''' A position name must not be empty nor the name of another position of data; the name of
+    ''' another position is refused with a message.
+    ''' </summary>
+    Protected Shared Function IsPositionNameValid(ByVal data As cDataList, ByVal name As String) As Boolean
+        For x As Integer = 0 To data.Count - 1
+            If x <> data.CurrElementIndex AndAlso data(x).Position.Equals(name) Then
+                MessageBox.Show(My.Resources.frmInput_NameAlreadyExists, "DETAN")
+                Return False
+            End If
+        Next
+        Return name <> ""
+    End Function
+
 End Class

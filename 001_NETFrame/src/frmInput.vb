@@ -1351,6 +1351,39 @@ Partial Public Class frmInput
         End If
     End Sub
 
+    ''' <summary>
+    ''' Renaming the position by hand, as in the configurator: the name before the edit is kept for
+    ''' Escape and for a name that is refused; meanwhile the position and its tree node follow the
+    ''' text.
+    ''' </summary>
+    Private Sub txtPositionName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.Enter
+        strPosNameBackup = txtPositionName.Text
+        _bRenameMode = True
+    End Sub
+
+    Private Sub txtPositionName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPositionName.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            txtPositionName_Leave(sender, e)
+            txtPositionName_Enter(sender, e)
+        ElseIf e.KeyCode = Keys.Escape Then
+            txtPositionName.Text = strPosNameBackup
+        End If
+    End Sub
+
+    Private Sub txtPositionName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.TextChanged
+        If Not _bRenameMode OrElse _Data.CurrElement Is Nothing Then Exit Sub
+        _Data.CurrElement.Position = txtPositionName.Text
+        _Data.LocalDataElement.Position = txtPositionName.Text
+        RaiseEvent PositionStringChanged()
+    End Sub
+
+    Private Sub txtPositionName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.Leave
+        If Not _bRenameMode OrElse _Data.CurrElement Is Nothing Then Exit Sub
+        If Not IsPositionNameValid(_Data, txtPositionName.Text) Then txtPositionName.Text = strPosNameBackup
+        If txtPositionName.Text <> strPosNameBackup Then _Data.BasicDataChanged = True
+        _bRenameMode = False
+    End Sub
+
 #End Region ' Eigenschaft zur Laufzeit
 
     Private Sub btnRohrDt_Click(sender As Object, e As EventArgs) Handles btnRohrDt.Click

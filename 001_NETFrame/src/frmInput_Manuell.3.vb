@@ -448,15 +448,7 @@ Partial Public Class frmInput_Manuell
     ''' </summary>
     Private Sub txtPositionName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPositionName.Leave
         If Not _flag OrElse _Data.CurrElement Is Nothing Then Exit Sub
-        Dim isNameValid As Boolean = (txtPositionName.Text <> "")
-        For x As Integer = 0 To _Data.Count - 1
-            If x <> _Data.CurrElementIndex AndAlso _Data(x).Position.Equals(txtPositionName.Text) Then
-                MessageBox.Show(My.Resources.frmInput_NameAlreadyExists, "DETAN")
-                isNameValid = False
-                Exit For
-            End If
-        Next
-        If Not isNameValid Then txtPositionName.Text = strPosNameBackup
+        If Not IsPositionNameValid(_Data, txtPositionName.Text) Then txtPositionName.Text = strPosNameBackup
         If txtPositionName.Text <> strPosNameBackup Then _Data.BasicDataChanged = True
         _flag = False
     End Sub
