@@ -120,8 +120,9 @@ Public Class frmLibraryExample
 
     Private Sub txtLength_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim mm As Double
-        If MeasurementConverter.TryParse(txtLength.Text, Linear.mm, mm) Then
-            lblParsed.Text = String.Format("= {0} mm  = {1}", mm, Linear.Parse(txtLength.Text).ToString(Linear.Inch, True))
+        Dim length As Linear = Nothing
+        If Linear.TryParse(txtLength.Text, length) AndAlso MeasurementConverter.TryParse(txtLength.Text, Linear.mm, mm) Then
+            lblParsed.Text = String.Format("= {0} mm  = {1}", mm, length.ToString(Linear.Inch, True))
             stsParsed.Status = VisualStatus.eVisualStatus.Okey
         Else
             lblParsed.Text = "kein Maß mit bekannter Einheit"
