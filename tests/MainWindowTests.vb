@@ -235,6 +235,7 @@ Public Class MainWindowTests
             rename("Dach")
             Assert.Equal("Dach", Data(f)(1).Position)
             Assert.Equal("Dach", PositionNodes(f)(1).Text)
+            Assert.Equal("Dach", CType(M(M(f, "wInput_Manuell"), "txtPositionName"), TextBox).Text)
             Answering(Sub() rename("Pos 1"), Sub(d) d.DialogResult = DialogResult.OK)
             Assert.Equal("Dach", name.Text)
             Assert.Equal("Dach", Data(f)(1).Position)

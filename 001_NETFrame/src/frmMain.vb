@@ -332,8 +332,13 @@ Partial Public Class frmMain
         ToolStripStatusLabel_Status.Text = text
     End Sub
 
+    ''' <summary>
+    ''' A name typed in one input form: the explorer and the other input form follow it.
+    ''' </summary>
     Private Sub wInput_PositionStringChanged() Handles wInput.PositionStringChanged, wInput_Manuell.PositionStringChanged
         wProjectExplorer.Update_Position()
+        wInput.txtPositionName.Text = _Data.CurrElement.Position
+        wInput_Manuell.txtPositionName.Text = _Data.CurrElement.Position
     End Sub
 
     ''' <summary>
