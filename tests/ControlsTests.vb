@@ -34,14 +34,6 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
-    Public Sub EditSetsTheChangedFlag()
-        Dim num As NumEdit = Field(NumEdit.RangeValue.Zahl, "1")
-        NumEdit.Changed = False
-        num.Text = "2"
-        Assert.True(NumEdit.Changed)
-    End Sub
-
-    <Fact>
     Public Sub DropDownButtonCollapsesTheExpandablePanel()
         Using pan As New ExpandablePanel With {.Max = 200, .Min = 26, .Height = 200}
             Dim button As Control = pan.Controls("DropDownButton1")

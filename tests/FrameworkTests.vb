@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Xml
 Imports SellaVia
 Imports SellaVia.Data
 Imports SellaVia.StringSplitter
@@ -36,54 +35,6 @@ Public Class FrameworkTests
         Assert.True(calc.Error(3))
         Assert.True(calc.Item(3))
         Assert.False(calc.Error(1))
-    End Sub
-
-    ''' <summary>
-    ''' The Project node as cDataList.GetXML writes it: escaped values in ' quotes, then every '
-    ''' turned into ".
-    ''' </summary>
-    Private Shared Function ProjectXml(ByVal project As StructureProject) As String
-        Dim xml As String = "<?xml version='1.0' encoding='ISO-8859-1'?><DOCUMENT ><HEADER><Project>"
-        For i As Integer = 0 To 2
-            xml &= "<BP_" & i & " value='" & project.BP(i).EscapeXMLChars() & "' />"
-        Next
-        xml &= "<Adr_0 value='" & project.Adr(0).EscapeXMLChars() & "' />"
-        xml &= "<Adr_1 value='" & project.Adr(1).EscapeXMLChars() & "' />"
-        xml &= "<PrNr value='" & project.PrNr.EscapeXMLChars() & "' />"
-        xml &= "</Project></HEADER></DOCUMENT>"
-        Return Replace(xml, "'", Chr(34))
-    End Function
-
-    <Fact>
-    Public Sub EscapedTextReadsBackUnchanged()
-        Dim text As String = "Halle ""Süd"" & Co's <Anbau> 5 > 3"
-        Dim doc As New XmlDocument
-        doc.LoadXml(Replace("<Project><BP_0 value='" & text.EscapeXMLChars() & "' /></Project>", "'", Chr(34)))
-        Assert.Equal(text, doc.SelectSingleNode("Project/BP_0").Attributes("value").Value)
-        Assert.Equal("", CType(Nothing, String).EscapeXMLChars())
-    End Sub
-
-    <Fact>
-    Public Sub ProjectLoadReadsBackWhatTheDataListWrites()
-        Dim written As New StructureProject
-        written.BP(0) = "Neubau Messehalle"
-        written.BP(1) = "Dach ""Nord"" & Süd"
-        written.BP(2) = "Achse <A-C>"
-        written.Adr(0) = "Ing.-Büro O'Neill"
-        written.Adr(1) = "Musterstadt"
-        written.PrNr = "2024/17"
-        Dim doc As New XmlDocument
-        doc.LoadXml(ProjectXml(written))
-
-        Dim read As New StructureProject
-        DirectCast(read, DataElement).Load(doc.DocumentElement.SelectSingleNode("HEADER").SelectSingleNode("Project"))
-
-        For i As Integer = 0 To 2
-            Assert.Equal(written.BP(i), read.BP(i))
-        Next
-        Assert.Equal(written.Adr(0), read.Adr(0))
-        Assert.Equal(written.Adr(1), read.Adr(1))
-        Assert.Equal(written.PrNr, read.PrNr)
     End Sub
 
     <Fact>

@@ -113,17 +113,26 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A steel tube for 40 kN compression over 2000 mm: the smallest tube that carries it, with
+    ''' its buckling utilisation, and its fork; the preview shows the tube.
+    ''' </summary>
     <Fact>
     Public Sub DesignCalculation_FillsResultsAndPreview()
         Using f As frmMain = NewMain()
             Dim wInput As Object = M(f, "wInput")
-            CType(M(wInput, "cboStabTyp"), ComboBox).SelectedIndex = 0
+            CType(M(wInput, "cboStabTyp"), ComboBox).SelectedIndex = 1
+            CType(M(wInput, "numNd_Druckkraft"), Control).Text = "40"
+            CType(M(wInput, "numSysLaenge"), Control).Text = "2000"
             CType(M(wInput, "btnCalculation"), Button).PerformClick()
             Application.DoEvents()
-            Dim results As ListBox = CType(M(M(f, "wResult"), "listboxResults"), ListBox)
-            Assert.True(results.Items.Count > 1)
+            Dim results As List(Of String) = CType(M(M(f, "wResult"), "listboxResults"), ListBox).Items.Cast(Of Object).Select(Function(o) o.ToString()).ToList()
+            Dim tube As Integer = results.IndexOf("Stahlrohr : ØD = 54.00 mm ; t = 2.60 mm")
+            Assert.True(tube > 0)
+            Assert.Equal("Auslastung : 73.88 %", results(tube + 1))
+            Assert.Contains("Gabel : M20 ; ØDT = 20 mm", results)
             Dim wVorschau As frmVorschau = CType(M(f, "wVorschau"), frmVorschau)
-            Assert.Equal(0, wVorschau.StabTyp)
+            Assert.Equal(1, wVorschau.StabTyp)
             Assert.Equal(enPreviewType.Bemessung_StabRohr, wVorschau.PreviewType)
         End Using
     End Sub
@@ -166,12 +175,12 @@ Public Class MainWindowTests
             Click(f, "mnuProjectEdit")
             Dim wProject As frmProject = CType(M(f, "wProject"), frmProject)
             Assert.True(wProject.Visible)
-            CType(M(wProject, "Project_1"), Control).Text = "Halle 3"
+            CType(M(wProject, "Project_1"), Control).Text = "Halle ""3"" & Co's <Anbau> 5 > 3"
             Dim file As String = SaveAs(f)
             Click(f, "mnuNew")
             Assert.Equal("", Data(f).Project.BP(0))
             OpenRecent(f, file)
-            Assert.Equal("Halle 3", Data(f).Project.BP(0))
+            Assert.Equal("Halle ""3"" & Co's <Anbau> 5 > 3", Data(f).Project.BP(0))
         End Using
     End Sub
 

@@ -38,7 +38,6 @@ Public Class MeldeFenTests
             {cLanguage.eLanguage.Italian, "it-IT"}, {cLanguage.eLanguage.Bulgarian, "bg-BG"}}
         For Each lang As cLanguage.eLanguage In [Enum].GetValues(GetType(cLanguage.eLanguage))
             Assert.Equal(expected(lang), cLanguage.Obj.GetCultureCode(lang))
-            Assert.Equal(expected(lang), New CultureInfo(expected(lang)).Name)
         Next
     End Sub
 

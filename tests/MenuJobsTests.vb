@@ -105,19 +105,27 @@ Public Class MenuJobsTests
     End Sub
 
     ''' <summary>
-    ''' The log file lies beside the program; under the test runner that is this folder, not the
-    ''' runner's StartupPath that mnuLog names.
+    ''' Extras / change log shows the log of the program's culture: German under de-DE, English
+    ''' under any other.
     ''' </summary>
     <Fact>
     Public Sub ChangeLog_ShowsTheGermanRtf()
-        Using frm As New frmLog
-            Dim shown As String = Nothing
-            Answering(Sub() frm.Display(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log", "Log-DETAN_DE.rtf")),
-                      Sub(d)
-                          shown = Field(d, "rtbLog").Text
-                          d.Close()
-                      End Sub)
-            Assert.StartsWith("DETAN 4 - Änderungsprotokoll", shown)
+        Dim before As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Using f As frmMain = NewMain()
+            Try
+                Dim shown As String = Nothing
+                For Each culture As String In {"de-DE", "en-GB"}
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+                    Answering(Sub() CType(M(f, "mnuLog"), MenuItem).PerformClick(),
+                              Sub(d)
+                                  shown &= CType(Field(d, "rtbLog"), RichTextBox).Lines(0) & "|"
+                                  d.Close()
+                              End Sub)
+                Next
+                Assert.Equal("DETAN 4 - Änderungsprotokoll|DETAN 4 - Change log|", shown)
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = before
+            End Try
         End Using
     End Sub
 
