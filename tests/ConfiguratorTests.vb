@@ -132,6 +132,35 @@ Public Class ConfiguratorTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A new position starts at M10, a size the catalogue holds: no message, no error, each part
+    ''' with its material.
+    ''' </summary>
+    <Fact>
+    Public Sub StartSize_FindsItsPartsInTheCatalogue()
+        Dim calc As cCalculation_DetanKonfig = Nothing
+        Using f = NewInput(calc)
+            Enter(f, "cboStabDurchmesser", 0)
+            Click(f, "radKreuzverband")
+            Assert.Null(Message(Sub() Click(f, "Btn_Cal")))
+            Assert.Empty(calc.liFehlerMeldungen)
+            Assert.All(calc.liDetanKomponenten, Sub(k) Assert.NotEmpty(k.Material))
+        End Using
+    End Sub
+
+    ''' <summary>The bracing preview draws its diagonals at the angle of the size it is given.</summary>
+    <Fact>
+    Public Sub BracingPreview_DrawsTheAngleOfItsSize()
+        Dim preview As New cPreview2D_Kreuzverband With {.sizKreuzverband = New SizeF(3000, 4000)}
+        Using bmp As New Bitmap(400, 300), g As Graphics = Graphics.FromImage(bmp)
+            preview.DrawWinkelInfo(g, New Rectangle(0, 0, 400, 300))
+            Assert.Equal(106.26, preview.arrWinkel(0), 2)
+            preview.sizKreuzverband = New SizeF(4000, 3000)
+            preview.DrawPreview(g, bmp)
+            Assert.Equal(73.74, preview.arrWinkel(0), 2)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CircularPlate_GivesItsAnglesAndBoltCircle()
         Dim calc As cCalculation_DetanKonfig = Nothing
@@ -152,6 +181,20 @@ Public Class ConfiguratorTests
             Enter(f, "cboZubehorGruppe", enZubehorGruppe.MuffenSet)
             Click(f, "Btn_Cal")
             Assert.StartsWith("S-MSOS-M16 ", CStr(calc.arlArtikelNummer(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccessoryDiameters_FollowGroupAndOption()
+        Dim calc As cCalculation_DetanKonfig = Nothing
+        Using f = NewInput(calc)
+            Dim offered = Function() String.Join(" ", CType(M(f, "cboStabDurchmesser"), ComboBox).Items.Cast(Of String))
+            Click(f, "radZubehor")
+            Enter(f, "cboZubehorGruppe", enZubehorGruppe.Hakenschluessel)
+            Assert.StartsWith("16 20 ", offered())
+            Enter(f, "cboZubehorGruppe", enZubehorGruppe.Kontermutter)
+            Enter(f, "cboZubehorOption", 2)
+            Assert.Equal("30 36 42 48 52 56 60", offered())
         End Using
     End Sub
 
@@ -189,6 +232,7 @@ Public Class ConfiguratorTests
             Dim shown As String = Message(Sub() Click(f, "Btn_Cal"))
             Assert.Contains(Text("frmInput_Manuell_MsgBox_KV_Kreuzmuffe_ErrorMinWinkel"), shown)
             Assert.False(f.ValidResults)
+            Assert.False(calc.IsMovexConfigValid)
             Enter(f, "cboKV_KreuzVerbindung", 1)
             Enter(f, "numKV_Hoehe", "3000")
             Assert.Contains(Text("frmInput_Manuell_MsgBox_ErrorMinAngle"), Message(Sub() Click(f, "Btn_Cal")))

@@ -62,6 +62,8 @@ Partial Public Class cPreview2D_Kreuzverband
 
 
         Dim sizOffset As New PointF(0, 0)
+        ' If no scale can be set, nothing is drawn.
+        If UpdateScale(c) = False Then Exit Sub
         ' Half the crossing angle in degrees, from the ratio of the unscaled bracing size, so the
         ' scale has no effect on it. For example, 400 wide by 300 high gives atan(0.75) = 36.87°,
         ' which puts 73.74° in arrWinkel(0) and (2) and 106.26° in arrWinkel(1) and (3). The four
@@ -72,9 +74,6 @@ Partial Public Class cPreview2D_Kreuzverband
         arrWinkel(2) = arrWinkel(0)
         arrWinkel(3) = arrWinkel(1)
         Try
-            ' If no scale can be set, nothing is drawn.
-            If UpdateScale(c) = False Then Exit Sub
-
             UpdateBoundingBox(g, c)
 
             If ShowKreisscheibe Then
@@ -387,6 +386,7 @@ Partial Public Class cPreview2D_Kreuzverband
             Margin = 8
         End If
 
+        If UpdateScale(c) = False Then Exit Sub
         ' The same angle derivation as in DrawPreview, see the example there.
         KVWinkel = Math.Atan(sizKreuzverbandPreview.Height / sizKreuzverbandPreview.Width) * 180 / Math.PI
         arrWinkel(0) = 2 * KVWinkel
@@ -394,7 +394,6 @@ Partial Public Class cPreview2D_Kreuzverband
         arrWinkel(2) = arrWinkel(0)
         arrWinkel(3) = arrWinkel(1)
         Try
-            If UpdateScale(c) = False Then Exit Sub
             UpdateBoundingBox(g, c)
 
             'Durchmesser der Kreisscheiben Achse A

@@ -84,16 +84,16 @@ Partial Public Class frmInput_Manuell
     End Sub
 
     ''' <summary>
-    ''' The list depends on _Data.CurrElement and on the current cboZubehorOption selection, not
-    ''' only on the arguments. The accessory option must therefore be selected before this runs to
-    ''' get the matching diameters.
+    ''' The list depends on dataElement (type, accessory group, cross connection, couplers) and on
+    ''' the current cboZubehorOption selection, not only on the material. The accessory option must
+    ''' therefore be selected before this runs to get the matching diameters.
     ''' </summary>
-    Private Sub SetStabDurchmesser(ByVal materialIndex As Integer, ByVal matAusfuehrungIndex As Integer)
+    Private Sub SetStabDurchmesser(ByVal dataElement As cDataElement, ByVal materialIndex As Integer, ByVal matAusfuehrungIndex As Integer)
         If _Data.CurrElement Is Nothing Then Exit Sub
         With cboStabDurchmesser
             .BeginUpdate()
             .Items.Clear()
-            With _Data.CurrElement
+            With dataElement
                 With .DetanConfig
                     Select Case materialIndex
                         Case 0 ' Stahl
@@ -359,7 +359,7 @@ Partial Public Class frmInput_Manuell
                     ' position in the list is the combo index. A finish not offered for this
                     ' material gives -1, which leaves no finish selected.
                     cboMaterialAusfuehrung.SelectedIndex = liCurrMatAusf.IndexOf(.MatAusfuehrung)
-                    SetStabDurchmesser(.Material, cboMaterialAusfuehrung.SelectedIndex)
+                    SetStabDurchmesser(localDataElement, .Material, cboMaterialAusfuehrung.SelectedIndex)
 
                     ' Selection is by the diameter's text, e.g. 12 is looked up as "12".
                     cboStabDurchmesser.SelectedItem = CStr(.StabDurchmesser)
@@ -584,7 +584,7 @@ Partial Public Class frmInput_Manuell
                                 ' reset SelectedIndex
                                 cboZubehorOption.SelectedIndex = -1
                             End If
-                            UpdateZubehorInfo()
+                            cboZubehorOption_SelectedIndexChanged(cboZubehorOption, EventArgs.Empty)
                         End With
                     End If
                 End With

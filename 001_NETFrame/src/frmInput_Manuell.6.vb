@@ -315,13 +315,15 @@ Partial Public Class frmInput_Manuell
     ''' connection allows.
     ''' </summary>
     Private Sub Btn_Cal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Cal.Click
+        ' A refused angle stops before the inputs are saved, as saving calculates when needed.
+        If radKreuzverband.Checked Then
+            If cboKV_KreuzVerbindung.SelectedIndex = 1 AndAlso Not IsKreisscheibeWinkelValid() Then Exit Sub
+            If cboKV_KreuzVerbindung.SelectedIndex = 2 AndAlso Not IsKreuzmuffeWinkelValid() Then Exit Sub
+        End If
         SaveInputValuesToDataElement(_Calculation.PositionData)
         If radStab.Checked AndAlso cboMS_Kreuzverbindung.SelectedIndex = 2 Then
             ' A length out of range is corrected to the limit, which then has to be saved again.
             If Not ValidateGesamtStabSyslaenge_KreuzmuffenStab() Then SaveInputValuesToDataElement(_Calculation.PositionData)
-        ElseIf radKreuzverband.Checked Then
-            If cboKV_KreuzVerbindung.SelectedIndex = 1 AndAlso Not IsKreisscheibeWinkelValid() Then Exit Sub
-            If cboKV_KreuzVerbindung.SelectedIndex = 2 AndAlso Not IsKreuzmuffeWinkelValid() Then Exit Sub
         End If
         _Calculation.Calculation()
         ValidResults = True
@@ -385,7 +387,7 @@ Partial Public Class frmInput_Manuell
 
         Dim currentTube As String = ""
         If cboStabDurchmesser.SelectedItem IsNot Nothing Then currentTube = cboStabDurchmesser.SelectedItem.ToString
-        SetStabDurchmesser(cboMaterial.SelectedIndex, cboMaterialAusfuehrung.SelectedIndex)
+        SetStabDurchmesser(_Data.LocalDataElement, cboMaterial.SelectedIndex, cboMaterialAusfuehrung.SelectedIndex)
         SetSelectedIndex(cboStabDurchmesser, currentTube)
 
         htRunTimeBcpValues(cboMaterial.Name) = cboMaterial.SelectedIndex
@@ -649,11 +651,19 @@ Partial Public Class frmInput_Manuell
             cboZubehorOption.Enabled = (.Count > 0)
             If .Count > 0 Then cboZubehorOption.SelectedIndex = 0
         End With
-        UpdateZubehorInfo()
-        InvalidateKonfiguration()
+        cboZubehorOption_SelectedIndexChanged(sender, e)
     End Sub
 
+    ''' <summary>
+    ''' The diameters on offer follow the group and option, keeping the diameter where offered: the
+    ''' edited input takes the accessory type and group, as radKonfigOption_Click takes the type.
+    ''' </summary>
     Private Sub cboZubehorOption_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        _Data.LocalDataElement.DetanConfig.ConfigType = enDetanConfigType.Gabelstueck
+        _Data.LocalDataElement.DetanConfig.Zubehor.ZubehorGruppe = CType(cboZubehorGruppe.SelectedIndex, enZubehorGruppe)
+        Dim currentTube As String = CStr(cboStabDurchmesser.SelectedItem)
+        SetStabDurchmesser(_Data.LocalDataElement, cboMaterial.SelectedIndex, cboMaterialAusfuehrung.SelectedIndex)
+        SetSelectedIndex(cboStabDurchmesser, currentTube)
         UpdateZubehorInfo()
         InvalidateKonfiguration()
     End Sub
