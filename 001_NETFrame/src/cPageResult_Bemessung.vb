@@ -716,13 +716,13 @@ Public Class cPageResult_Bemessung
 
             With _Calculation
 
-                ' Only four finishes are named here. For elektropoliert or satinpoliert the line
-                ' ends with the bare label, whereas GetResultsStrings names all six.
                 Dim MatQualitaet As String = My.Resources.frmResult_cdcMaterialAusfuehrung + " :  "
                 If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_walzblank
                 If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_feuerverzinkt
                 If .MatAusfuehrung = enMaterialAusfuehrung.poliert Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_poliert
                 If .MatAusfuehrung = enMaterialAusfuehrung.handpoliert Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_handpoliert
+                If .MatAusfuehrung = enMaterialAusfuehrung.elektropoliert Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_ep
+                If .MatAusfuehrung = enMaterialAusfuehrung.satinpoliert Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_sp
 
 
                 ' Compression page. Rows are reset to String.Empty, which the print loop skips, so
@@ -1267,8 +1267,6 @@ Public Class cPageResult_Bemessung
 
             With _Calculation
 
-                ' Names all six finishes, so the published rows can differ from Draw for the
-                ' electro- and satin-polished finishes.
                 Dim MatQualitaet As String = My.Resources.frmResult_cdcMaterialAusfuehrung + " :  "
                 If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_walzblank
                 If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then MatQualitaet &= My.Resources.frmResult_cdcMatAusfuehrung_feuerverzinkt
