@@ -1239,10 +1239,6 @@ Public Class cPreview2D_Einzelstabsystem
         g.Restore(gs)
     End Sub
     ''' <summary>
-    ''' Draws the circle with the rod number above a section mark. It uses its own saved state,
-    ''' so the shared gs is untouched.
-    ''' </summary>
-    ''' <summary>
     ''' The size of text in millimetres, the unit of a print: measured in pixels on a bitmap, as
     ''' Mono's MeasureString gives pixels whatever the page unit, and turned into millimetres.
     ''' </summary>
@@ -1252,6 +1248,10 @@ Public Class cPreview2D_Einzelstabsystem
             Return New SizeF(size.Width / g.DpiX * 25.4F, size.Height / g.DpiY * 25.4F)
         End Using
     End Function
+    ''' <summary>
+    ''' Draws the circle with the rod number above a section mark. It uses its own saved state,
+    ''' so the shared gs is untouched.
+    ''' </summary>
     Protected Sub DrawDetanStabNummer(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF, ByVal stabNummer As Integer)
         Dim AR As System.Drawing.Drawing2D.GraphicsState 'aR = AUXILLARY REGISTER
         AR = g.Save()
