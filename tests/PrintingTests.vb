@@ -90,35 +90,73 @@ Public Class PrintingTests
         End Using
     End Sub
 
+    Private Shared ReadOnly PdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    Private Shared Function Pdfs() As String()
+        Return If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder, "*.pdf"), New String() {})
+    End Function
+
+    ''' <summary>The first PDF beside those before that cups-pdf writes within the seconds given, or Nothing.</summary>
+    Private Shared Function NewPdf(before As String(), seconds As Integer) As String
+        For i As Integer = 1 To seconds * 2
+            Threading.Thread.Sleep(500)
+            Dim pdf As String = Pdfs().FirstOrDefault(Function(p) Not before.Contains(p))
+            If pdf IsNot Nothing Then
+                Threading.Thread.Sleep(1000)
+                Return pdf
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Answers frmPrintSelect with the group choice and hands any other window to other.</summary>
+    Private Shared Function Choosing(choice As String, other As Action(Of Form)) As Action(Of Form)
+        Return Sub(d)
+                   If TypeOf d Is frmPrintSelect Then
+                       CType(M(d, choice), RadioButton).Checked = True
+                       d.DialogResult = DialogResult.OK
+                   Else
+                       other(d)
+                   End If
+               End Sub
+    End Function
+
     <Theory>
     <InlineData("radBemessung", 0, 1)>
     <InlineData("radKonfiguration", 1, 1)>
     <InlineData("radAlles", 1, 1)>
     Public Sub PrintGroup_WritesAPdfOfItsPages(choice As String, position As Integer, pages As Integer)
-        Dim pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before As New HashSet(Of String)(If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf"), New String() {}))
+        Dim before As String() = Pdfs()
         Using f As frmMain = NewProject()
             Data(f).CurrElementIndex = position
-            ClickAnswering(f, "mnuPrint", Sub(d)
-                                              If TypeOf d Is frmPrintSelect Then
-                                                  CType(M(d, choice), RadioButton).Checked = True
-                                                  d.DialogResult = DialogResult.OK
-                                              Else
-                                                  d.AcceptButton.PerformClick()
-                                              End If
-                                          End Sub)
+            ClickAnswering(f, "mnuPrint", Choosing(choice, Sub(d) d.AcceptButton.PerformClick()))
         End Using
-        Dim pdf As String = Nothing
-        For i As Integer = 1 To 60
-            Threading.Thread.Sleep(500)
-            pdf = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder, "*.pdf").FirstOrDefault(Function(p) Not before.Contains(p)), Nothing)
-            If pdf IsNot Nothing Then Exit For
-        Next
+        Dim pdf As String = NewPdf(before, 30)
         Assert.NotNull(pdf)
-        Threading.Thread.Sleep(1000)
         Dim info As New Diagnostics.ProcessStartInfo("pdfinfo", """" & pdf & """") With {.RedirectStandardOutput = True, .UseShellExecute = False}
         Dim output As String = Diagnostics.Process.Start(info).StandardOutput.ReadToEnd()
         Assert.Contains("Pages:           " & pages, output)
+    End Sub
+
+    ''' <summary>A preview right after a print shows the page and prints nothing.</summary>
+    <Fact>
+    Public Sub PageView_AfterAPrint_ShowsThePagesAndPrintsNothing()
+        Dim before As String() = Pdfs()
+        Using f As frmMain = NewProject()
+            Data(f).CurrElementIndex = 0
+            ClickAnswering(f, "mnuPrint", Choosing("radBemessung", Sub(d) d.AcceptButton.PerformClick()))
+            Assert.NotNull(NewPdf(before, 30))
+            before = Pdfs()
+            Dim pages As Integer = -1
+            ClickAnswering(f, "mnuPageView", Choosing("radBemessung", Sub(d)
+                                                                          Dim preview As PrintPreviewControl = CType(d, PrintPreviewDialog).PrintPreviewControl
+                                                                          preview.Refresh()
+                                                                          pages = CType(M(preview, "page_infos"), Array).Length
+                                                                          d.Close()
+                                                                      End Sub))
+            Assert.Equal(1, pages)
+        End Using
+        Assert.Null(NewPdf(before, 10))
     End Sub
 
 End Class

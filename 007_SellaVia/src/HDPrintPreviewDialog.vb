@@ -61,6 +61,16 @@ Namespace HDPrintPreviewDialog
         End Sub
 
         ''' <summary>
+        ''' Mono's PrintDialog wraps the document's controller in a PrintControllerWithStatusDialog,
+        ''' and Mono's preview keeps such a controller instead of putting on its own: after a print
+        ''' it would print again and show no page. A standard controller lets it put on its own.
+        ''' </summary>
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            If Document IsNot Nothing Then Document.PrintController = New Drawing.Printing.StandardPrintController
+            MyBase.OnLoad(e)
+        End Sub
+
+        ''' <summary>
         ''' Mono's preview leaves its preview controller on the document; later prints of the
         ''' document go to the printer again.
         ''' </summary>
