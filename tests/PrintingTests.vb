@@ -121,21 +121,43 @@ Public Class PrintingTests
                End Sub
     End Function
 
+    ''' <summary>The dark pixels of each page of the PDF, rendered by pdftoppm, in the middle half of the page, inside its frame.</summary>
+    Private Shared Function DarkPixels(pdf As String) As Integer()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim info As New Diagnostics.ProcessStartInfo("pdftoppm", "-png -r 50 """ & pdf & """ """ & Path.Combine(folder, "p") & """") With {.UseShellExecute = False}
+        Diagnostics.Process.Start(info).WaitForExit()
+        Return Directory.GetFiles(folder).OrderBy(Function(png) png).Select(Function(png)
+                                                                                Using page As New Drawing.Bitmap(png)
+                                                                                    Dim w As Integer = page.Width \ 2, h As Integer = page.Height \ 2
+                                                                                    Return Enumerable.Range(0, w * h).Count(Function(i) page.GetPixel(w \ 2 + i Mod w, h \ 2 + i \ w).GetBrightness() < 0.5F)
+                                                                                End Using
+                                                                            End Function).ToArray()
+    End Function
+
     <Theory>
-    <InlineData("radBemessung", 0, 1)>
-    <InlineData("radKonfiguration", 1, 1)>
-    <InlineData("radAlles", 1, 1)>
-    Public Sub PrintGroup_WritesAPdfOfItsPages(choice As String, position As Integer, pages As Integer)
+    <InlineData("radBemessung", 0, False, 1)>
+    <InlineData("radKonfiguration", 1, False, 1)>
+    <InlineData("radKonfiguration", 1, True, 2)>
+    <InlineData("radAlles", 1, False, 1)>
+    Public Sub PrintGroup_WritesAPdfOfItsPages(choice As String, position As Integer, crossBracing As Boolean, pages As Integer)
         Dim before As String() = Pdfs()
         Using f As frmMain = NewProject()
+            If crossBracing Then
+                Dim input As Object = M(f, "wInput_Manuell")
+                M(input, "cboStabDurchmesser").SelectedItem = "16"
+                M(input, "radKreuzverband").PerformClick()
+                M(input, "numKV_Breite").Text = "3000"
+                M(input, "numKV_Hoehe").Text = "4000"
+                M(input, "Btn_Cal").PerformClick()
+            End If
             Data(f).CurrElementIndex = position
             ClickAnswering(f, "mnuPrint", Choosing(choice, Sub(d) d.AcceptButton.PerformClick()))
         End Using
         Dim pdf As String = NewPdf(before, 30)
         Assert.NotNull(pdf)
-        Dim info As New Diagnostics.ProcessStartInfo("pdfinfo", """" & pdf & """") With {.RedirectStandardOutput = True, .UseShellExecute = False}
-        Dim output As String = Diagnostics.Process.Start(info).StandardOutput.ReadToEnd()
-        Assert.Contains("Pages:           " & pages, output)
+        Dim dark As Integer() = DarkPixels(pdf)
+        Assert.Equal(pages, dark.Length)
+        Assert.All(dark, Sub(n) Assert.InRange(n, 100, Integer.MaxValue))
     End Sub
 
     ''' <summary>A preview right after a print shows the page and prints nothing.</summary>
