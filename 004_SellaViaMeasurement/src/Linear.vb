@@ -51,7 +51,7 @@ Public Class Linear
 					If value.Success Then
 						' Consumed numbers are stripped from removedText so any leftover text
 						' shows after the loop.
-						removedText = removedText.Replace(value.Value, "")
+						removedText = New Regex(Regex.Escape(value.Value)).Replace(removedText, "", 1)
 						t = t.Replace(value.Value, "")
 
 						Dim split As String() = value.Value.Replace("(", "").Replace(")", "").Trim().Split("/"c)
@@ -63,7 +63,7 @@ Public Class Linear
 					nPattern = "\d+[,|\.]?\d*"
 					value = Regex.Match(t, nPattern)
 					If value.Success Then
-						removedText = removedText.Replace(value.Value, "")
+						removedText = New Regex(Regex.Escape(value.Value)).Replace(removedText, "", 1)
 
 						mValue += CDbl(value.Value)
 					End If
