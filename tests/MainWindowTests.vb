@@ -103,9 +103,12 @@ Public Class MainWindowTests
             Click(M(f, "wProjectExplorer"), "mnuConNew")
             Data(f)(1).Nz = 123.5
             Data(f)(1).Anzahl = 7
+            Data(f)(0).Bemerkung = "Dach"
             Dim file As String = SaveAs(f)
             Click(f, "mnuNew")
             OpenRecent(f, file)
+            ' The remark of the position shown after opening is in its field.
+            Assert.Equal("Dach", CType(M(M(f, "wInput"), "txtBemerkung"), TextBox).Text)
             Assert.Equal(2, Data(f).Count)
             Assert.Equal({"Pos 1", "Pos 2"}, {PositionNodes(f)(0).Text, PositionNodes(f)(1).Text})
             Assert.Equal(123.5, Data(f)(1).Nz)

@@ -325,6 +325,7 @@ Partial Public Class frmInput
                 txtPositionName.Text = .Position
                 numAnzahl.Value = .Anzahl
                 txtKdnPraegung.Text = .KdnPraegung
+                txtBemerkung.Text = .Bemerkung
                 numNz_Zugkraft.Value = .Nz
                 numNd_Druckkraft.Value = .Nd
                 numSysLaenge.Value = .Sl
@@ -426,6 +427,7 @@ Partial Public Class frmInput
                 txtPositionName.Text = .Position
                 numAnzahl.Value = .Anzahl
                 txtKdnPraegung.Text = .KdnPraegung
+                txtBemerkung.Text = .Bemerkung
                 numNz_Zugkraft.Value = .Nz
                 numNd_Druckkraft.Value = .Nd
                 numSysLaenge.Value = .Sl
