@@ -47,10 +47,12 @@ Partial Public Class ColorListBox
         e.DrawBackground()
 
         ' ... then with the text in the proper font and color
-        e.Graphics.DrawString(CStr(Me.Items(e.Index)), _
-                              (CType(ItemProperties(e.Index), ColorListBoxItemProperties)).Font, _
-                              (CType(ItemProperties(e.Index), ColorListBoxItemProperties)).Brush, _
-                              aRect)
+        If e.Index >= 0 Then
+            e.Graphics.DrawString(CStr(Me.Items(e.Index)), _
+                                  (CType(ItemProperties(e.Index), ColorListBoxItemProperties)).Font, _
+                                  (CType(ItemProperties(e.Index), ColorListBoxItemProperties)).Brush, _
+                                  aRect)
+        End If
 
         ' The focus rectangle is drawn last so it sits on top of the text.
         e.DrawFocusRectangle()
@@ -72,7 +74,13 @@ Partial Public Class ColorListBox
     ''' </summary>
     Protected Overloads Overrides Sub AddItemsCore(ByVal value() As Object)
 
-        ItemProperties.Add(New ColorListBoxItemProperties(Me.Font, Me.ForeColor, Me.ItemHeight))
+        If value IsNot Nothing Then
+            Dim item As Object
+            For Each item In value
+                ItemProperties.Add(New ColorListBoxItemProperties(Me.Font, Me.ForeColor, Me.ItemHeight))
+            Next
+        End If
+        MyBase.AddItemsCore(value)
 
     End Sub
 
@@ -84,6 +92,7 @@ Partial Public Class ColorListBox
 
         ' Set the property settings to the specified item or index
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).Font = Me.Font
+        If CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush IsNot Nothing Then CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush.Dispose()
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush = New System.Drawing.SolidBrush(Me.ForeColor)
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).ItemHeight = Me.ItemHeight
 
@@ -101,6 +110,7 @@ Partial Public Class ColorListBox
         ' Overloaded to set the property settings to the
         ' specified item(s) or index(es)
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).Font = itemFont
+        If CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush IsNot Nothing Then CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush.Dispose()
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).Brush = New System.Drawing.SolidBrush(itemColor)
         CType(arlItemProps.Item(index), ColorListBoxItemProperties).ItemHeight = itemHeight
 
