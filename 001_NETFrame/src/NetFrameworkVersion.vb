@@ -105,8 +105,8 @@ Public Class NetFrameworkVersion
     End Property
 
     ''' <summary>
-    ''' Each read rescans and appends to Versions without clearing it, so reading this after
-    ''' construction duplicates entries. Only SecurityException becomes "Unknown"; a missing folder
+    ''' Each read rescans and rebuilds Versions from the folders found. Only SecurityException
+    ''' becomes "Unknown"; a missing folder
     ''' still throws DirectoryNotFoundException.
     ''' </summary>
     Public ReadOnly Property DetectInstalledFrameworkVersions() As String
@@ -126,6 +126,7 @@ Public Class NetFrameworkVersion
         ' value returned is that of AllVersion(0), the last one processed, and is String.Empty
         ' when nothing matches.
         AllVersion = Directory.GetDirectories(installationPath, "v*")
+        _Versions.Clear()
         Dim result As String = String.Empty
         For x As Integer = AllVersion.Length - 1 To 0 Step -1
             result = extractVersion(AllVersion(x))
