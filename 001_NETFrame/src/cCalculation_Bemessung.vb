@@ -790,7 +790,7 @@ Public Class cCalculation_Bemessung
     Private datan_b_Stahl() As Double = {0, 8, 10, 15, 18, 20, 22, 25, 30, 35, 40, 45, 50, 55, 65, 75, 85}
 
     Private datan_Flankendurchmesser_ds_Duplexstahl() As Double = {0, 7.188, 9.026, 10.863, 14.701, 18.376, 22.051, 27.727, 33.402, 39.077}
-    Private datan_Kerndurchmesser_dk_Duplexstahl() As Double = {0, 6.466, 8.16, 9.853, 13.546, 16.933, 20.319, 25.706, 31.093, 36.147}
+    Private datan_Kerndurchmesser_dk_Duplexstahl() As Double = {0, 6.466, 8.16, 9.853, 13.546, 16.933, 20.319, 25.706, 31.093, 36.479}
     Private datan_nRV_Duplexstahl() As Double = {0, 29.95, 35.95, 43.7, 56, 66, 82, 99, 119, 138}
     Private datan_w_Duplexstahl() As Double = {0, 8.7, 10.7, 12.7, 16, 21, 21, 31, 31, 36}
     Private datan_b_Duplexstahl() As Double = {0, 8, 10, 12, 15, 20, 20, 30, 30, 35}
@@ -1493,7 +1493,7 @@ Public Class cCalculation_Bemessung
                 End While
 
                 'Set values for D and T with first index logged after SK unter 1
-                If _Sicherheit_R <= 1 Then
+                If _Sicherheit_R <= 1 And _Sicherheit_R_Fcrd < 1 Then
                     ' For a solid bar D and DGew both hold the thread size; T = 0 marks that no
                     ' tube is involved.
                     _D = detan_m(i) : _DGew = _D : _T = 0
@@ -1768,7 +1768,7 @@ Public Class cCalculation_Bemessung
             If _VollstabOderRohrIndex = 0 Then  'VollStab
                 'Entweder ETA berechnet oder besonderer DVP-Stab
                 If (_MaterialIndex = 0) Then    'Stahl
-                    If (M_erf < 76) Then
+                    If (_D < 76) Then
                         _artNum = "0802.500"
                     Else
                         _artNum = "0802.510"
@@ -2149,9 +2149,9 @@ Public Class cCalculation_Bemessung
         With calculationObj
             list.Add(New DictionaryEntry("ArtNum", artikelBezeichnung))      'Artikelnummer
             list.Add(New DictionaryEntry("Stueck", .Stueck))                 'Stückzahl
-            If (.MaterialIndex = 1) Then
+            If (.MaterialIndex = 0) Then
                 list.Add(New DictionaryEntry("DTT95", "S460"))              'Table
-            ElseIf (.MaterialIndex = 0) Then
+            ElseIf (.MaterialIndex = 1) Then
                 list.Add(New DictionaryEntry("DTT97", "E"))              'Table
             End If
 
