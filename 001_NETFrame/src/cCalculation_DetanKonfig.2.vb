@@ -142,7 +142,7 @@ Partial Public Class cCalculation_DetanKonfig
                     tmpString = tmpString & String.Format("{0:F0}", arrMS_StabSysLaengen(stabNummer))
                     tmpString = tmpString & " ("
                     'GabelKonfiguration
-                    If .GabelKonfig = enGabelConfig.Beide Or .GabelKonfig = enGabelConfig.GaSp Then
+                    If stabNummer <> 0 Or .GabelKonfig = enGabelConfig.Beide Or .GabelKonfig = enGabelConfig.GaSp Then
                         tmpString = tmpString & detailDict("GS")
                         tmpString = tmpString & "-"
                     ElseIf .GabelKonfig = enGabelConfig.SpSp Or .GabelKonfig = enGabelConfig.SpGa Then
