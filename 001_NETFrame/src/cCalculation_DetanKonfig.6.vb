@@ -50,7 +50,7 @@ Partial Public Class cCalculation_DetanKonfig
                         ' (180-180)".
                         s += "-"
                         If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then
-                            s += hshMaterial.Item("FV")
+                            s += hshMaterial.Item("WB")
                         End If
                         If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then
                             s += hshMaterial.Item("FV")
@@ -101,7 +101,7 @@ Partial Public Class cCalculation_DetanKonfig
                         End If
                         s += "-"
                         If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then
-                            s += hshMaterial.Item("FV")
+                            s += hshMaterial.Item("WB")
                         End If
                         If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then
                             s += hshMaterial.Item("FV")
@@ -159,7 +159,7 @@ Partial Public Class cCalculation_DetanKonfig
                         End If
                         s += "-"
                         If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then
-                            s += hshMaterial.Item("FV")
+                            s += hshMaterial.Item("WB")
                         End If
                         If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then
                             s += hshMaterial.Item("FV")
