@@ -28,7 +28,7 @@ Partial Public Class cCalculation_DetanKonfig
     ' public KS-Felder
     Public arrKV_Winkel(3) As Single
     ''' <summary>
-    ''' Diagonal of the cross brace in mm. It is set at the end of ChceckForErrors_KV and read by
+    ''' Diagonal of the cross brace in mm. It is set in ChceckForErrors_KV before it is read by
     ''' IsKVTeilLaengeValid.
     ''' </summary>
     Public KV_Diagonale As Single
@@ -631,10 +631,10 @@ Partial Public Class cCalculation_DetanKonfig
                 lMaxTeilLaenge = CInt(_DetanValidierung.GetMaxStabLaenge(enStabLength(lx), enStabMaterial, sStabDurchm))
 
                 ' A zero or negative limit is treated as "no item found". The method then returns
-                ' False without setting sErrorMessage, so the caller gets back whatever text it
-                ' passed in.
+                ' False with that text in sErrorMessage.
                 If lMinTeilLaenge <= 0 Or lMaxTeilLaenge <= 0 Then
                     MessageBox.Show("No item found", "RenneRix")
+                    sErrorMessage = "No item found"
                     Return False
                 End If
 
@@ -649,10 +649,9 @@ Partial Public Class cCalculation_DetanKonfig
             ' maximum of part 1 (the NettoStablaenge slot) and must not fall below the minimum of
             ' part 0.
             If .MuffenAnzahl = 2 Then
-                ' KV_Diagonale is read as it was last stored. ChceckForErrors_KV stores the new
-                ' diagonal only after this check has run, so this check sees the value from the
-                ' previous run. The 1 mm margins on each side absorb rounding from CInt on the
-                ' limits.
+                ' KV_Diagonale is read as it was last stored. ChceckForErrors_KV stores the
+                ' diagonal of the current height and width before this check runs. The 1 mm
+                ' margins on each side absorb rounding from CInt on the limits.
                 If (Me.KV_Diagonale / 3) > liMaxTeilLaenge(1) + 1 Then
                     sErrorMessage = My.Resources.frmInput_Manuell_MsgBox_KV_Keine_ErrorTeilLaenge
                     sErrorMessage = sErrorMessage & " L= " & String.Format("{0:F0}", (Me.KV_Diagonale / 3)) & " mm"
@@ -766,6 +765,7 @@ Partial Public Class cCalculation_DetanKonfig
 
             ' The part-length check applies only when there is no cross connector.
             If theKV.KreuzVerbindung = enKreuzVerbindung.Keine Then
+                Me.KV_Diagonale = CSng(Math.Sqrt((theKV.Hoehe ^ 2) + (theKV.Breite ^ 2)))
                 Me.KV_IsTeilLaengeValid = IsKVTeilLaengeValid(askError)
                 If Not KV_IsTeilLaengeValid Then
                     liFehlerMeldungen.Add(New cCalculationError(askError))
