@@ -956,6 +956,12 @@ Public Class cDataElement
                 .StabDurchmesser = tConfig.Einzelstabsystem.StabDurchmesser
                 .SysLaenge = tConfig.Einzelstabsystem.SysLaenge
                 .GabelKonfig = tConfig.Einzelstabsystem.GabelKonfig
+                .Gewindetyp_1 = tConfig.Einzelstabsystem.Gewindetyp_1
+                .Gewindetyp_2 = tConfig.Einzelstabsystem.Gewindetyp_2
+                .GewindelaengeModus_1 = tConfig.Einzelstabsystem.GewindelaengeModus_1
+                .GewindelaengeModus_2 = tConfig.Einzelstabsystem.GewindelaengeModus_2
+                .Gewindelaenge_1 = tConfig.Einzelstabsystem.Gewindelaenge_1
+                .Gewindelaenge_2 = tConfig.Einzelstabsystem.Gewindelaenge_2
                 .MitKreisscheibe = tConfig.Einzelstabsystem.MitKreisscheibe
                 .MitKreuzmuffe = tConfig.Einzelstabsystem.MitKreuzmuffe
                 .MuffenAnzahl = tConfig.Einzelstabsystem.MuffenAnzahl
@@ -965,6 +971,7 @@ Public Class cDataElement
                 .arrMuffentyp(1) = tConfig.Einzelstabsystem.arrMuffentyp(1)
                 .arrMuffentyp(2) = tConfig.Einzelstabsystem.arrMuffentyp(2)
                 .TeilLaengenVerteilung = tConfig.Einzelstabsystem.TeilLaengenVerteilung
+                .TeillaengenAnzahl = tConfig.Einzelstabsystem.TeillaengenAnzahl
                 For i As Integer = 0 To .arrTeillaengen.GetLength(0) - 1
                     .arrTeillaengen(i) = tConfig.Einzelstabsystem.arrTeillaengen(i)
                 Next
@@ -1008,16 +1015,18 @@ Public Class cDataElement
             End With
 
             Dim Config = MovexConfig
+            Dim TargetConfig = .MovexConfig
             If PositionType = enPositionType.Konfiguration Then
                 Config = tConfig.MovexConfig
+                TargetConfig = .DetanConfig.MovexConfig
             End If
 
             ' The inner item lists are added by reference, so the source and the copy share them.
             ' Editing an item in one changes it in the other.
-            .MovexConfig.Clear()
+            TargetConfig.Clear()
 
             For Each tmpList As List(Of DictionaryEntry) In Config
-                .MovexConfig.Add(tmpList)
+                TargetConfig.Add(tmpList)
             Next
 
         End With
@@ -1071,6 +1080,12 @@ Public Class cDataElement
                 .StabDurchmesser = tConfig.Einzelstabsystem.StabDurchmesser
                 .SysLaenge = tConfig.Einzelstabsystem.SysLaenge
                 .GabelKonfig = tConfig.Einzelstabsystem.GabelKonfig
+                .Gewindetyp_1 = tConfig.Einzelstabsystem.Gewindetyp_1
+                .Gewindetyp_2 = tConfig.Einzelstabsystem.Gewindetyp_2
+                .GewindelaengeModus_1 = tConfig.Einzelstabsystem.GewindelaengeModus_1
+                .GewindelaengeModus_2 = tConfig.Einzelstabsystem.GewindelaengeModus_2
+                .Gewindelaenge_1 = tConfig.Einzelstabsystem.Gewindelaenge_1
+                .Gewindelaenge_2 = tConfig.Einzelstabsystem.Gewindelaenge_2
                 .MitKreisscheibe = tConfig.Einzelstabsystem.MitKreisscheibe
                 .MitKreuzmuffe = tConfig.Einzelstabsystem.MitKreuzmuffe
                 .MuffenAnzahl = tConfig.Einzelstabsystem.MuffenAnzahl
@@ -1078,6 +1093,7 @@ Public Class cDataElement
                 .arrMuffentyp(1) = tConfig.Einzelstabsystem.arrMuffentyp(1)
                 .arrMuffentyp(2) = tConfig.Einzelstabsystem.arrMuffentyp(2)
                 .TeilLaengenVerteilung = tConfig.Einzelstabsystem.TeilLaengenVerteilung
+                .TeillaengenAnzahl = tConfig.Einzelstabsystem.TeillaengenAnzahl
                 For i As Integer = 0 To .arrTeillaengen.GetLength(0) - 1
                     .arrTeillaengen(i) = tConfig.Einzelstabsystem.arrTeillaengen(i)
                 Next
@@ -1121,15 +1137,17 @@ Public Class cDataElement
             End With
 
             Dim Config = MovexConfig
+            Dim TargetConfig = .MovexConfig
             If PositionType = enPositionType.Konfiguration Then
                 Config = tConfig.MovexConfig
+                TargetConfig = .DetanConfig.MovexConfig
             End If
 
             ' As in Clone, the inner item lists are shared with the source, not copied.
-            .MovexConfig.Clear()
+            TargetConfig.Clear()
 
             For Each tmpList As List(Of DictionaryEntry) In Config
-                .MovexConfig.Add(tmpList)
+                TargetConfig.Add(tmpList)
             Next
 
         End With
