@@ -311,8 +311,9 @@ Public Class cPageFrame
                 myGraphics.DrawString(ProjektDaten.Adr(0), myFont, Brushes.Black, rectText.X, rectText.Y)
                 myGraphics.DrawString(ProjektDaten.Adr(1), myFont, Brushes.Black, rectText.X, rectText.Y + mySizeF.Height)
 
-                Dim mybmp As New Bitmap(My.Resources.DALNONO_logo)
-                myGraphics.DrawImage(mybmp, New RectangleF(.Left + 30, .Bottom - _Footer_Height + 5, 45, _Footer_Height - 10))
+                Using myLogo As Bitmap = My.Resources.DALNONO_logo, mybmp As New Bitmap(myLogo)
+                    myGraphics.DrawImage(mybmp, New RectangleF(.Left + 30, .Bottom - _Footer_Height + 5, 45, _Footer_Height - 10))
+                End Using
 
 
                 rectText.X = rectText.X + (.Width - _Date_Width)
