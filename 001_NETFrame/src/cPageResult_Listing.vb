@@ -478,7 +478,7 @@ Public Class cPageResult_Listing
                         Case enMaterial.Stahl
                             If .VollstabOderRohrIndex = 0 Then strTemp = My.Resources.frmResult_calcMaterial_W1_4462_460
 
-                            If .VollstabOderRohrIndex = 1 Then strTemp = My.Resources.frmResult_calcMaterial_W1_4404_460
+                            If .VollstabOderRohrIndex = 1 Then strTemp = My.Resources.frmResult_calcMaterial_W1_4404_235
                         Case enMaterial.Edelstahl
                             ' The tension branch uses the same thresholds and override order as
                             ' the compression branch, but it tests M_erf instead of DGew.
@@ -988,10 +988,11 @@ NextItem_DC:
 
                     End If
 
-                    ' A polished or hand-polished finish overrides whatever the steel rules chose
-                    ' above.
+                    ' A polished finish overrides whatever the steel rules chose above.
                     If .MatAusfuehrung = enMaterialAusfuehrung.poliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_poliert
                     If .MatAusfuehrung = enMaterialAusfuehrung.handpoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_handpoliert
+                    If .MatAusfuehrung = enMaterialAusfuehrung.elektropoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_ep
+                    If .MatAusfuehrung = enMaterialAusfuehrung.satinpoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_sp
 
                     Row("MatAusfuehrung") = strTemp
 
@@ -1204,6 +1205,7 @@ NextItem_DC:
 
                 ' Assigning to the integer rectangle rounds Y.
                 PreviewBounds.Y = tmpPointF.Y
+                Dim prevTransform As System.Drawing.Drawing2D.Matrix = g.Transform
                 g.TranslateTransform(PreviewBounds.Left, PreviewBounds.Top)
                 Dim defPrintRes As System.Drawing.Printing.PrinterResolution = _Printer.PrintDocument.DefaultPageSettings.PrinterResolution
 
@@ -1259,10 +1261,10 @@ NextItem_DC:
 
 
                 End Select
-                ' ResetTransform clears every transform on g, including whatever Drive270 set up
-                ' earlier in this call. Everything drawn after this point uses untransformed page
-                ' coordinates.
-                g.ResetTransform()
+                ' The transform in effect before the preview, including whatever Drive270 set up
+                ' earlier in this call, is restored here. Everything drawn after this point uses
+                ' that transform.
+                g.Transform = prevTransform
 
                 ' The text continues one line below the preview's height.
                 tmpPointF.Y = tmpPointF.Y + (PreviewBounds.Height + iLineSpace)
@@ -1767,6 +1769,8 @@ LET_SLIP_FORWARD:
                 If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_walzblank
                 If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_feuerverzinkt
                 If .MatAusfuehrung = enMaterialAusfuehrung.poliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_poliert
+                If .MatAusfuehrung = enMaterialAusfuehrung.elektropoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_ep
+                If .MatAusfuehrung = enMaterialAusfuehrung.satinpoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_sp
                 If .MatAusfuehrung = enMaterialAusfuehrung.handpoliert Then strTemp = My.Resources.frmResult_cdcMatAusfuehrung_handpoliert
 
                 Row("MatAusfuehrung") = strTemp
