@@ -239,10 +239,13 @@ Public Class cPreview2D_Bemessung
             If bShadowed = True Then
                 ' The 90° gradient runs from white at the top to ShadowedDarkColor at the bottom
                 ' of the fork's bounds.
+                LinGradBrush.Dispose()
                 LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(pStart.X, pStart.Y, sizGabel.Width * s, sizGabel.Height * s), Color.White, ShadowedDarkColor, 90)
                 g.FillPath(LinGradBrush, path)
             Else
-                g.FillPath(New SolidBrush(FillColor_Brighter), path)
+                Using fillBrush As New SolidBrush(FillColor_Brighter)
+                    g.FillPath(fillBrush, path)
+                End Using
             End If
             g.DrawPath(p, path)
             ' Width 0 draws one pixel wide at any transform, so the pin and screw stay thin even
@@ -393,7 +396,9 @@ Public Class cPreview2D_Bemessung
         ' The region is taken from the shared path at once, before the next Reset clears it. It
         ' stays in g's clip after this method returns, so the body, and later the axis drawn in
         ' DrawPreview, leave a gap at the break symbol.
-        g.ExcludeClip(New Region(DrawDetanSchnittSymbol(g, c, 0)))
+        Using clipRegion As New Region(DrawDetanSchnittSymbol(g, c, 0))
+            g.ExcludeClip(clipRegion)
+        End Using
 
         Dim pStart As New PointF(0, 0)
         path.Reset()
@@ -446,7 +451,9 @@ Public Class cPreview2D_Bemessung
 
 
        Protected Sub DrawDetanRohr(ByVal g As Graphics, ByVal c As Object)
-        g.ExcludeClip(New Region(DrawDetanSchnittSymbol(g, c, 1)))
+        Using clipRegion As New Region(DrawDetanSchnittSymbol(g, c, 1))
+            g.ExcludeClip(clipRegion)
+        End Using
 
         Dim pStart As New PointF(0, 0)
         path.Reset()
