@@ -162,7 +162,7 @@ Public Class cPreview2D_Einzelstabsystem
                 dLO = 330
                 dLG = 70
 
-                DimLineOffset = dLO '120 for print, 330 for screen
+                If DimLineOffset < dLO Then DimLineOffset = dLO '120 for print, 330 for screen
 
                 Return True
             Else
@@ -187,8 +187,8 @@ Public Class cPreview2D_Einzelstabsystem
         'OutSource Globals  - USED FOR DYNAMIC OFFSETS!?!?!
         '==========================================
         Dim TempMargin As Integer = Margin
-        ' Copies of the fields that a print pass overrides. They are written back at the end
-        ' of the Try block.
+        ' Copies of the fields that a print pass overrides. They are written back in the
+        ' Finally block.
         Dim TempDimLineOffset As Integer = Me.DimLineOffset
         Dim TempDimLinesGap As Integer = Me.DimLinesGap
         Dim TempDimHelpLinesOffset As Integer = Me.DimHelpLinesOffset
@@ -520,6 +520,9 @@ Public Class cPreview2D_Einzelstabsystem
             'Zentralachse
             DrawDetanAchse(g, c)
 
+        Catch ex As Exception 'OnError
+
+        Finally
             '======================
             'OutSourced Globals  - USED FOR DYNAMIC OFFSETS!?!?!
             '======================
@@ -533,8 +536,6 @@ Public Class cPreview2D_Einzelstabsystem
             pDimLines.CustomEndCap = myArrowCap
             fontMText = New Font(TempFontMText.FontFamily.Name, TempFontMText.Size, TempFontMText.Style)
             bDickeLinie = TempbDickeLinie
-        Catch ex As Exception 'OnError
-
         End Try
 
     End Sub
@@ -641,10 +642,13 @@ Public Class cPreview2D_Einzelstabsystem
         If bShadowed = True Then
             ' Vertical gradient, white at the top to ShadowedDarkColor at the bottom of the
             ' fork's box.
+            LinGradBrush.Dispose()
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(ptAnchor.X, ptAnchor.Y, sizGabel.Width * s, sizGabel.Height * s), Color.White, ShadowedDarkColor, 90)
             g.FillPath(LinGradBrush, path)
         Else
-            g.FillPath(New SolidBrush(FillColor_Brighter), path)
+            Using brFill As New SolidBrush(FillColor_Brighter)
+                g.FillPath(brFill, path)
+            End Using
         End If
         g.DrawPath(p, path)
         ' The pin and lever follow with the thin pen even when bDickeLinie is set.
@@ -1301,14 +1305,19 @@ Public Class cPreview2D_Einzelstabsystem
             pt = New PointF(ptAnchor.X, ptAnchor.Y - OfSset)
         End If
         'Marker-Kreis
-        g.DrawEllipse(New Pen(Color.Black, p.Width), New RectangleF(pt.X - (mr.Width / 2.0), pt.Y - (mr.Height / 2.0), mr.Width, mr.Height))
+        Using pMarker As New Pen(Color.Black, p.Width)
+            g.DrawEllipse(pMarker, New RectangleF(pt.X - (mr.Width / 2.0), pt.Y - (mr.Height / 2.0), mr.Width, mr.Height))
+        End Using
 
         'Stringtext einfügen
         If Me.prevMode = enPrevGraphicsMode.print Then
             Call New SellaVia.FString().Draw(strnumber, g, fSchnittsymbolMaßkette, Brushes.Black, pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
         Else
-            g.DrawString(strnumber, fSchnittsymbolMaßkette, New SolidBrush(Color.Black), pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
+            Using brMarker As New SolidBrush(Color.Black)
+                g.DrawString(strnumber, fSchnittsymbolMaßkette, brMarker, pt.X - CSng((stringSize.Width / 2S)), pt.Y - CSng(stringSize.Height / 2S))
+            End Using
         End If
+        fSchnittsymbolMaßkette.Dispose()
 
         g.ResetTransform()
 
