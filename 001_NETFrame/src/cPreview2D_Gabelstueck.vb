@@ -211,25 +211,26 @@ Public Class cPreview2D_Gabelstueck
 
         Dim ptAnchor As New PointF(0, 0)
         Try
-            If Not UpdateScale(c) Then Return
-            ' Must run after UpdateScale, which sets s, and before the anchor below, which reads
-            ' sizBoundBox and TalvarenAchse_Y.
-            UpdateBoundingBox(g, c)
-            ' Centers the bounding box in c and moves the origin onto the bolt axis, which lies
-            ' GabelAchseOffset inside the left edge. Example with c.Width 400 and s 1.74: 200 -
-            ' 390 / 2 + 43 * 1.74 ≈ 79.8.
-            ptAnchor.X = c.Width / 2 - sizBoundBox.Width / 2 + GabelAchseOffset * s
-            ptAnchor.Y = TalvarenAchse_Y
-            ' The fork and lock nut draw around (0, 0). The transform is restored before the axes,
-            ' which are placed in c coordinates.
-            Dim gsPreview As Drawing2D.GraphicsState = g.Save()
-            g.TranslateTransform(ptAnchor.X, ptAnchor.Y)
-            DrawTalvarenGabel(g, c, New PointF(0, 0), False)
-            ' The lock nut starts at the right end of the fork plate, 160 - 43 = 117 units right
-            ' of the bolt.
-            DrawTalvarenKontMutter(g, c, New PointF(sizGabel.Width * s - GabelAchseOffset * s, 0), False)
-            g.Restore(gsPreview)
-            DrawTalvarenAchse(g, c, New PointF(0, 0))
+            If UpdateScale(c) Then
+                ' Must run after UpdateScale, which sets s, and before the anchor below, which reads
+                ' sizBoundBox and TalvarenAchse_Y.
+                UpdateBoundingBox(g, c)
+                ' Centers the bounding box in c and moves the origin onto the bolt axis, which lies
+                ' GabelAchseOffset inside the left edge. Example with c.Width 400 and s 1.74: 200 -
+                ' 390 / 2 + 43 * 1.74 ≈ 79.8.
+                ptAnchor.X = c.Width / 2 - sizBoundBox.Width / 2 + GabelAchseOffset * s
+                ptAnchor.Y = TalvarenAchse_Y
+                ' The fork and lock nut draw around (0, 0). The transform is restored before the axes,
+                ' which are placed in c coordinates.
+                Dim gsPreview As Drawing2D.GraphicsState = g.Save()
+                g.TranslateTransform(ptAnchor.X, ptAnchor.Y)
+                DrawTalvarenGabel(g, c, New PointF(0, 0), False)
+                ' The lock nut starts at the right end of the fork plate, 160 - 43 = 117 units right
+                ' of the bolt.
+                DrawTalvarenKontMutter(g, c, New PointF(sizGabel.Width * s - GabelAchseOffset * s, 0), False)
+                g.Restore(gsPreview)
+                DrawTalvarenAchse(g, c, New PointF(0, 0))
+            End If
 
             If prevMode = enPrevGraphicsMode.print Then
                 DimLineOffset = oldDimLineOffset
@@ -327,7 +328,9 @@ Public Class cPreview2D_Gabelstueck
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(ptAnchor.X, ptAnchor.Y, sizGabel.Width * s, sizGabel.Height * s), Color.White, ShadowedDarkColor, 90.0F)
             g.FillPath(LinGradBrush, path)
         Else
-            g.FillPath(New SolidBrush(FillColor_Brighter), path)
+            Using brFill As New SolidBrush(FillColor_Brighter)
+                g.FillPath(brFill, path)
+            End Using
         End If
         g.DrawPath(p, path)
 
@@ -710,7 +713,9 @@ Public Class cPreview2D_Gabelstueck
                 ptEnd.Y = ptStart.Y + arrowWidth
                 arrowPath.AddLine(ptStart, ptEnd)
                 path.CloseFigure()
-                g.FillPath(New SolidBrush(Color.Black), arrowPath)
+                Using brArrow As New SolidBrush(Color.Black)
+                    g.FillPath(brArrow, arrowPath)
+                End Using
             Else
                 ptStart.X = ptAnchor.X
                 ptStart.Y = ptAnchor.Y
@@ -723,7 +728,9 @@ Public Class cPreview2D_Gabelstueck
                 ptEnd.Y = ptStart.Y - arrowWidth
                 arrowPath.AddLine(ptStart, ptEnd)
                 path.CloseFigure()
-                g.FillPath(New SolidBrush(Color.Black), arrowPath)
+                Using brArrow As New SolidBrush(Color.Black)
+                    g.FillPath(brArrow, arrowPath)
+                End Using
             End If
         ElseIf CapStyle = 1 Then
             If mirror = False Then
@@ -751,6 +758,8 @@ Public Class cPreview2D_Gabelstueck
             End If
         End If
         g.Restore(gs)
+        p.Dispose()
+        arrowPath.Dispose()
 
     End Sub
 
@@ -1076,7 +1085,7 @@ Public Class cPreview2D_Gabelstueck
     Protected Sub DrawTalvarenKreisscheibe_Basic(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF)
         ' draws the kreisscheibe from the "muffenmitte" Punkt point.
 
-        gs = g.Save()
+        Dim gsKS As Drawing2D.GraphicsState = g.Save()
         path.Reset()
         If (bDickeLinie) Then p.Width = 2
 
@@ -1137,7 +1146,7 @@ Public Class cPreview2D_Gabelstueck
         DrawTalvarenKontMutter(g, c, ptStartKontMuffe, True)
        
         p.Width = 0
-        g.Restore(gs)
+        g.Restore(gsKS)
     End Sub
     ''' <summary>
     ''' Draws the disc centered in c with one rod hole, and optionally one fork, per entry of
@@ -1147,7 +1156,7 @@ Public Class cPreview2D_Gabelstueck
     Protected Sub DrawTalvarenKreisscheibe_Full(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF)
         ' draws the kreisscheibe from the "muffenmitte" Punkt point.
         ' ks size is based on the online drawing file provided by talvaren.
-        gs = g.Save()
+        Dim gsFull As Drawing2D.GraphicsState = g.Save()
         path.Reset()
         If (bDickeLinie) Then p.Width = 2
 
@@ -1188,7 +1197,7 @@ Public Class cPreview2D_Gabelstueck
 
         If bShadowed Then
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(-ks / 2 * s, -ks / 2 * s, ks * s, ks * s), ShadowedDarkColor, Color.White, 90.0F)
-            g.FillPath(New SolidBrush(FillColor_Darker), path)
+            g.FillPath(LinGradBrush, path)
         Else
             g.FillPath(New SolidBrush(FillColor_Darker), path)
         End If
@@ -1328,8 +1337,11 @@ Public Class cPreview2D_Gabelstueck
             tmp2Pie = tmp2Pie + arrWinkel(i) / 2
         Next
 
+        cdcWinkelBez.Dispose()
+        wbez.Dispose()
+        wsf.Dispose()
         p.Width = 0
-        g.Restore(gs)
+        g.Restore(gsFull)
     End Sub
 
     ''' <summary>
@@ -1342,13 +1354,13 @@ Public Class cPreview2D_Gabelstueck
         Select Case MuffenAnzahl
             Case 0
                 If MitKreisscheibe Then
-                    arrSchnittSymbolAnchor(0).X = Margin + GabelAchseOffset * s + (sizBoundBox.Width / 2 - sizRadKS / 2 - GabelAchseOffset) / 2 * s
+                    arrSchnittSymbolAnchor(0).X = Margin + GabelAchseOffset * s + (sizBoundBox.Width / 2 - sizRadKS / 2 * s - GabelAchseOffset * s) / 2
                     arrSchnittSymbolAnchor(1).X = c.Width - arrSchnittSymbolAnchor(0).X
                 Else
                     arrSchnittSymbolAnchor(0).X = Margin + GabelAchseOffset * s + systemLaenge / 2 * s
                 End If
             Case 1
-                arrSchnittSymbolAnchor(0).X = Margin + sizGabel.Width * s + sizKontMutter.Width * s + (((sizBoundBox.Width / 2) * s - (sizMuffeOhneSegel.Width / 2) * s) - sizKontMutter.Width * s - sizGabel.Width * s + sizKontMutter.Width * s) / 2
+                arrSchnittSymbolAnchor(0).X = Margin + sizGabel.Width * s + sizKontMutter.Width * s + (((sizBoundBox.Width / 2) - (sizMuffeOhneSegel.Width / 2) * s) - sizKontMutter.Width * s - sizGabel.Width * s + sizKontMutter.Width * s) / 2
                 arrSchnittSymbolAnchor(1).X = c.Width - arrSchnittSymbolAnchor(0).X
             Case 2
             Case 3
