@@ -226,6 +226,9 @@ Public Class cPreview2D_Kreisscheibe
             'Draw DETAN Kreisscheibe...
             DrawDetanKreisscheibe_Full(g, c, ptRotPoint)
 
+        Catch ex As Exception
+
+        Finally
             If prevMode = enPrevGraphicsMode.print Then
                 ' Offset etc. wieder herstellen auf vorigen Wert...
                 Margin = saveMargin
@@ -238,8 +241,6 @@ Public Class cPreview2D_Kreisscheibe
                 fontMText = New Font(saveMyFont.FontFamily.Name, saveMyFont.Size, saveMyFont.Style)
                 bDickeLinie = bSaveDickeLinie
             End If
-        Catch ex As Exception
-
         End Try
     End Sub
     ''' <summary>
@@ -1118,7 +1119,7 @@ Public Class cPreview2D_Kreisscheibe
     Protected Sub DrawDetanKreisscheibe_Full(ByVal g As Graphics, ByVal c As Object, ByVal ptAnchor As PointF)
         ' Draws the whole disc around the centre of c, with holes, highlights, division lines,
         ' optional forks and angle labels, all placed by the running sum of arrWinkel.
-        gs = g.Save()
+        Dim gsFull As Drawing2D.GraphicsState = g.Save()
         path.Reset()
 
         If bDickeLinie = True Then
@@ -1143,6 +1144,7 @@ Public Class cPreview2D_Kreisscheibe
         ' gs2 is the disc's angle zero; the loops below rotate away from it and restore it before
         ' each new pass.
         Dim gs2 As Drawing2D.GraphicsState = g.Save()
+        Dim mGs2 As Drawing2D.Matrix = g.Transform
 
         'Kreisdurchmesser 346 mm, 
         Dim dKreis As Single = 346
@@ -1208,7 +1210,7 @@ Public Class cPreview2D_Kreisscheibe
         path.AddEllipse(-((dKreis / 2) * s), -((dKreis / 2) * s), dKreis * s, dKreis * s)
         If bShadowed = True Then
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(-((dKreis / 2) * s), -((dKreis / 2) * s), dKreis * s, dKreis * s), ShadowedDarkColor, Color.White, 90)
-            g.FillPath(New SolidBrush(FillColor_Darker), path)
+            g.FillPath(LinGradBrush, path)
         Else
             g.FillPath(New SolidBrush(FillColor_Darker), path)
         End If
@@ -1216,9 +1218,9 @@ Public Class cPreview2D_Kreisscheibe
 
         'HIGHLIGHT der Winkel-Segmente zeichnen..
         If prevMode = enPrevGraphicsMode.screen Then
-            ' Restoring gs2 returns to the disc's angle zero. It also restores the clip as it was
-            ' before the openings were excluded, so the highlight pies are filled over the holes.
-            g.Restore(gs2)
+            ' Going back to the transform saved with gs2 returns to the disc's angle zero; the
+            ' openings stay excluded, so the highlight pies leave the holes free.
+            g.Transform = mGs2
             For i = 0 To WinkelAnzahl - 1
                 If arrTeilWinkelHasFocus(i) = True Then
                     'winkel zeichnen...
@@ -1243,6 +1245,7 @@ Public Class cPreview2D_Kreisscheibe
         p.DashStyle = Drawing2D.DashStyle.Solid
         g.ResetClip()
         g.Restore(gs2)
+        gs2 = g.Save()
 
         'Grundkreis von Scheibe zeichnen...
         g.DrawEllipse(p, -((dGrundKreis / 2) * s), -((dGrundKreis / 2) * s), dGrundKreis * s, dGrundKreis * s)
@@ -1350,7 +1353,7 @@ Public Class cPreview2D_Kreisscheibe
         p.Width = 0
 
 
-        g.Restore(gs)
+        g.Restore(gsFull)
 
     End Sub
     '----------------------------------------------------------------------
@@ -1364,7 +1367,7 @@ Public Class cPreview2D_Kreisscheibe
             Case 0
                 If MitKreisscheibe = True Then
                     ' MuffenMode #0 mit Kreisscheibe...
-                    arrSchnittSymbolAnchor(0).X = Margin + (GabelAchseOffset * s) + (((sizBoundBox.Width / 2) - (kSysLaenge / 2) - GabelAchseOffset) / 2 * s)
+                    arrSchnittSymbolAnchor(0).X = Margin + (GabelAchseOffset * s) + ((((sizBoundBox.Width / s) / 2) - (kSysLaenge / 2) - GabelAchseOffset) / 2 * s)
                     arrSchnittSymbolAnchor(1).X = c.Width - arrSchnittSymbolAnchor(0).X
                 Else
                     ' MuffenMode #0 ohne Kreisscheibe...
@@ -1372,7 +1375,7 @@ Public Class cPreview2D_Kreisscheibe
                 End If
             Case 1
                 ' MuffenMode #1 (immer ohne Kreisscheibe)...
-                arrSchnittSymbolAnchor(0).X = Margin + (sizGabel.Width * s) + (sizKontMutter.Width * s) + ((((sizBoundBox.Width / 2 * s) - (sizMuffeOhneSegel.Width / 2 * s) - (sizKontMutter.Width * s)) - (sizGabel.Width * s) + (sizKontMutter.Width * s)) / 2)
+                arrSchnittSymbolAnchor(0).X = Margin + (sizGabel.Width * s) + (sizKontMutter.Width * s) + (((((sizBoundBox.Width / s) / 2 * s) - (sizMuffeOhneSegel.Width / 2 * s) - (sizKontMutter.Width * s)) - (sizGabel.Width * s) + (sizKontMutter.Width * s)) / 2)
                 arrSchnittSymbolAnchor(1).X = c.Width - arrSchnittSymbolAnchor(0).X
             Case 2
                 ' MuffenMode #2...
