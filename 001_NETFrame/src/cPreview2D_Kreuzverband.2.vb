@@ -36,10 +36,10 @@ Partial Public Class cPreview2D_Kreuzverband
         Dim prevDimHelpLinesOffset As Integer = DimHelpLinesOffset
 
 
-        ' Copies taken before the print settings overwrite the shared arrow cap and font, so that
-        ' the screen values can be put back at the end.
+        ' A copy of the shared arrow cap and the screen font itself are kept before the print
+        ' settings overwrite them, so that the screen values can be put back at the end.
         Dim prevArrowCap As New Drawing2D.AdjustableArrowCap(myArrowCap.Width, myArrowCap.Height, True)
-        Dim prevFont As New Font(fontMText.FontFamily.Name, fontMText.Size, fontMText.Style)
+        Dim prevFont As Font = fontMText
         Dim bPrevFormLineWidth As Boolean = bDickeLinie
 
         ' Printing uses smaller margins, gaps, arrows and font, and a thin line.
@@ -102,6 +102,7 @@ Partial Public Class cPreview2D_Kreuzverband
             DrawDetanKontMutter(g, c, New PointF((sizGabel.Width * s - GabelAchseOffset * s), 0), False)
 
             sizOffset.X = (sizGabel.Width - GabelAchseOffset + sizKontMutter.Width) * s
+            sizOffset.Y = 0
             DrawDetanStab(g, c, sizOffset)
 
             If ShowKreisscheibe Then
@@ -195,6 +196,7 @@ Partial Public Class cPreview2D_Kreuzverband
             DrawDetanKontMutter(g, c, New PointF((sizGabel.Width * s - GabelAchseOffset * s), 0), False)
             'Stab
             sizOffset.X = (sizGabel.Width - GabelAchseOffset + sizKontMutter.Width) * s
+            sizOffset.Y = 0
             DrawDetanStab(g, c, sizOffset)
 
             If ShowKreisscheibe Then
@@ -345,8 +347,14 @@ Partial Public Class cPreview2D_Kreuzverband
                 g.DrawString(My.Resources.frmResult_cdcWinkelBezeichnung & "3", fontWinkelBez, brushSchwarz, sizBoundBox.Width / 6, -sizBoundBox.Height / 20, stringFormater)
                 g.DrawString(My.Resources.frmResult_cdcWinkelBezeichnung & "4", fontWinkelBez, brushSchwarz, sizBoundBox.Width / 20, -sizBoundBox.Height / 6, stringFormater)
             End If
+            fontWinkelBez.Dispose()
+            brushSchwarz.Dispose()
+            stringFormater.Dispose()
 
             DrawDetanStabNummerierung(g, c)
+        Catch ex As Exception
+            System.Diagnostics.Debug.WriteLine(ex.ToString())
+        Finally
             ' The shared settings return to their screen values, so the next screen drawing is
             ' unaffected by printing.
             If prevMode = enPrevGraphicsMode.print Then
@@ -358,14 +366,17 @@ Partial Public Class cPreview2D_Kreuzverband
 
                 ' A new cap is built from the copy, because the print branch changed the shared
                 ' cap object itself.
+                myArrowCap.Dispose()
                 myArrowCap = New Drawing2D.AdjustableArrowCap(prevArrowCap.Width, prevArrowCap.Height, prevArrowCap.Filled)
                 pDimLines.CustomStartCap = myArrowCap
                 pDimLines.CustomEndCap = myArrowCap
 
-                fontMText = New Font(prevFont.FontFamily.Name, prevFont.Size, prevFont.Style)
+                fontMText.Dispose()
+                fontMText = prevFont
                 bDickeLinie = bPrevFormLineWidth
             End If
-        Catch ex As Exception
+            prevArrowCap.Dispose()
+            g.Restore(egs(cgsi))
         End Try
 
     End Sub
@@ -427,12 +438,16 @@ Partial Public Class cPreview2D_Kreuzverband
             g.TranslateTransform(-sizBoundBox.Width / 2, sizBoundBox.Height / 2)
             g.DrawString(My.Resources.frmResult_cdcWinkelBezeichnung & "3", fontWinkelBez, brushSchwarz, sizBoundBox.Width / 4, -sizBoundBox.Height / 12, stringFormater)
             g.DrawString(My.Resources.frmResult_cdcWinkelBezeichnung & "4", fontWinkelBez, brushSchwarz, sizBoundBox.Width / 12, -sizBoundBox.Height / 4, stringFormater)
-
+            fontWinkelBez.Dispose()
+            brushSchwarz.Dispose()
+            stringFormater.Dispose()
+        Catch ex As Exception
+            System.Diagnostics.Debug.WriteLine(ex.ToString())
+        Finally
             If prevMode = enPrevGraphicsMode.print Then
                 Margin = prevMargin
             End If
             g.Restore(egs(cgsi))
-        Catch ex As Exception
         End Try
     End Sub
 
