@@ -83,10 +83,13 @@ Partial Public Class cPreview2D_Kreuzverband
         If bShadowed = True Then
             ' The gradient runs top to bottom, from white to ShadowedDarkColor, over the fork's
             ' box. A zero width or height there makes the brush constructor throw.
+            If LinGradBrush IsNot Nothing Then LinGradBrush.Dispose()
             LinGradBrush = New LinearGradientBrush(New RectangleF(ptAnchor.X, ptAnchor.Y, sizGabel.Width * s, sizGabel.Height * s), Color.White, ShadowedDarkColor, 90)
             g.FillPath(LinGradBrush, path)
         Else
-            g.FillPath(New SolidBrush(FillColor_Brighter), path)
+            Using brFill As New SolidBrush(FillColor_Brighter)
+                g.FillPath(brFill, path)
+            End Using
         End If
         g.DrawPath(p, path)
         ' The pin and lugs are always drawn with the thin pen, even when bDickeLinie is set.
