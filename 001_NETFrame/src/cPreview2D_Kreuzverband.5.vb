@@ -47,7 +47,9 @@ Partial Public Class cPreview2D_Kreuzverband
         pts(1) = New PointF(ptAnchor.X + SymbSize.Width / 2 * s - wCurve * s, -SymbSize.Height / 4 * s)
         pts(2) = New PointF(ptAnchor.X + SymbSize.Width / 2 * s, -SymbSize.Height / 2 * s)
         path.AddCurve(pts)
-        g.FillPath(New SolidBrush(Color.FromArgb(150, 150, 150)), path)
+        Using brSymb As New SolidBrush(Color.FromArgb(150, 150, 150))
+            g.FillPath(brSymb, path)
+        End Using
         g.DrawPath(p, path)
 
 
@@ -62,7 +64,9 @@ Partial Public Class cPreview2D_Kreuzverband
         pts(1) = New PointF(ptAnchor.X - SymbSize.Width / 2 * s - wCurve * s, +SymbSize.Height / 4 * s)
         pts(2) = New PointF(ptAnchor.X - SymbSize.Width / 2 * s, 0)
         path.AddCurve(pts)
-        g.FillPath(New SolidBrush(Color.FromArgb(150, 150, 150)), path)
+        Using brSymb As New SolidBrush(Color.FromArgb(150, 150, 150))
+            g.FillPath(brSymb, path)
+        End Using
         g.DrawPath(p, path)
 
 
@@ -583,6 +587,12 @@ Partial Public Class cPreview2D_Kreuzverband
 
         ptStart.X = ptEnd.X
         ptStart.Y = ptEnd.Y
+        ptEnd.X = ptStart.X - sizEndPart.Width * s
+        ptEnd.Y = ptStart.Y + sizEndPart.Height * s
+        path.AddLine(ptStart, ptEnd)
+
+        ptStart.X = ptEnd.X
+        ptStart.Y = ptEnd.Y
         ptEnd.X = ptStart.X - (wMuffeWithoutSegel - (sizGewindeStahl2.Width) - 2 * segmentseparation) / 2 * s
         ptEnd.Y = ptStart.Y
         path.AddLine(ptStart, ptEnd)
@@ -626,6 +636,7 @@ Partial Public Class cPreview2D_Kreuzverband
         path.CloseFigure()
 
         If bShadowed = True Then
+            If LinGradBrush IsNot Nothing Then LinGradBrush.Dispose()
             LinGradBrush = New LinearGradientBrush(
                                                     New RectangleF(ptAnchor.X, ptAnchor.Y, sizMuffeOhneSegel.Width * s, sizMuffeOhneSegel.Height * s) _
                                                     , Color.White, ShadowedDarkColor, 90)
@@ -661,6 +672,9 @@ Partial Public Class cPreview2D_Kreuzverband
         g.FillRectangle(br2, rc2)
         Dim rc3 As System.Drawing.RectangleF = New System.Drawing.RectangleF(New PointF(ptStart.X, ptStart.Y + 3 * h1 / 2 * s), New SizeF(sizGewindeStahl2.Width * s, h1 / 2 * s))
         g.FillRectangle(br3, rc3)
+        br1.Dispose()
+        br2.Dispose()
+        br3.Dispose()
 
 
         g.DrawLine(p, ptStart, ptEnd)
@@ -797,7 +811,9 @@ Partial Public Class cPreview2D_Kreuzverband
                                                     , Color.White, ShadowedDarkColor, 90)
             g.FillPath(LinGradBrush, path)
         Else
-            g.FillPath(New SolidBrush(FillColor_Brighter), path)
+            Using brFill As New SolidBrush(FillColor_Brighter)
+                g.FillPath(brFill, path)
+            End Using
         End If
 
 
