@@ -40,18 +40,22 @@ Partial Public Class cPreview2D_Kreuzverband
 		' The hole is excluded before fill and outline so neither covers it. The clip must be
 		' reset before the hole's own outline is drawn.
 		g.ExcludeClip(clipReg)
+		clipReg.Dispose()
 
         If bShadowed Then
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(ptAnchor.X, ptAnchor.Y, sizMuffeOhneSegel.Width * s, sizMuffeOhneSegel.Height * s), Color.White, ShadowedDarkColor, 90)
             g.FillPath(LinGradBrush, path)
         Else
-            g.FillPath(New SolidBrush(FillColor_Brighter), path)
+            Using br As New SolidBrush(FillColor_Brighter)
+                g.FillPath(br, path)
+            End Using
         End If
 
 		g.DrawPath(p, path)
 
 		g.ResetClip()
 		g.DrawPath(p, segelPath)
+		segelPath.Dispose()
 
 		' Width 0 restores the shared pen to a one-pixel line for the next caller.
 		p.Width = 0
@@ -153,6 +157,7 @@ Partial Public Class cPreview2D_Kreuzverband
 		If KreisscheibeDrehen Then g.RotateTransform(-arrWinkel(0)/2)
 
 		Dim gs2 As Drawing2D.GraphicsState = g.Save()
+		Dim mGs2 As Drawing2D.Matrix = g.Transform
 
 		'	Breite des Rasters bei Bildmitte ist 3 + 1 mm
 		'	Bildmitte liegt folgerichtig auf 3/2 bzw. 1/2 mm
@@ -209,7 +214,7 @@ Partial Public Class cPreview2D_Kreuzverband
 
         If bShadowed Then
             LinGradBrush = New Drawing2D.LinearGradientBrush(New RectangleF(-KreisscheibeDurchmesser / 2 * s, -KreisscheibeDurchmesser / 2 * s, KreisscheibeDurchmesser * s, KreisscheibeDurchmesser * s), ShadowedDarkColor, Color.White, 90)
-            g.FillPath(New SolidBrush(FillColor_Darker), path)
+            g.FillPath(LinGradBrush, path)
         Else
             g.FillPath(New SolidBrush(FillColor_Darker), path)
         End If
@@ -218,9 +223,9 @@ Partial Public Class cPreview2D_Kreuzverband
 
 		Dim j As Integer
 		If prevMode = enPrevGraphicsMode.screen Then
-			' Restoring gs2 drops the rotations from the hole loop, so the first pie starts again
-			' at the first axle's direction.
-			g.Restore(gs2)
+			' Going back to the transform saved with gs2 drops the rotations from the hole loop, so
+			' the first pie starts again at the first axle's direction.
+			g.Transform = mGs2
 
 			'	Teilwinkel mit Fokus gelb hinterlegen
 			For j = 0 To WinkelAnzahl - 1
