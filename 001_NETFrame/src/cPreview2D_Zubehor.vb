@@ -107,7 +107,8 @@ Public Class cPreview2D_Zubehor
             ' The label sits Height / 12 plus one text line below the centre. For a 300 px high
             ' bitmap, that is 25 px plus the line height.
             drawPoint.Y = c.Height / 2 + (imagefile.Height / 12) + g.MeasureString(NameBitmap, myFont).Height
-            g.DrawString(NameBitmap, New Drawing.Font("Arial", 10, FontStyle.Bold), System.Drawing.Brushes.Black, drawPoint.X, drawPoint.Y)
+            g.DrawString(NameBitmap, myFont, System.Drawing.Brushes.Black, drawPoint.X, drawPoint.Y)
+            myFont.Dispose()
 
             ' restore original state
             g.Restore(gState)
