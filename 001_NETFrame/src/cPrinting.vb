@@ -215,16 +215,17 @@ Public Class cPrinting
         '----- Drawing Disclaimer for every page -----
         yPos += 3.6 * SizeText.Height
 
-        g.DrawString(My.Resources.disclaimer_zeile1, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, clientMarginBounds.X, yPos)
+        Dim disclaimerFont As New Font("Arial", 7, FontStyle.Bold)
+        g.DrawString(My.Resources.disclaimer_zeile1, disclaimerFont, Brushes.Black, clientMarginBounds.X, yPos)
         yPos += 11
 
-        g.DrawString(My.Resources.disclaimer_zeile2, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, clientMarginBounds.X, yPos)
+        g.DrawString(My.Resources.disclaimer_zeile2, disclaimerFont, Brushes.Black, clientMarginBounds.X, yPos)
         yPos += 11
 
-        g.DrawString(My.Resources.disclaimer_zeile3, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, clientMarginBounds.X, yPos)
+        g.DrawString(My.Resources.disclaimer_zeile3, disclaimerFont, Brushes.Black, clientMarginBounds.X, yPos)
         yPos += 11
 
-        g.DrawString(My.Resources.disclaimer_zeile4, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, clientMarginBounds.X, yPos)
+        g.DrawString(My.Resources.disclaimer_zeile4, disclaimerFont, Brushes.Black, clientMarginBounds.X, yPos)
         yPos += 11
 
         '----- Drawing DALNONO Logo for every page -----
@@ -233,12 +234,15 @@ Public Class cPrinting
 
         '----- Drawing PrjRemark for every page -----
         If _Data.PrjRemark.Length > 0 Then
-            g.DrawString(htClassStrings("Bemerkung") & ": " & _Data.PrjRemark, New Font("Arial", 7, FontStyle.Bold), Brushes.DarkGreen, clientMarginBounds.X, yPos)
+            g.DrawString(htClassStrings("Bemerkung") & ": " & _Data.PrjRemark, disclaimerFont, Brushes.DarkGreen, clientMarginBounds.X, yPos)
             yPos += 1 * SizeTitle.Height
         End If
+        disclaimerFont.Dispose()
 
         '----- Drawing Desc_text for every page -----
-        Draw_Desc_Text(g, New Font("Arial", 7), Brushes.DarkBlue, clientMarginBounds.X, yPos)
+        Dim descFont As New Font("Arial", 7)
+        Draw_Desc_Text(g, descFont, Brushes.DarkBlue, clientMarginBounds.X, yPos)
+        descFont.Dispose()
         yPos += 1 * SizeTitle.Height
 
         ' *** Auswertung ****
@@ -247,7 +251,13 @@ Public Class cPrinting
         Dim arlListing As List(Of List(Of DictionaryEntry)) = GetArtikelStueckliste(GetArtikelStueckliste_short())
 
         ' Check for items
-        If arlListing.Count = 0 Then Exit Sub
+        If arlListing.Count = 0 Then
+            font.Dispose()
+            symbolPen.Dispose()
+            lvSource.Dispose()
+            picChart.Dispose()
+            Exit Sub
+        End If
 
         Dim str As String
         Dim key As String = ""
@@ -282,7 +292,9 @@ Public Class cPrinting
             End If
         Next
 
-        g.FillRectangle(New SolidBrush(Color.FromArgb(242, 242, 242)), clientMarginBounds.X, yPos, clientMarginBounds.Width, myHeigth)
+        Using headerBrush As New SolidBrush(Color.FromArgb(242, 242, 242))
+            g.FillRectangle(headerBrush, clientMarginBounds.X, yPos, clientMarginBounds.Width, myHeigth)
+        End Using
         g.DrawRectangle(symbolPen, clientMarginBounds.X, yPos, clientMarginBounds.Width, myHeigth)
 
         ' Position and SysLaenge get full-height separators, and other columns get separators only
@@ -345,7 +357,9 @@ Public Class cPrinting
                         ' Exit iteration when font size is too small (otherwise loop forever)
                         If testFont.Size < 7 Then Exit Do
 
-                        testFont = New Font(testFont.FontFamily, testFont.Size - 1, FontStyle.Bold)
+                        Dim nextFont As Font = New Font(testFont.FontFamily, testFont.Size - 1, FontStyle.Bold)
+                        testFont.Dispose()
+                        testFont = nextFont
                     Loop
 
                     ' Check if correctly exit iteration or font size is too small
@@ -397,6 +411,7 @@ Public Class cPrinting
                         p1.Y = yPos + ((myHeigth / 2 - g.MeasureString(title, testFont).Height) / 2)
                         g.DrawString(title, testFont, Brushes.Black, p1)
                     End If
+                    testFont.Dispose()
                 End If
 
                 cellWidth2 = cellWidth2 + cellWidthNumerator
@@ -593,7 +608,9 @@ Public Class cPrinting
                                 ' Exit iteration when font size is too small (otherwise loop forever)
                                 If testFont.Size < 7 Then Exit Do
 
-                                testFont = New Font(testFont.FontFamily, testFont.Size - 1)
+                                Dim nextFont As New Font(testFont.FontFamily, testFont.Size - 1)
+                                testFont.Dispose()
+                                testFont = nextFont
                             Loop
 
                             ' Check if correctly exit iteration or font size is too small
@@ -626,7 +643,7 @@ Public Class cPrinting
 
 
                                     p1.X = cellWidth2 + (0.05 * cellWidthNumerator)
-                                    p1.Y = yPos + ((myHeigth - g.MeasureString(myTitle1, testFont).Height * 2) / 2)
+                                    p1.Y = yPos + ((myHeigth / verticalLine - g.MeasureString(myTitle1, testFont).Height * 2) / 2)
                                     g.DrawString(myTitle1, testFont, Brushes.Black, p1)
                                     p1.Y = p1.Y + g.MeasureString(myTitle1, testFont).Height
                                     g.DrawString(myTitle2, testFont, Brushes.Black, p1)
@@ -640,6 +657,7 @@ Public Class cPrinting
                                 p1.Y = yPos + ((myHeigth / verticalLine - g.MeasureString(str, testFont).Height) / 2)
                                 g.DrawString(str, testFont, Brushes.Black, p1)
                             End If
+                            testFont.Dispose()
                         End If
                     End If
                     cellWidth2 = cellWidth2 + cellWidthNumerator
@@ -664,6 +682,11 @@ Public Class cPrinting
 
             yPos += myHeigth
         Next
+        myFont.Dispose()
+        font.Dispose()
+        symbolPen.Dispose()
+        lvSource.Dispose()
+        picChart.Dispose()
     End Sub
 
     ''' <summary>
@@ -790,7 +813,7 @@ Public Class cPrinting
                     ' Hauptmaß
                     artikelEntries.Add(New DictionaryEntry("Gabel", myFirstArray(2).Trim.Replace("M", "")))
                     If artikelEntries(artikelEntries.Count - 1).Value.ToString.StartsWith("0") Then
-                        artikelEntries(artikelEntries.Count - 1).Value.ToString.Replace("0", "")
+                        artikelEntries(artikelEntries.Count - 1) = New DictionaryEntry("Gabel", artikelEntries(artikelEntries.Count - 1).Value.ToString.Substring(1))
                     End If
 
                     ' Type
@@ -810,7 +833,7 @@ Public Class cPrinting
                     ' Hauptmaß
                     artikelEntries.Add(New DictionaryEntry("Gabel", myFirstArray(3).Trim.Replace("M", "")))
                     If artikelEntries(artikelEntries.Count - 1).Value.ToString.StartsWith("0") Then
-                        artikelEntries(artikelEntries.Count - 1).Value.ToString.Replace("0", "")
+                        artikelEntries(artikelEntries.Count - 1) = New DictionaryEntry("Gabel", artikelEntries(artikelEntries.Count - 1).Value.ToString.Substring(1))
                     End If
 
                     ' Type
