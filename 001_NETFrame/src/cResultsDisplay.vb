@@ -109,6 +109,9 @@ Public Class cResultsDisplay
         End With
 
         myList.EndUpdate()
+        fontSmall.Dispose()
+        fontBig.Dispose()
+        fontBoldListFont.Dispose()
 
         'Resize listview
 
