@@ -10,6 +10,7 @@ Public Class cUtilities
             Dim textWidth As Single = myGraphics.MeasureString(myLabel.Text, myLabel.Font).Width
             If textWidth > 0.9 * myLabel.Width Then myLabel.Font = New Font(myLabel.Font.FontFamily, 8)
         End If
+        myGraphics.Dispose()
     End Sub
 
     Public Sub CheckLabels(ByVal ParentControl As Control)
