@@ -54,9 +54,9 @@ Public Class Class_Sprache
 
         For Row = 1 To 249
             SPText = sp_Msg.Lines(Row)
-            num = CInt(Val(SPText.Substring(0, 4)))
             ' A line of four characters or fewer leaves its slot unchanged.
             If SPText.Length > 4 Then
+                num = CInt(Val(SPText.Substring(0, 4)))
                 SPText = SPText.Remove(0, 5)
                 _sp_list(num) = SPText
             End If
