@@ -13,7 +13,8 @@ Partial Public Class frmBasis
         ' Width is kept at 10 px or more so the rectangle is never empty. The gradient runs from
         ' blue to white over the top 100 px.
         Dim rec As New Rectangle(0, 0, Math.Max(Width, 10), 100)
-        Dim linGrBrush As New LinearGradientBrush(rec, Color.Blue, Color.White, LinearGradientMode.Vertical)
+        Using linGrBrush As New LinearGradientBrush(rec, Color.Blue, Color.White, LinearGradientMode.Vertical)
+        End Using
 
     End Sub
 
