@@ -381,12 +381,12 @@ Partial Public Class frmInput
 
                 Set_MatAusfuehrungComboBox(.Mat, bStab)
 
-                ' The stored finish is used directly as the combo index for both materials.
+                ' Steel stores the combo index; stainless stores the combo index plus 2.
                 Select Case .Mat
                     Case 0 ' S460N
                         cboMatAusfuehrung.SelectedIndex = .MatAusfuehrung
                     Case 1 ' 1.4404
-                        cboMatAusfuehrung.SelectedIndex = .MatAusfuehrung
+                        cboMatAusfuehrung.SelectedIndex = .MatAusfuehrung - 2
                 End Select
 
                 Set_Stahl()
@@ -1125,6 +1125,7 @@ Partial Public Class frmInput
         ' current norm, the material and the current element's user factors. This needs
         ' _Data.CurrElement to be set whenever the material selection changes.
         Dim dataElement As New cDataElement
+        dataElement.gamma_M0_UserInput = _Data.CurrElement.gamma_M0_UserInput
         dataElement.gamma_M1_UserInput = _Data.CurrElement.gamma_M1_UserInput
         dataElement.gamma_M2_UserInput = _Data.CurrElement.gamma_M2_UserInput
         dataElement.Mat = cboMaterialNorm.SelectedIndex
@@ -1225,6 +1226,7 @@ Partial Public Class frmInput
         LinePen.DashPattern = DashValues
         DrawArea.DrawLine(LinePen, 4, 10, panBackground_Bottom.Width - 4, 10)
         LinePen.DashStyle = DashStyle.Solid
+        LinePen.Dispose()
     End Sub
     Private Sub panBackground_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panBackground.Paint
         '***************
@@ -1234,6 +1236,7 @@ Partial Public Class frmInput
         DrawArea.DrawLine(LinePen, 1, panBackground.Height - 1, panBackground.Width - 2, panBackground.Height - 1)
         DrawArea.DrawLine(LinePen, 0, 1, 0, panBackground.Height - 2)
         DrawArea.DrawLine(LinePen, panBackground.Width - 1, 1, panBackground.Width - 1, panBackground.Height - 2)
+        LinePen.Dispose()
         '***************
     End Sub
     Private Sub panBackground_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles panBackground.Resize
@@ -1408,6 +1411,7 @@ Partial Public Class frmInput
                 _Calculation.t_extra = frm.numWandstarke.Value
                 btnCalculation.PerformClick()
             End If
+            frm.Dispose()
         Else
             MessageBox.Show(My.Resources.frmResult_Error_HelpICT, My.Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -1468,6 +1472,7 @@ Partial Public Class frmInput
     Private Sub btnLieferzeitenRohre_Click(sender As Object, e As EventArgs) Handles btnLieferzeitRohre.Click
         Dim frm As New frmLieferzeitenRohre
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -1496,17 +1501,17 @@ Partial Public Class frmInput
             If point.X < 2 Then
                 If textFont.Height >= 9 Then
                     ' try smaller font
-                    textFont = New Font(myLabel.Font.FontFamily, textFont.SizeInPoints - 1)
+                    ReplaceFont(textFont, New Font(myLabel.Font.FontFamily, textFont.SizeInPoints - 1))
                     textSize = g.MeasureString(My.Resources.frmInput_Zugkraft & My.Resources.frmInput_Index_d & ":", textFont)
                     point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
                     If point.X < 2 Then
-                        textFont = New Font("Arial Narrow", myLabel.Font.SizeInPoints)
+                        ReplaceFont(textFont, New Font("Arial Narrow", myLabel.Font.SizeInPoints))
                         textSize = g.MeasureString(My.Resources.frmInput_Zugkraft & My.Resources.frmInput_Index_d & ":", textFont)
                         point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
                         If point.X < 2 Then
-                            textFont = New Font("Arial Narrow", textFont.SizeInPoints - 1)
+                            ReplaceFont(textFont, New Font("Arial Narrow", textFont.SizeInPoints - 1))
                             textSize = g.MeasureString(My.Resources.frmInput_Zugkraft & My.Resources.frmInput_Index_d & ":", textFont)
                             point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
                         End If
@@ -1532,6 +1537,7 @@ Partial Public Class frmInput
             point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
             g.DrawString(":", textFont, System.Drawing.Brushes.Black, point)
+            bufferFont.Dispose()
 
         ElseIf myLabel Is lblDruckkraft Then
             Dim textSize As SizeF = g.MeasureString(My.Resources.frmInput_Druckkraft & My.Resources.frmInput_Index_d & ":", textFont)
@@ -1540,17 +1546,17 @@ Partial Public Class frmInput
             If point.X < 2 Then
                 If textFont.Height >= 9 Then
                     ' try smaller font
-                    textFont = New Font(myLabel.Font.FontFamily, textFont.SizeInPoints - 1)
+                    ReplaceFont(textFont, New Font(myLabel.Font.FontFamily, textFont.SizeInPoints - 1))
                     textSize = g.MeasureString(My.Resources.frmInput_Druckkraft & My.Resources.frmInput_Index_d & ":", textFont)
                     point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
                     If point.X < 2 Then
-                        textFont = New Font("Arial Narrow", myLabel.Font.SizeInPoints)
+                        ReplaceFont(textFont, New Font("Arial Narrow", myLabel.Font.SizeInPoints))
                         textSize = g.MeasureString(My.Resources.frmInput_Druckkraft & My.Resources.frmInput_Index_d & ":", textFont)
                         point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
                         If point.X < 2 Then
-                            textFont = New Font("Arial Narrow", textFont.SizeInPoints - 1)
+                            ReplaceFont(textFont, New Font("Arial Narrow", textFont.SizeInPoints - 1))
                             textSize = g.MeasureString(My.Resources.frmInput_Druckkraft & My.Resources.frmInput_Index_d & ":", textFont)
                             point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
                         End If
@@ -1572,7 +1578,14 @@ Partial Public Class frmInput
             point = New PointF(myLabel.Width - textSize.Width, (myLabel.Height - textSize.Height) / 2)
 
             g.DrawString(":", textFont, System.Drawing.Brushes.Black, point)
+            bufferFont.Dispose()
         End If
+        textFont.Dispose()
+    End Sub
+
+    Private Sub ReplaceFont(ByRef target As Font, ByVal newFont As Font)
+        target.Dispose()
+        target = newFont
     End Sub
 
     Private Sub txtKdnPraegung_TextChanged(sender As Object, e As EventArgs) Handles txtKdnPraegung.TextChanged
