@@ -44,6 +44,8 @@ Partial Public Class frmInput_Manuell
         End Set
     End Property
 
+    Private sAdoptPositionText As String
+
     Public Property AdoptVariante() As Integer
         Get
             Return iAdoptVariante
@@ -59,6 +61,7 @@ Partial Public Class frmInput_Manuell
                     btnAdoptPosition.Visible = True
                     btnAdoptPosition.Location = New Point(16, 24)
                     btnAdoptPosition.Size = New Size(132, 25)
+                    If sAdoptPositionText IsNot Nothing Then btnAdoptPosition.Text = sAdoptPositionText
                     Btn_Cal.Location = New Point(156, 24)
                     Btn_Cal.Size = New Size(132, 25)
                 Case 2
@@ -72,6 +75,7 @@ Partial Public Class frmInput_Manuell
                     btnAdoptPosition.Location = New Point(16, 24)
                     btnAdoptPosition.Size = New Size(40, 25)
                     ' Case 3 swaps the caption for "<<" so it fits the 40 px width.
+                    If btnAdoptPosition.Text <> "<<" Then sAdoptPositionText = btnAdoptPosition.Text
                     btnAdoptPosition.Text = "<<"
                     Btn_Cal.Location = New Point(64, 24)
                     Btn_Cal.Size = New Size(224, 25)
@@ -213,8 +217,10 @@ Partial Public Class frmInput_Manuell
         RemoveHandler cboMS_Muffe3.SelectedIndexChanged, AddressOf cboMS_Muffentyp_SelectedIndexChanged
 
         ' Kreuzverband
+        RemoveHandler numKV_Hoehe.TextChanged, AddressOf numKV_HoeheBreite_TextChanged
         RemoveHandler numKV_Hoehe.Validating, AddressOf numKV_HoeheBreite_Validating
         RemoveHandler numKV_Hoehe.KeyDown, AddressOf numKV_HoeheBreite_KeyDown
+        RemoveHandler numKV_Breite.TextChanged, AddressOf numKV_HoeheBreite_TextChanged
         RemoveHandler numKV_Breite.Validating, AddressOf numKV_HoeheBreite_Validating
         RemoveHandler numKV_Breite.KeyDown, AddressOf numKV_HoeheBreite_KeyDown
 
