@@ -41,6 +41,7 @@ Partial Public Class frmInput_Manuell
                 cboKV_Muffen.Items.AddRange(New String() {My.Resources.frmInput_Manuell_cboKreisscheibe_Nein, My.Resources.frmInput_Manuell_cboKreisscheibe_Ja})
                 cboKV_Muffen.SelectedIndex = 0
         End Select
+        cboKV_Muffentyp.Enabled = (cboKV_Muffen.SelectedIndex <> 0)
 
         ' The current diameter is kept as text and re-selected after the list is rebuilt, so the
         ' choice survives when the new list still offers it.
@@ -241,7 +242,11 @@ Partial Public Class frmInput_Manuell
             End If
             Dim arrMaterial() As String = Nothing
             If cboKV_KreuzVerbindung.SelectedIndex = cboKV_KreuzVerbindung.Items.Count - 1 Then
-                arrMaterial = New String() {My.Resources.frmInput_Manuell_cboMaterial_Stahl, My.Resources.frmInput_Manuell_cboMaterial_Duplexstahl}
+                If cboKV_Muffentyp.SelectedIndex = 1 Then
+                    arrMaterial = New String() {My.Resources.frmInput_Manuell_cboMaterial_Stahl}
+                Else
+                    arrMaterial = New String() {My.Resources.frmInput_Manuell_cboMaterial_Stahl, My.Resources.frmInput_Manuell_cboMaterial_Duplexstahl}
+                End If
                 cboMaterial.Items.Clear()
                 cboMaterial.Items.AddRange(arrMaterial)
                 SetSelectedIndex(cboMaterial, currentMaterial)
