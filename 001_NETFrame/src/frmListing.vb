@@ -851,6 +851,7 @@ Partial Public Class frmListing
                 dRow("Druckkraft") = _Data(i).Nd
                 dRow("Systemlaenge") = _Data(i).Sl
 
+                MaterialZw = ""
                 If _Data(i).Nd > 0 Then
                     If _Data(i).Stab = 0 Then
                         Select Case _Data(i).Mat
@@ -1362,7 +1363,7 @@ Partial Public Class frmListing
                             dRow("Stabsystem") = My.Resources.frmListing_dcStabsystem_DETAN_E
                         End If
 
-                        If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then zwString = My.Resources.frmResult_cdcMatAusfuehrung_feuerverzinkt
+                        If .MatAusfuehrung = enMaterialAusfuehrung.walzblank Then zwString = My.Resources.frmResult_cdcMatAusfuehrung_walzblank
                         If .MatAusfuehrung = enMaterialAusfuehrung.feuerverzinkt Then zwString = My.Resources.frmResult_cdcMatAusfuehrung_feuerverzinkt
                         If .MatAusfuehrung = enMaterialAusfuehrung.poliert Then zwString = My.Resources.frmResult_cdcMatAusfuehrung_poliert
                         If .MatAusfuehrung = enMaterialAusfuehrung.handpoliert Then zwString = My.Resources.frmResult_cdcMatAusfuehrung_handpoliert
@@ -1656,7 +1657,7 @@ Partial Public Class frmListing
     End Sub
     Private Sub SavePrintPrevDialogSettings()
         Setting.SetValue(Me.Name, "PrintPrevDialog_WindowState", Me.printPrevDialog_Listing.WindowState.ToString)
-        If Me.WindowState = FormWindowState.Normal Then
+        If Me.printPrevDialog_Listing.WindowState = FormWindowState.Normal Then
             Setting.SetValue(Me.Name, "PrintPrevDialog_Left", Me.printPrevDialog_Listing.Left.ToString)
             Setting.SetValue(Me.Name, "PrintPrevDialog_Top", Me.printPrevDialog_Listing.Top.ToString)
             Setting.SetValue(Me.Name, "PrintPrevDialog_Height", Me.printPrevDialog_Listing.Height.ToString)
@@ -1729,75 +1730,77 @@ Partial Public Class frmListing
     ''' </summary>
     Private Sub EditPositionProps_Click()
 
-        Dim frm As New frmPosPropsEdit
+        Using frm As New frmPosPropsEdit
 
-        If Me.ListType = enListType.Data Then
-            '***************************************************
-            'Existierende Eigenschaft bearbeiten
-            Dim dgList As DataGrid
-            Dim selectedName As String
-            Dim selectedRowNr, selectedColNr As Integer
-            ' Tab 0 edits the calculation grid. Tab 1 asks which configuration grid to edit, and
-            ' Cancel ends the edit.
-            Select Case tabMainSelect.SelectedIndex
-                Case 0
-                    dgList = dgListing
-                Case 1
-                    Dim frmSelect As New frmListSelect
-                    If frmSelect.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        If frmSelect.radMuffenStab.Checked Then
-                            dgList = dgList_MuffenStab
-                        ElseIf frmSelect.radKreuzverband.Checked Then
-                            dgList = dgList_Kreuzverband
-                        ElseIf frmSelect.radKreisscheibe.Checked Then
-                            dgList = dgList_Kreisscheibe
-                        ElseIf frmSelect.radGabelstueck.Checked Then
-                            dgList = dgList_Zubehor
+            If Me.ListType = enListType.Data Then
+                '***************************************************
+                'Existierende Eigenschaft bearbeiten
+                Dim dgList As DataGrid
+                Dim selectedName As String
+                Dim selectedRowNr, selectedColNr As Integer
+                ' Tab 0 edits the calculation grid. Tab 1 asks which configuration grid to edit, and
+                ' Cancel ends the edit.
+                Select Case tabMainSelect.SelectedIndex
+                    Case 0
+                        dgList = dgListing
+                    Case 1
+                        Using frmSelect As New frmListSelect
+                            If frmSelect.ShowDialog = Windows.Forms.DialogResult.OK Then
+                                If frmSelect.radMuffenStab.Checked Then
+                                    dgList = dgList_MuffenStab
+                                ElseIf frmSelect.radKreuzverband.Checked Then
+                                    dgList = dgList_Kreuzverband
+                                ElseIf frmSelect.radKreisscheibe.Checked Then
+                                    dgList = dgList_Kreisscheibe
+                                ElseIf frmSelect.radGabelstueck.Checked Then
+                                    dgList = dgList_Zubehor
+                                End If
+                            Else
+                                Exit Sub
+                            End If
+                        End Using
+                End Select
+
+
+                ' An empty grid exits here, before CurrentCell is read.
+                If dgList.VisibleRowCount < 1 Then Exit Sub
+                selectedRowNr = dgList.CurrentCell.RowNumber
+                selectedColNr = dgList.CurrentCell.ColumnNumber
+                frm.txtPositionsName.Text = CType(dgList.Item(selectedRowNr, 0), String)
+                frm.Anzahl_NumEdit.Value = CType(dgList.Item(selectedRowNr, 1), String)
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    Dim gefunden As Boolean = False
+                    Dim gefundenIndex As Integer = -1
+
+                    If Me.ListType = enListType.Data Then
+                        For i As Integer = 0 To _Data.Count - 1
+                            ' The row is located by its name before the edit is applied. If several
+                            ' positions share that name, only the first one is changed.
+                            If _Data(i).Position.Equals(CType(dgList.Item(selectedRowNr, 0), String)) Then
+                                gefunden = True
+                                gefundenIndex = i
+                                Exit For
+                            End If
+                        Next
+
+                        If gefunden Then
+                            ' The new name is not checked against other positions. Because later
+                            ' lookups go by name, a duplicate name makes the other position
+                            ' unreachable from these grids.
+                            _Data(gefundenIndex).Position = frm.txtPositionsName.Text
+                            _Data(gefundenIndex).Anzahl = frm.Anzahl_NumEdit.Value
+                            ' Reloading rebuilds the table, which resets the selection, so the
+                            ' previous row index is set again.
+                            LoadDataList(dgList)
+                            dgList.CurrentRowIndex = selectedRowNr
+                        Else
                         End If
                     Else
-                        Exit Sub
+
                     End If
-            End Select
-
-
-            ' An empty grid exits here, before CurrentCell is read.
-            If dgList.VisibleRowCount < 1 Then Exit Sub
-            selectedRowNr = dgList.CurrentCell.RowNumber
-            selectedColNr = dgList.CurrentCell.ColumnNumber
-            frm.txtPositionsName.Text = CType(dgList.Item(selectedRowNr, 0), String)
-            frm.Anzahl_NumEdit.Value = CType(dgList.Item(selectedRowNr, 1), String)
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim gefunden As Boolean = False
-                Dim gefundenIndex As Integer = -1
-
-                If Me.ListType = enListType.Data Then
-                    For i As Integer = 0 To _Data.Count - 1
-                        ' The row is located by its name before the edit is applied. If several
-                        ' positions share that name, only the first one is changed.
-                        If _Data(i).Position.Equals(CType(dgList.Item(selectedRowNr, 0), String)) Then
-                            gefunden = True
-                            gefundenIndex = i
-                            Exit For
-                        End If
-                    Next
-
-                    If gefunden Then
-                        ' The new name is not checked against other positions. Because later
-                        ' lookups go by name, a duplicate name makes the other position
-                        ' unreachable from these grids.
-                        _Data(gefundenIndex).Position = frm.txtPositionsName.Text
-                        _Data(gefundenIndex).Anzahl = frm.Anzahl_NumEdit.Value
-                        ' Reloading rebuilds the table, which resets the selection, so the
-                        ' previous row index is set again.
-                        LoadDataList(dgList)
-                        dgList.CurrentRowIndex = selectedRowNr
-                    Else
-                    End If
-                Else
-
                 End If
             End If
-        End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -2189,6 +2192,12 @@ Partial Public Class frmListing
 
         _PageResult_Listing.printContr = enPrintControllerType.PagePreview
         printDoc_Listing.Print()
+        If prevPageInfo IsNot Nothing Then
+            picPrintPrevBitmap.Image = Nothing
+            For Each oldPage As PreviewPageInfo In prevPageInfo
+                oldPage.Image.Dispose()
+            Next
+        End If
         prevPageInfo = Nothing
         prevPageInfo = printContr.GetPreviewPageInfo()
     End Sub
