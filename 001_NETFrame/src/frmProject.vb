@@ -52,7 +52,7 @@ Partial Public Class frmProject
         With e.Graphics
             ' Width - 1 and Height - 1 keep the right and bottom edges of the border inside the
             ' panel.
-            .DrawRectangle(New Pen(SystemColors.ControlDark), 0, 0, panBackground.Width - 1, panBackground.Height - 1)
+            .DrawRectangle(SystemPens.ControlDark, 0, 0, panBackground.Width - 1, panBackground.Height - 1)
         End With
     End Sub
 
