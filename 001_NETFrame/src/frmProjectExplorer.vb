@@ -421,7 +421,7 @@ Partial Public Class frmProjectExplorer
 
             ' Only position nodes accept a drop. Dropping on the folder, project or positions
             ' node, or on the dragged node itself, does nothing.
-            If targetNode IsNot Nothing AndAlso (Not targetNode.Equals(sourceNode) And targetNode.Tag = "POSITION") Then
+            If targetNode IsNot Nothing AndAlso (Not targetNode.Equals(sourceNode) And targetNode.Tag = "POSITION" And CStr(sourceNode.Tag) = "POSITION") Then
 
                 _Data.Update()
 
@@ -547,7 +547,7 @@ Partial Public Class frmProjectExplorer
 
         'Löschen der Daten über die Taste Entfernen ermöglichen
         If e.KeyCode = Keys.Delete Then
-            If _Data.Count > 1 Then
+            If _Data.Count > 1 AndAlso CStr(TreeView_List.SelectedNode.Tag) = "POSITION" Then
                 Select Case MsgBox(My.Resources.frmProjectExplorer_DoYouReallyWantToDeleteThisElement, _
                                    MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
 
@@ -669,12 +669,15 @@ Partial Public Class frmProjectExplorer
                             If CBool(_Data(x).Position.Equals(newPositionsName)) Then 'Überprüfung ob Positionsname bereits existiert
                                 MessageBox.Show(My.Resources.frmProjectExplorer_TheNameAlreadyExists, "DETAN")
                                 Me.TreeView_List.SelectedNode.EndEdit(False)
+                                e.CancelEdit = True
                                 Update_Position()
+                                TreeView_List.LabelEdit = False
                                 Exit Sub
                             End If
                         End If
                     Next
                     _Data.CurrElement.Position = newPositionsName
+                    _Data.BasicDataChanged = True
                     Update_Position()
 
                     RaiseEvent RefreshPositionsName()
