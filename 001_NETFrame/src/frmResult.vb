@@ -1002,8 +1002,8 @@ Partial Public Class frmResult
                 If bError = False Then
                     listboxResults.Items.Add("")
                     bError = True
-                    bErrorHint = True
                 End If
+                bErrorHint = True
                 listboxResults.Items.Add(My.Resources.Resources.frmResult_err & objBemessung.ErrorDruckstabLR)
                 Me.arrResultTextType(listboxResults.Items.Count - 1) = enResultTextType.CalcError
             End If
@@ -1017,8 +1017,8 @@ Partial Public Class frmResult
                     If bError = False Then
                         listboxResults.Items.Add("")
                         bError = True
-                        bErrorHint = True
                     End If
+                    bErrorHint = True
                     Select Case strErr
                         Case "err1"
                             strErr = My.Resources.Resources.frmResult_err1
@@ -1167,8 +1167,8 @@ Partial Public Class frmResult
                     If bError = False Then
                         listboxResults.Items.Add("")
                         bError = True
-                        bErrorHint = True
                     End If
+                    bErrorHint = True
                     Select Case strErr
                         Case "err1"
                             strErr = My.Resources.Resources.frmResult_err1
@@ -1312,8 +1312,9 @@ Partial Public Class frmResult
             Case enResultTextType.Help
                 TextBrush = System.Drawing.Brushes.Green
                 ' Help rows are drawn in bold italic at the list's font size, and only in green.
-                Dim NewFont As New Font(e.Font.FontFamily, e.Font.Size, FontStyle.Italic Or FontStyle.Bold)
-                e.Graphics.DrawString(CType(listboxResults.Items(e.Index), String), NewFont, TextBrush, oBoundsRect)
+                Using NewFont As New Font(e.Font.FontFamily, e.Font.Size, FontStyle.Italic Or FontStyle.Bold)
+                    e.Graphics.DrawString(CType(listboxResults.Items(e.Index), String), NewFont, TextBrush, oBoundsRect)
+                End Using
 
             ' Separator rows draw 36 "- " pairs instead of the item text. They do not set
             ' TextBrush, so they use whichever brush the previously drawn row left in the field.
