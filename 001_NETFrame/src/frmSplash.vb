@@ -127,6 +127,9 @@ Partial Public Class frmSplash
         '################################
 
         gr.Dispose()
+        ImgDalnono.Dispose()
+        ImgMeldator.Dispose()
+        imgAttr.Dispose()
 
         ' The second argument is the flag index in the image list; Tag carries the language passed
         ' to SetLanguage.
