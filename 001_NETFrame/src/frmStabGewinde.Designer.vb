@@ -229,7 +229,7 @@ Partial Class frmStabGewinde
         'btnCancel
         '
         resources.ApplyResources(Me.btnCancel, "btnCancel")
-        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnCancel.Name = "btnCancel"
         '
         'frmStabGewinde
