@@ -163,6 +163,7 @@ Partial Public Class frmVorschau
         End If
 
         ' neue Grafik Puffer erstellen
+        bmpBuffor.Dispose()
         bmpBuffor = New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height)
 
         ' Images neu zeichnen
@@ -191,14 +192,18 @@ Partial Public Class frmVorschau
                 End If
                 Dim bmpZub As Bitmap = CType(My.Resources.ResourceManager.GetObject("zubehor_" & sCultureCode), Bitmap)
                 picVorschau.Size = New Size(bmpZub.Width, bmpZub.Height)
+                Dim imgAlt As Image = picVorschau.Image
                 picVorschau.Image = bmpZub
+                If imgAlt IsNot Nothing Then imgAlt.Dispose()
             Catch ex As Exception
                 ' If the English picture also fails, the picture box keeps whatever image it had
                 ' before.
                 Try
                     Dim bmpZub As Bitmap = My.Resources.zubehor_en
                     picVorschau.Size = New Size(bmpZub.Width, bmpZub.Height)
+                    Dim imgAlt As Image = picVorschau.Image
                     picVorschau.Image = bmpZub
+                    If imgAlt IsNot Nothing Then imgAlt.Dispose()
                 Catch ex1 As Exception
                 End Try
             End Try
@@ -253,6 +258,7 @@ Partial Public Class frmVorschau
         szPreview.Height = CInt(szPreview.Width / 2)
         ' Druckbuffer nach gegebener Grösse und Methode erstellen
 
+        bmpPrintImage.Dispose()
         bmpPrintImage = New Bitmap(szPreview.Width, szPreview.Height)
         ' The resolution must match the 192 used above, so the bitmap prints at the physical width
         ' that was given.
@@ -272,14 +278,17 @@ Partial Public Class frmVorschau
                 ConfigPreview2D.DrawPreview(g, bmpPrintImage)
 
             Case Is = enPreviewType.Konfig_Kreisscheibe
+                KreisscheibePreview2D.prevMode = enPrevGraphicsMode.print
                 KreisscheibePreview2D.DrawPreview(g, bmpPrintImage)
 
             Case Is = enPreviewType.Konfig_Kreuzverband
+                KreuzverbandPreview2D.prevMode = enPrevGraphicsMode.print
                 KreuzverbandPreview2D.DrawPreview(g, bmpPrintImage)
 
             Case Is = enPreviewType.Konfig_Zubehor
 
         End Select
+        g.Dispose()
 
         '#####################################################################
 
@@ -322,6 +331,7 @@ Partial Public Class frmVorschau
             Case Is = enPreviewType.Konfig_Zubehor
 
         End Select
+        g.Dispose()
 
         '#####################################################################
 
