@@ -36,7 +36,7 @@ Partial Public Class LabelWithLine
     Dim g As Graphics = pe.Graphics
     Dim p As New Point(0, 0)
     Dim p2 As New Point(0, 0)
-    Dim f As New Font(Font.Name, Font.Size)
+    Dim f As Font = Me.Font
     Dim s As SizeF = g.MeasureString(Me.Text, f, Me.Width)
     ' The line starts one pixel past the measured text and runs to the right edge.
     p.X = s.Width + 1
@@ -52,12 +52,16 @@ Partial Public Class LabelWithLine
     End If
     p2.Y = p.Y
     If Not p2.Y = 0 Then
-      g.DrawLine(New Pen(_LineColor), p, p2)
+      Using linePen As New Pen(_LineColor)
+        g.DrawLine(linePen, p, p2)
+      End Using
       If _Bevel Then
         ' The bevel is a second line one pixel below, in BevelColor.
         p.Y = p.Y + 1
         p2.Y = p.Y
-        g.DrawLine(New Pen(_BevelColor), p, p2)
+        Using bevelPen As New Pen(_BevelColor)
+          g.DrawLine(bevelPen, p, p2)
+        End Using
       End If
     End If
 
