@@ -130,34 +130,37 @@ Class Zoom
 
         If _IsMoving Then
 
-            Dim mT As New Matrix
-            mT.Translate(point.X, point.Y)
+            Using mT As New Matrix
+                mT.Translate(point.X, point.Y)
 
-            Dim mBase As New Matrix
-            mBase.Translate(_P.X, _P.Y)
+                Using mBase As New Matrix
+                    mBase.Translate(_P.X, _P.Y)
 
-            If mBase.IsInvertible = False Then
-                Exit Sub
-            End If
+                    If mBase.IsInvertible = False Then
+                        Exit Sub
+                    End If
 
-            mBase.Invert()
+                    mBase.Invert()
 
-            If _matBase.IsInvertible = False Then
-                Exit Sub
-            End If
+                    If _matBase.IsInvertible = False Then
+                        Exit Sub
+                    End If
 
-            Dim matBase_inv As Matrix = _matBase.Clone
-            matBase_inv.Invert()
+                    Using matBase_inv As Matrix = _matBase.Clone
+                        matBase_inv.Invert()
 
-            ' The current screen point in the snapshot's world coordinates, minus the grabbed
-            ' point, gives the pan distance in world units.
-            matBase_inv.Multiply(mT)
-            mBase.Multiply(matBase_inv)
+                        ' The current screen point in the snapshot's world coordinates, minus the grabbed
+                        ' point, gives the pan distance in world units.
+                        matBase_inv.Multiply(mT)
+                        mBase.Multiply(matBase_inv)
 
-            ' Replaces the matrix instead of changing it, so references taken before the drag no
-            ' longer follow it.
-            _transformationMatrix = _matBase.Clone
-            _transformationMatrix.Translate(mBase.OffsetX, mBase.OffsetY)
+                        ' Replaces the matrix instead of changing it, so references taken before the drag no
+                        ' longer follow it.
+                        _transformationMatrix = _matBase.Clone
+                        _transformationMatrix.Translate(mBase.OffsetX, mBase.OffsetY)
+                    End Using
+                End Using
+            End Using
 
         End If
 
