@@ -48,9 +48,10 @@ Public Class ExpandButton
     End Property
 
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        ' The offscreen bitmap is created at the client size of the first paint and reused
-        ' afterwards.
-        If _bmpOffscreen Is Nothing Then
+        ' The offscreen bitmap is created at the current client size and reused until that
+        ' size changes.
+        If _bmpOffscreen Is Nothing OrElse _bmpOffscreen.Width <> ClientSize.Width OrElse _bmpOffscreen.Height <> ClientSize.Height Then
+            If _bmpOffscreen IsNot Nothing Then _bmpOffscreen.Dispose()
             _bmpOffscreen = New Bitmap(ClientSize.Width, ClientSize.Height)
         End If
         Dim offGraphics As Graphics = Graphics.FromImage(_bmpOffscreen)
@@ -79,9 +80,11 @@ Public Class ExpandButton
             ' The image's top-left pixel colour is keyed out as transparent.
             imageAttr.SetColorKey(Me.BackgroundImageColor(currentImage), Me.BackgroundImageColor(currentImage))
             offGraphics.DrawImage(currentImage, destRect, 0, 0, currentImage.Width, currentImage.Height, GraphicsUnit.Pixel, imageAttr)
+            imageAttr.Dispose()
 
         End If
 
+        offGraphics.Dispose()
         e.Graphics.DrawImage(_bmpOffscreen, 0, 0)
         MyBase.OnPaint(e)
     End Sub
@@ -98,6 +101,7 @@ Public Class ExpandButton
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
         _bPushed = True
         Invalidate()
+        MyBase.OnMouseDown(e)
     End Sub
 
     ''' <summary>
@@ -108,12 +112,14 @@ Public Class ExpandButton
         _expand = Not _expand
         Invalidate()
         OnExpandChanged()
+        MyBase.OnMouseUp(e)
     End Sub
 
     Private Function BackgroundImageColor(ByVal sourceImage As Image) As Color
         ' Copied into a Bitmap because GetPixel exists only on Bitmap.
-        Dim img As New Bitmap(sourceImage)
-        Return img.GetPixel(0, 0)
+        Using img As New Bitmap(sourceImage)
+            Return img.GetPixel(0, 0)
+        End Using
     End Function
 
     Protected Sub OnExpandChanged()
