@@ -102,14 +102,18 @@ Partial Public Class ImageListBox
                 End If
 
                 'draw the text
-                e.Graphics.DrawString(item.ToString, e.Font, _
-                New SolidBrush(e.ForeColor), rect.Left + textOffset, _
-                rect.Top)
+                Using textBrush As New SolidBrush(e.ForeColor)
+                    e.Graphics.DrawString(item.ToString, e.Font, _
+                    textBrush, rect.Left + textOffset, _
+                    rect.Top)
+                End Using
 
             Else 'nope, object is another type, just draw it
                 ' Other entries ignore the image column and start at the item's left edge.
-                e.Graphics.DrawString(Me.Items.Item(e.Index).ToString, _
-                e.Font, New SolidBrush(e.ForeColor), rect.Left, rect.Top)
+                Using textBrush As New SolidBrush(e.ForeColor)
+                    e.Graphics.DrawString(Me.Items.Item(e.Index).ToString, _
+                    e.Font, textBrush, rect.Left, rect.Top)
+                End Using
             End If
         End If
 
