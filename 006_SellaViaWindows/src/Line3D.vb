@@ -55,8 +55,12 @@ Partial Public Class Line3D
     Private Sub Line3D_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Color1 fills row y = 1 and Color2 the row just below it, so the two colours always sit
         ' on adjacent rows.
-        e.Graphics.DrawLine(New Pen(Color1, 1), 1, 1, Me.Size.Width, 1)
-        e.Graphics.DrawLine(New Pen(Color2, 1), 1, 2, Me.Size.Width, 2)
+        Using pen1 As New Pen(Color1, 1)
+            e.Graphics.DrawLine(pen1, 1, 1, Me.Size.Width, 1)
+        End Using
+        Using pen2 As New Pen(Color2, 1)
+            e.Graphics.DrawLine(pen2, 1, 2, Me.Size.Width, 2)
+        End Using
     End Sub
 
     Private Sub Line3D_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
