@@ -167,9 +167,13 @@ Partial Public Class ZoomPictureBox
 
             mat4.Multiply(mat2)
             mat3.Multiply(mat4)
+            mat2.Dispose()
+            mat4.Dispose()
 
+            mat.Dispose()
             mat = matBase.Clone
             mat.Translate(mat3.OffsetX, mat3.OffsetY)
+            mat3.Dispose()
             Me.Invalidate()
         End If
 
@@ -189,6 +193,7 @@ Partial Public Class ZoomPictureBox
                     g = Graphics.FromImage(bmp)
                     g.Transform = mat
                     g.DrawImage(Me.Image, 0, 0)
+                    g.Dispose()
                     If Not bmp Is Nothing Then
                         ' True keeps the data on the clipboard after the application exits.
                         Clipboard.SetDataObject(bmp, True)
