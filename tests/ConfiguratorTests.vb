@@ -91,6 +91,11 @@ Public Class ConfiguratorTests
             Assert.True(f.ValidResults)
             Assert.Equal("0802.500 *DETAN-S-FV-M16-STAB-6000 (GS-2000-MO-2000-MO-2000-GS)*", calc.arlArtikelNummer(0))
             Assert.Empty(calc.liFehlerMeldungen)
+            ' A rolled bright rod with a circular plate: the plate's article has the rod's finish.
+            Enter(f, "cboMS_Kreuzverbindung", 1)
+            Enter(f, "cboMaterialAusfuehrung", 0)
+            Click(f, "Btn_Cal")
+            Assert.Equal("0815.020 *DETAN-S-WB-M16-KS (180-180)*", calc.arlArtikelNummer(2))
         End Using
     End Sub
 

@@ -137,6 +137,14 @@ Public Class MainWindowTests
             Dim wVorschau As frmVorschau = CType(M(f, "wVorschau"), frmVorschau)
             Assert.Equal(1, wVorschau.StabTyp)
             Assert.Equal(enPreviewType.Bemessung_StabRohr, wVorschau.PreviewType)
+
+            ' A steel tension rod goes to the order system with the steel table.
+            CType(M(wInput, "radZugstab"), RadioButton).PerformClick()
+            CType(M(wInput, "cboMaterialNorm"), ComboBox).SelectedIndex = 0
+            CType(M(wInput, "numNz_Zugkraft"), Control).Text = "40"
+            CType(M(wInput, "btnCalculation"), Button).PerformClick()
+            Application.DoEvents()
+            Assert.Contains(New DictionaryEntry("DTT95", "S460"), CType(M(wInput, "_Calculation"), cCalculation_Bemessung).MovexConfig(0))
         End Using
     End Sub
 
@@ -157,6 +165,13 @@ Public Class MainWindowTests
         Using f As frmMain = NewMain()
             Dim explorer As Object = M(f, "wProjectExplorer")
             Click(explorer, "mnuConNew")
+            ' The Delete key on the project node deletes no position.
+            Dim tree As TreeView = CType(M(explorer, "TreeView_List"), TreeView)
+            tree.SelectedNode = tree.Nodes(0).Nodes(0)
+            Answering(Sub() explorer.GetType().GetMethod("TreeView_List_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(explorer, {tree, New KeyEventArgs(Keys.Delete)}),
+                      Sub(d) d.DialogResult = DialogResult.Yes)
+            Assert.Equal(2, Data(f).Count)
+            tree.SelectedNode = PositionNodes(f)(1)
             Answering(Sub() Click(explorer, "mnuConRename"),
                       Sub(d)
                           CType(M(d, "txtPositionsName"), TextBox).Text = "Dach"
