@@ -174,7 +174,6 @@ Partial Public Class cCalculation_DetanKonfig
                 Me.PositionData.DetanConfig.MovexConfig(Me.PositionData.DetanConfig.MovexConfig.Count - 1).Insert(1, New DictionaryEntry("Stueck", PositionData.Anzahl * 1))
 
 
-                ' Fehlersuche für #42201...
                 strDurchmesser = Me.PositionData.DetanConfig.Kreisscheibe.StabDurchmesser.ToString
                 strSystem = "DetanMasstab"
                 lngRow = 0

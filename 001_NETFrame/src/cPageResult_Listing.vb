@@ -1286,13 +1286,11 @@ NextItem_DC:
         Dim bIsError As Boolean = False
 
 
-        'VERSION 3.4 Step 2.3 project PartsList #################
         For Each Line As String In arlResultStrings
 
             ' The leading spaces are trimmed before splitting, so only the first wrapped piece
             ' gets its indent back, because of the reset below.
             If Line.StartsWith("   ") Then bShouldBeIndented = True
-            'VERSION 3.4 Step 2.2 project PartsList #################
             If Line.StartsWith(My.Resources.frmResult_cdcFehler & ": ") Then bIsError = True
 
             ' Error lines are wrapped with the bold font they are printed in, so the wrapped
@@ -1309,7 +1307,6 @@ NextItem_DC:
             For Each LineIndented As String In mySplitter.SplitLine(mySplitParams)
 
                 If bShouldBeIndented Then LineIndented = "   " & LineIndented
-                'VERSION 3.4 Step 2.2 project PartsList #################
                 If bIsError Then LineIndented = LineIndented & ">>ERROR<<"
 
                 tmpLinesList.Add(LineIndented)
@@ -1317,7 +1314,6 @@ NextItem_DC:
 
             Next
 
-            'VERSION 3.4 Step 2.2 project PartsList #################
             bIsError = False
         Next
 
@@ -1326,7 +1322,6 @@ NextItem_DC:
 
             Dim Line As String = tmpLinesList(x)
             Line = Line.TrimEnd()
-            'VERSION 3.4 Step 3.1 project PartsList #################
 
             If Line = ">>WinkelInfoDrawing<<" Then
                 ' The placeholder line moves up one line and draws a 50 mm info graphic in its
@@ -1351,7 +1346,6 @@ NextItem_DC:
                 ' only on the first page.
                 If x = 0 Then GoTo LET_SLIP_FORWARD
 
-                'VERSION 3.4 Step 2.1 project PartsList #################
                 'ändern der Linie oder Ausgabe der Leerzeile
                 If Line.Length >= 3 AndAlso Line.Substring(0, 3).Equals("---") Then
                     ' A line starting with "---" prints nothing and leaves one blank line.
@@ -1361,7 +1355,6 @@ NextItem_DC:
                     ' Replace turns every "#" in the line into a space, not only the leading one.
                     If Line.StartsWith("#") Then Line = Line.Replace("#", " ")
 
-                    'VERSION 3.4 Step 2.2 project PartsList #################
                     If Line.EndsWith(">>ERROR<<") Then
                         ' The marker is removed before drawing and only selects the red bold font.
                         Line = Line.Replace(">>ERROR<<", "")
@@ -1374,7 +1367,6 @@ NextItem_DC:
                 End If
             End If
 LET_SLIP_FORWARD:
-            'VERSION 3.4 Step 2.3 project PartsList #################
             If tmpPointF.Y + iLineSpace > _ClientBounds.Height + _ClientBounds.Location.Y Then
 
                 If x <> tmpLinesList.Count - 1 Then
