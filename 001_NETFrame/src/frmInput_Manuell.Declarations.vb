@@ -76,7 +76,7 @@ Partial Public Class frmInput_Manuell
     Private arrTeilWinkelChecks(7) As CheckBox
     Private arrTeilWinkelValues(7) As Single
     Private arrTeilWinkelSecurs(7) As Boolean
-    Private arrTeilWinkelHasFocus(7) As Boolean
+    Friend arrTeilWinkelHasFocus(7) As Boolean
     ' 
     Private IsMaterialUpdateRequired As Boolean = False
     Private previousConfigOption As RadioButton = radStab

@@ -227,6 +227,8 @@ Partial Public Class frmMain
 
         wResult.Display(_Calculation, _Calculation_DetanConfig)
         wVorschau.CurrentPositionData = _Calculation_DetanConfig.PositionData
+        ' The plate preview marks the angle the configurator's angle field being typed stands for.
+        wVorschau.KreisscheibePreview2D.arrTeilWinkelHasFocus = wInput_Manuell.arrTeilWinkelHasFocus
         wVorschau.Show()
         wProject.Display(_Data)
         wInput_Manuell.Display(_Data, _Calculation_DetanConfig)
