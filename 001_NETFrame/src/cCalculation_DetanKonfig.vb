@@ -763,9 +763,12 @@ Partial Public Class cCalculation_DetanKonfig
                 End If
             End If
 
+            ' Diagonal length in mm, read by the part-length check. Example: Hoehe 8000, Breite
+            ' 9000 gives sqrt(145,000,000), about 12042, which is above 12000.
+            Me.KV_Diagonale = CSng(Math.Sqrt((theKV.Hoehe ^ 2) + (theKV.Breite ^ 2)))
+
             ' The part-length check applies only when there is no cross connector.
             If theKV.KreuzVerbindung = enKreuzVerbindung.Keine Then
-                Me.KV_Diagonale = CSng(Math.Sqrt((theKV.Hoehe ^ 2) + (theKV.Breite ^ 2)))
                 Me.KV_IsTeilLaengeValid = IsKVTeilLaengeValid(askError)
                 If Not KV_IsTeilLaengeValid Then
                     liFehlerMeldungen.Add(New cCalculationError(askError))
@@ -773,10 +776,8 @@ Partial Public Class cCalculation_DetanKonfig
             End If
 
 
-            ' Diagonal length in mm. Example: Hoehe 8000, Breite 9000 gives sqrt(145,000,000),
-            ' about 12042, which is above 12000. That case is added as a calcNotice, not an error,
-            ' so it stays separate from the failures above.
-            Me.KV_Diagonale = CSng(Math.Sqrt((theKV.Hoehe ^ 2) + (theKV.Breite ^ 2)))
+            ' A diagonal above 12000 is added as a calcNotice, not an error, so it stays separate
+            ' from the failures above.
             If Me.KV_Diagonale > 12000 Then
                 liFehlerMeldungen.Add(New cCalculationError(My.Resources.frmResult_cdcFehler_DurchbiegungBeiSysL12m, cCalculationError.enErrorType.calcNotice))
             End If
