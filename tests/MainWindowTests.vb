@@ -187,6 +187,22 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>A position dragged onto another in the explorer takes that one's place.</summary>
+    <Fact>
+    Public Sub DraggedPosition_TakesThePlaceOfTheTarget()
+        Using f As frmMain = NewMain()
+            Dim explorer As Object = M(f, "wProjectExplorer")
+            Click(explorer, "mnuConNew")
+            Click(explorer, "mnuConNew")
+            Dim tree As TreeView = CType(M(explorer, "TreeView_List"), TreeView)
+            Dim target As Drawing.Point = tree.PointToScreen(PositionNodes(f)(1).Bounds.Location + New Drawing.Size(2, 2))
+            explorer.GetType().GetMethod("TreeView_List_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(explorer, {tree, New DragEventArgs(New DataObject(PositionNodes(f)(0)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move)})
+            Application.DoEvents()
+            Assert.Equal({"Pos 2", "Pos 1", "Pos 3"}, {Data(f)(0).Position, Data(f)(1).Position, Data(f)(2).Position})
+            Assert.Equal({"Pos 2", "Pos 1", "Pos 3"}, {PositionNodes(f)(0).Text, PositionNodes(f)(1).Text, PositionNodes(f)(2).Text})
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ProjectData_FromProjectForm_AreSavedInTheFile()
         Using f As frmMain = NewMain()

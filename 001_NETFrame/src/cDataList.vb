@@ -229,10 +229,10 @@ Public Class cDataList
                 _Elementliste.Insert(ToIndex, tmpElement)
             Else 'Move up
                 ' When moving up, inserting first leaves FromIndex untouched, and the removal then
-                ' shifts the element one place back. Moving 0 to 2 in A,B,C,D gives B,A,C,D, so
-                ' the element ends at ToIndex - 1. Moving down (3 to 1) gives A,D,B,C, with the
-                ' element exactly at ToIndex.
-                _Elementliste.Insert(ToIndex, tmpElement)
+                ' shifts the element one place back, so it is inserted after ToIndex. Moving 0 to 2
+                ' in A,B,C,D gives B,C,A,D; moving down (3 to 1) gives A,D,B,C. Either way the
+                ' element ends exactly at ToIndex.
+                _Elementliste.Insert(ToIndex + 1, tmpElement)
                 _Elementliste.RemoveAt(FromIndex)
             End If
             _CurrElementIndex = -1

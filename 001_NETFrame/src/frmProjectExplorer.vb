@@ -431,9 +431,9 @@ Partial Public Class frmProjectExplorer
                 _Data.MoveTo(sourceNode.Index, targetNode.Index)
 
                 ' The clone is inserted before the source is removed, so targetNode.Index is still
-                ' the index used for MoveTo.
+                ' the index used for MoveTo; moving up, it goes after the target, as in MoveTo.
                 Dim newNode As TreeNode = CType(sourceNode.Clone, TreeNode)
-                _NodePos.Nodes.Insert(targetNode.Index, newNode)
+                _NodePos.Nodes.Insert(If(sourceNode.Index < targetNode.Index, targetNode.Index + 1, targetNode.Index), newNode)
                 sourceNode.Remove()
 
                 TreeView_List.SelectedNode = newNode
