@@ -271,6 +271,27 @@ Public Class ConfiguratorTests
     End Sub
 
     ''' <summary>
+    ''' A position shows its own part-length locks, and keeps them, when it is chosen while the form
+    ''' shows other locks.
+    ''' </summary>
+    <Fact>
+    Public Sub PartLengthLocks_AreRestoredWithThePosition()
+        Dim calc As cCalculation_DetanKonfig = Nothing
+        Using f = NewInput(calc, 2)
+            Dim data As cDataList = CType(M(f, "_Data"), cDataList)
+            With data(1).DetanConfig.Einzelstabsystem
+                .TeilLaengenVerteilung = enVerteilungsTyp.Frei
+                .TeillaengenAnzahl = 3
+                .arrTeillaengenSperre(1) = True
+            End With
+            data.CurrElementIndex = 1
+            Application.DoEvents()
+            Assert.True(data(1).DetanConfig.Einzelstabsystem.arrTeillaengenSperre(1))
+            Assert.True(CType(M(f, "chkMS_TeilLaenge_B"), CheckBox).Checked)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' In the main window both input forms follow every position: choosing another position after
     ''' a change on the configurator asks to keep it, and Yes keeps the configurator's values.
     ''' </summary>

@@ -444,11 +444,8 @@ Partial Public Class frmInput_Manuell
                                 arrTeilLaengenControls(i).Value = arrTeilLaengenValues(i)
                             Next
 
-                            ' The form's current lock states are written into the element first
-                            ' and then read back, so after this loop the element and the check
-                            ' boxes both carry the form's locks.
+                            ' The element's lock states go into the form's locks and check boxes.
                             For i = 0 To .arrTeillaengen.GetLength(0) - 1
-                                .arrTeillaengenSperre(i) = arrTeilLaengenSecurs(i)
                                 arrTeilLaengenSecurs(i) = .arrTeillaengenSperre(i)
                                 arrTeilLaengenChecks(i).Checked = arrTeilLaengenSecurs(i)
                             Next
