@@ -261,11 +261,12 @@ Partial Public Class frmMain
         Dim com_Path As String = ""
         Dim appName As String = "DALNONO DETAN 4"
 
-        ' The machine-wide uninstall entry is tried first, then the per-user one.
-        com_Path = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", "").ToString
+        ' The machine-wide uninstall entry is tried first, then the per-user one. A missing key gives
+        ' Nothing, which CStr keeps as an empty path.
+        com_Path = CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", ""))
         If com_Path = "" Then
 
-            com_Path = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", "").ToString
+            com_Path = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\" & appName, "UninstallString", ""))
         End If
 
         If com_Path = "" Then
