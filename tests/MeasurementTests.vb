@@ -13,6 +13,7 @@ Public Class MeasurementTests
     <Fact>
     Public Sub FeetAndInchesAreAddedUp()
         Assert.Equal(167.64, Linear.Parse("5' 6''")(Linear.cm), 6)
+        Assert.Equal(167.64, Linear.Parse("5'6''")(Linear.cm), 6)
         Assert.Equal(558.8, Linear.Parse("1' 10''")(Linear.mm), 6)
         Assert.Equal(317.5, Linear.Parse("1' 1/2''")(Linear.mm), 6)
         Dim stray As Linear = Nothing

@@ -27,13 +27,13 @@ Public Class Linear
 			Try
 				Dim removedText As String = text
 
-				' The trailing space lets a final single foot mark satisfy [^'], which keeps feet
-				' apart from inches.
+				' The trailing space lets a final single foot mark satisfy the look-ahead (?=[^']),
+				' which keeps feet apart from inches without taking the next character.
 				text += " "
 
 				' Alternatives are decimal feet, fractional feet, decimal inches and fractional
 				' inches; "1 1/2''" gives 1 + 1/2 = 1.5 in.
-				Dim pattern As String = "(\d+[,|\.]?\d*'[^'])|(\d*\s*\(*\d+\/\d+\)*'[^'])|(\d+[,|\.]?\d*'')|(\d*\s*\(*\d+\/\d+\)*'')"
+				Dim pattern As String = "(\d+[,|\.]?\d*'(?=[^']))|(\d*\s*\(*\d+\/\d+\)*'(?=[^']))|(\d+[,|\.]?\d*'')|(\d*\s*\(*\d+\/\d+\)*'')"
 				Dim words As New Regex(pattern)
 				Dim val As Double = 0.0
 				For Each m As Match In words.Matches(text)
